@@ -1,0 +1,11 @@
+Namespace Support
+''' <summary>
+''' Process-wide settings; every flag starts off and every path empty until assigned.
+''' </summary>
+Module AppSettings
+    Public EnableLogging As Boolean = False
+    Public UseTrialMode As Boolean = False
+    Public ActiveProfile As String = ""
+    Public ExportFolder As String = ""
+End Module
+End Namespace

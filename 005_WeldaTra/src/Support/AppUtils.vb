@@ -1,0 +1,25 @@
+Imports WeldaTra
+
+Namespace Support
+Module AppUtils
+    Private _sharedValue As String
+
+    <System.Runtime.InteropServices.DllImport("user32", CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
+    Public Function GetKeyState(ByVal nVirtKey As Long) As Integer
+    End Function
+
+    Public DefaultTheme As Theme = Function_Theme()
+
+    Public Function GetSharedValue() As Object
+        Return _sharedValue
+    End Function
+
+    ''' <summary>
+    ''' CStr stores the value as text, so GetSharedValue returns a String although typed Object.
+    ''' </summary>
+    Public Sub SetSharedValue(ByVal value As Object)
+        _sharedValue = CStr(value)
+    End Sub
+
+End Module
+End Namespace

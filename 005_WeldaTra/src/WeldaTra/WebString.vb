@@ -1,0 +1,53 @@
+Imports System.Drawing.Drawing2D, System.Drawing.Text
+Imports Support
+Namespace WeldaTra
+''' <summary>
+''' Changes the letter case of entered text according to a StringCase setting.
+''' </summary>
+Public Class WebString
+    Private CTLStr As String = ""
+    
+
+    Public Function ConvertCase(ByVal STR As String, ByVal StrFormat As StringCase) As String
+
+        ConvertCase = STR
+
+        If STR <> StrConv(STR, vbProperCase) = False Then
+            ' In server mode the text is always returned unchanged.
+            If CurrentTerminal.ServerMode Then
+                ConvertCase = STR
+            Else
+
+
+                Select Case StrFormat
+
+                    Case StringCase.Normal
+                        ConvertCase = STR
+                    Case StringCase.LowerCase
+                        ConvertCase = StrConv(STR, vbLowerCase)
+                    Case StringCase.UpperCase
+                        ConvertCase = StrConv(STR, vbUpperCase)
+                    Case StringCase.ProperCase
+                        ConvertCase = StrConv(STR, vbProperCase)
+
+                    Case StringCase.Numeric
+                        ConvertCase = STR
+                End Select
+            End If
+
+
+        End If
+    End Function
+    ''' <summary>
+    ''' The value 4 is not assigned, and Numeric is 5. Numeric leaves text unchanged in ConvertCase.
+    ''' </summary>
+    Public Enum StringCase
+        Normal
+
+        ProperCase
+        UpperCase
+        LowerCase
+        Numeric = 5
+    End Enum
+End Class
+End Namespace
