@@ -42,11 +42,11 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void getEventCalanderAsync(object userState)
 		{
-			if (this.ga == null)
+			if (this.getEventCalanderOperationCompleted == null)
 			{
-				this.ga = new SendOrPostCallback(this.OngetEventCalanderOperationCompleted);
+				this.getEventCalanderOperationCompleted = new SendOrPostCallback(this.OngetEventCalanderOperationCompleted);
 			}
-			base.InvokeAsync(i.mb(5344), new object[h.dl(4389)], this.ga, userState);
+			base.InvokeAsync(i.mb(5344), new object[h.dl(4389)], this.getEventCalanderOperationCompleted, userState);
 		}
 
 		private void OngetEventCalanderOperationCompleted(object e)
@@ -72,11 +72,11 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void getEventMasterAsync(object userState)
 		{
-			if (this.gb == null)
+			if (this.getEventMasterOperationCompleted == null)
 			{
-				this.gb = new SendOrPostCallback(this.OngetEventMasterOperationCompleted);
+				this.getEventMasterOperationCompleted = new SendOrPostCallback(this.OngetEventMasterOperationCompleted);
 			}
-			base.InvokeAsync(i.mb(5377), new object[h.dl(4401)], this.gb, userState);
+			base.InvokeAsync(i.mb(5377), new object[h.dl(4401)], this.getEventMasterOperationCompleted, userState);
 		}
 
 		private void OngetEventMasterOperationCompleted(object e)
@@ -119,9 +119,9 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void ActivateSMSServiceDealerAsync(string ContactName, string CompanyName, string Address, string City, string State, string PinCode, string Ph1, string Ph2, string Mobile, string Email, string ProductFrom, string CDKey1, string CDKey2, string CDKey3, object userState)
 		{
-			if (this.gc == null)
+			if (this.ActivateSMSServiceDealerOperationCompleted == null)
 			{
-				this.gc = new SendOrPostCallback(this.OnActivateSMSServiceDealerOperationCompleted);
+				this.ActivateSMSServiceDealerOperationCompleted = new SendOrPostCallback(this.OnActivateSMSServiceDealerOperationCompleted);
 			}
 			string text = i.mb(5406);
 			object[] array = new object[h.dl(4469)];
@@ -139,7 +139,7 @@ namespace PatchDownloader.com.lansavia.www
 			array[h.dl(4517)] = CDKey1;
 			array[h.dl(4521)] = CDKey2;
 			array[h.dl(4525)] = CDKey3;
-			base.InvokeAsync(text, array, this.gc, userState);
+			base.InvokeAsync(text, array, this.ActivateSMSServiceDealerOperationCompleted, userState);
 		}
 
 		private void OnActivateSMSServiceDealerOperationCompleted(object e)
@@ -166,11 +166,11 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void test11Async(object userState)
 		{
-			if (this.gd == null)
+			if (this.test11OperationCompleted == null)
 			{
-				this.gd = new SendOrPostCallback(this.Ontest11OperationCompleted);
+				this.test11OperationCompleted = new SendOrPostCallback(this.Ontest11OperationCompleted);
 			}
-			base.InvokeAsync(i.mb(5455), new object[h.dl(4537)], this.gd, userState);
+			base.InvokeAsync(i.mb(5455), new object[h.dl(4537)], this.test11OperationCompleted, userState);
 		}
 
 		private void Ontest11OperationCompleted(object e)
@@ -201,15 +201,15 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void setDNDSMSServiceAsync(double CompanyID, string UserName, object userState)
 		{
-			if (this.ge == null)
+			if (this.setDNDSMSServiceOperationCompleted == null)
 			{
-				this.ge = new SendOrPostCallback(this.OnsetDNDSMSServiceOperationCompleted);
+				this.setDNDSMSServiceOperationCompleted = new SendOrPostCallback(this.OnsetDNDSMSServiceOperationCompleted);
 			}
 			string text = i.mb(5468);
 			object[] array = new object[h.dl(4557)];
 			array[h.dl(4561)] = CompanyID;
 			array[h.dl(4565)] = UserName;
-			base.InvokeAsync(text, array, this.ge, userState);
+			base.InvokeAsync(text, array, this.setDNDSMSServiceOperationCompleted, userState);
 		}
 
 		private void OnsetDNDSMSServiceOperationCompleted(object e)
@@ -240,15 +240,15 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void removeDNDSMSServiceAsync(double CompanyID, string UserName, object userState)
 		{
-			if (this.gf == null)
+			if (this.removeDNDSMSServiceOperationCompleted == null)
 			{
-				this.gf = new SendOrPostCallback(this.OnremoveDNDSMSServiceOperationCompleted);
+				this.removeDNDSMSServiceOperationCompleted = new SendOrPostCallback(this.OnremoveDNDSMSServiceOperationCompleted);
 			}
 			string text = i.mb(5501);
 			object[] array = new object[h.dl(4585)];
 			array[h.dl(4589)] = CompanyID;
 			array[h.dl(4593)] = UserName;
-			base.InvokeAsync(text, array, this.gf, userState);
+			base.InvokeAsync(text, array, this.removeDNDSMSServiceOperationCompleted, userState);
 		}
 
 		private void OnremoveDNDSMSServiceOperationCompleted(object e)
@@ -275,11 +275,11 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void getAllDNDActivatedCompanyAsync(object userState)
 		{
-			if (this.gg == null)
+			if (this.getAllDNDActivatedCompanyOperationCompleted == null)
 			{
-				this.gg = new SendOrPostCallback(this.OngetAllDNDActivatedCompanyOperationCompleted);
+				this.getAllDNDActivatedCompanyOperationCompleted = new SendOrPostCallback(this.OngetAllDNDActivatedCompanyOperationCompleted);
 			}
-			base.InvokeAsync(i.mb(5540), new object[h.dl(4605)], this.gg, userState);
+			base.InvokeAsync(i.mb(5540), new object[h.dl(4605)], this.getAllDNDActivatedCompanyOperationCompleted, userState);
 		}
 
 		private void OngetAllDNDActivatedCompanyOperationCompleted(object e)
@@ -310,15 +310,15 @@ namespace PatchDownloader.com.lansavia.www
 
 		public void CheckLastRegistrationAsync(string CdKey, string RegKey, object userState)
 		{
-			if (this.gh == null)
+			if (this.CheckLastRegistrationOperationCompleted == null)
 			{
-				this.gh = new SendOrPostCallback(this.OnCheckLastRegistrationOperationCompleted);
+				this.CheckLastRegistrationOperationCompleted = new SendOrPostCallback(this.OnCheckLastRegistrationOperationCompleted);
 			}
 			string text = i.mb(5591);
 			object[] array = new object[h.dl(4625)];
 			array[h.dl(4629)] = CdKey;
 			array[h.dl(4633)] = RegKey;
-			base.InvokeAsync(text, array, this.gh, userState);
+			base.InvokeAsync(text, array, this.CheckLastRegistrationOperationCompleted, userState);
 		}
 
 		private void OnCheckLastRegistrationOperationCompleted(object e)
@@ -424,6 +424,12 @@ namespace A
 				Stream manifestResourceStream = Assembly.GetExecutingAssembly().GetManifestResourceStream(@string);
 				i.ma = j.mi(97L, manifestResourceStream);
 			}
+		}
+
+		// The looked-up values sit in an embedded resource the source does not hold: the type's default.
+		internal static string mb(int A_0)
+		{
+			return default(string);
 		}
 	}
 }
@@ -567,6 +573,12 @@ namespace A
 			j.mf = new MemoryStream(0);
 			j.mg = new MemoryStream(0);
 			j.mc = new object();
+		}
+
+		// The resource it reads is not shipped (no stream): no bytes.
+		internal static byte[] mi(long A_0, Stream A_1)
+		{
+			return new byte[0];
 		}
 	}
 }

@@ -6,10 +6,6 @@ namespace PatchDownloader.com.lansavia.www {
     using System.Xml.Serialization;
 
     /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3056.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Web.Services.WebServiceBindingAttribute(Name="Service1Soap", Namespace="http://tempuri.org/")]
     public partial class Service1 : System.Web.Services.Protocols.SoapHttpClientProtocol {
 
         /// <remarks/>
@@ -154,6 +150,54 @@ namespace PatchDownloader.com.lansavia.www {
         public event NewIsValidUserCompletedEventHandler NewIsValidUserCompleted {
             add { this.ix += value; }
             remove { this.ix -= value; }
+        }
+
+        /// <remarks/>
+        public event getEventCalanderCompletedEventHandler getEventCalanderCompleted {
+            add { this.iy += value; }
+            remove { this.iy -= value; }
+        }
+
+        /// <remarks/>
+        public event getEventMasterCompletedEventHandler getEventMasterCompleted {
+            add { this.iz += value; }
+            remove { this.iz -= value; }
+        }
+
+        /// <remarks/>
+        public event ActivateSMSServiceDealerCompletedEventHandler ActivateSMSServiceDealerCompleted {
+            add { this.ja += value; }
+            remove { this.ja -= value; }
+        }
+
+        /// <remarks/>
+        public event test11CompletedEventHandler test11Completed {
+            add { this.jb += value; }
+            remove { this.jb -= value; }
+        }
+
+        /// <remarks/>
+        public event setDNDSMSServiceCompletedEventHandler setDNDSMSServiceCompleted {
+            add { this.jc += value; }
+            remove { this.jc -= value; }
+        }
+
+        /// <remarks/>
+        public event removeDNDSMSServiceCompletedEventHandler removeDNDSMSServiceCompleted {
+            add { this.jd += value; }
+            remove { this.jd -= value; }
+        }
+
+        /// <remarks/>
+        public event getAllDNDActivatedCompanyCompletedEventHandler getAllDNDActivatedCompanyCompleted {
+            add { this.je += value; }
+            remove { this.je -= value; }
+        }
+
+        /// <remarks/>
+        public event CheckLastRegistrationCompletedEventHandler CheckLastRegistrationCompleted {
+            add { this.jf += value; }
+            remove { this.jf -= value; }
         }
     }
 }
