@@ -35,8 +35,8 @@ Public Class Service1
         End If
 
         ' Windows paths ignore case, so \config here and \Config below are the same folder.
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\config") Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath & "\config")
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\Config") Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Config")
         End If
 
         Dim xmlDoc As New Xml.XmlDocument
