@@ -33,7 +33,7 @@ Public Class ServiceTests
     ' SIGTERM makes mono-service call OnStop and exit.
     Private Sub StopService()
         If running Is Nothing OrElse running.HasExited Then Return
-        Process.Start("kill", "-TERM " & running.Id).WaitForExit()
+        Process.Start("sh", "-c ""kill -TERM " & running.Id & """").WaitForExit()
         running.WaitForExit(20000)
     End Sub
 
