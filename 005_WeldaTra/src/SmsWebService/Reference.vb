@@ -685,7 +685,7 @@ Namespace SmsWebService
         ''' renamed freely but the strings cannot.
         ''' </summary>
         <System.Xml.Serialization.XmlElementAttribute("rlri")> _
-        Public Property ReturnLinkId() As String
+        Public Property RegId() As String
             Get
                 Return Me.returnLinkIdField
             End Get
@@ -695,7 +695,7 @@ Namespace SmsWebService
         End Property
 
         <System.Xml.Serialization.XmlElementAttribute("rlai")> _
-        Public Property ReturnLinkAlias() As String
+        Public Property RegScd() As String
             Get
                 Return Me.returnLinkAliasField
             End Get

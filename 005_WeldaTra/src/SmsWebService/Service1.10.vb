@@ -12,8 +12,6 @@ Namespace SmsWebService
     Partial Public Class Service1
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
-        '''<remarks/>
-        Public Property AuthHeaderValue As AuthHeader
         
         Private Sub OnCheckFinSysDscStatusCompleted(ByVal arg As Object)
             If (Not (Me.CheckFinSysDSCStatusCompletedEvent) Is Nothing) Then

@@ -14,7 +14,6 @@ Namespace SmsWebService
         ''' without changing those attribute strings breaks every authenticated call. The value is
         ''' read at call time, so set it before any call that needs it.
         ''' </summary>
-        Public Property AuthHeaderValue() As AuthHeader
         
         ''' <summary>
         ''' Same pattern as the other completion handlers. It raises CheckCDKeyCompleted only when a
@@ -119,6 +118,11 @@ Namespace SmsWebService
             ' are still separate operations with separate SOAP actions.
             Dim results() As Object = Me.Invoke("getMan", New Object() {txt})
             Return CType(results(0),ManInfo)
+        End Function
+        
+        ' The registration form asks this operation under the name checkactivationid.
+        Public Function checkactivationid(ByVal txt As String) As ManInfo
+            Return Me.getMan(txt)
         End Function
         
         Public Overloads Sub getManAsync(ByVal txt As String)

@@ -251,7 +251,7 @@ Namespace SmsWebService
             MyBase.New
             ' The address is read from application settings once, at construction; changing the
             ' setting afterwards does not affect an existing instance, only new ones.
-            Me.Url = My.MySettings.Default.Express_com_lansavia_www_Service1
+            Me.Url = My.MySettings.Default.WeldaTra_com_lansavia_www_Service1
             ' When the settings address passes IsValidServiceUri, default Windows credentials are
             ' switched on. Otherwise they are left at the base default and the flag is marked so
             ' later Url changes never alter them.

@@ -2,7 +2,7 @@ Namespace Support
 ''' <summary>
 ''' Process-wide settings; every flag starts off and every path empty until assigned.
 ''' </summary>
-Module AppSettings
+Partial Module AppSettings
     Public EnableLogging As Boolean = False
     Public UseTrialMode As Boolean = False
     Public ActiveProfile As String = ""

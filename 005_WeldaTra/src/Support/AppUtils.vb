@@ -1,7 +1,7 @@
 Imports WeldaTra
 
 Namespace Support
-Module AppUtils
+Partial Module AppUtils
     Private _sharedValue As String
 
     <System.Runtime.InteropServices.DllImport("user32", CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
@@ -20,6 +20,11 @@ Module AppUtils
     Public Sub SetSharedValue(ByVal value As Object)
         _sharedValue = CStr(value)
     End Sub
+
+    ''' <summary>Reads a DES-encrypted file and returns its text (the routine is Database_Setup.DecryptFile).</summary>
+    Public Function _STDecrypt(ByVal path As String, ByVal key As String) As String
+        Return New DALC_Combo.Database_Setup().DecryptFile(path, key)
+    End Function
 
 End Module
 End Namespace

@@ -1,7 +1,7 @@
 Imports System.Runtime.InteropServices
 
 Namespace Support
-Module NetworkApi
+Partial Module NetworkApi
 	Private lastResult As Integer
 
 	''' <summary>

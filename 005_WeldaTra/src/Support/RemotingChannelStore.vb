@@ -1,5 +1,5 @@
 Namespace Support
-Module RemotingChannelStore
+Partial Module RemotingChannelStore
     ''' <summary>
     ''' A channel stored here stays referenced for as long as the program runs.
     ''' </summary>

@@ -3,7 +3,7 @@ Namespace Support
 ''' Module fields are program-wide and start at zero, so every caller reads and changes the same
 ''' value.
 ''' </summary>
-Module SharedCounters
+Partial Module SharedCounters
     Public Counter1 As Integer
     Public Counter2 As Integer
 
