@@ -8,7 +8,7 @@ Imports Microsoft.Win32
 Imports DBService
 Imports Support
 
-Namespace WeldaTra
+Namespace RemoteClass
 
     <Serializable()> Partial Public Class DALC_Combo
 
@@ -53,7 +53,7 @@ Namespace WeldaTra
 
                     strSQL = "Select No_Of_Users From tbl_compinfo Where compid=1"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                    Dim intuserNo As Short = trans.Scalar(req, DatabaseName, False)
+                    Dim intuserNo As Short = trans.ExecuteScalar(req, DatabaseName, False)
 
                     Dim strdate As String
                     strdate = Now.ToString("yyyy/MM/dd hh:mm:ss")
@@ -76,15 +76,15 @@ Namespace WeldaTra
                                     "Password=convert(varchar,@LastID,112)+convert(varchar,@nouser),Last_Modified=@Date  where Deleted=0 and User_Name='Machine Limit'"
                     End If
                     req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                    trans.Update(req, DatabaseName, False)
+                    trans.ExecuteNonQuery(req, DatabaseName, False)
                     strSQL = "Select count(*) from tbl_user"
                     req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                    Dim lastuser As Short = trans.Scalar(req, DatabaseName, False)
+                    Dim lastuser As Short = trans.ExecuteScalar(req, DatabaseName, False)
                     strSQL = ""
                     For i = lastuser + 1 To no_of_users
                         strSQL = "Insert into tbl_user (Login_Name,Password) values('" & i & "','" & no_of_users & "')"
                         req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                        trans.Update(req, DatabaseName, False)
+                        trans.ExecuteNonQuery(req, DatabaseName, False)
                     Next
 
                     CreateNumberOfUsers = True
@@ -1477,7 +1477,7 @@ Namespace WeldaTra
                     If Scr.Length > 0 Then
                         Dim bl As Short
                         Try
-                            bl = trans.Execute(DBService.DBQueryHelper.GetRequest(Scr, CommandType.Text), DatabaseName, False)
+                            bl = trans.ExecuteNonQuerySpecial(DBService.DBQueryHelper.GetRequest(Scr, CommandType.Text), DatabaseName, False)
 
                         Catch ex As Exception
                             Dim bn As MsgBoxResult = MsgBox(ex.Message)
@@ -1516,7 +1516,7 @@ Namespace WeldaTra
                         "values (0,@CompName,@CompName,'','','','','','','','','','','','',0,'','','','',1)"
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSql, CommandType.Text)
                 DBService.DBQueryHelper.AddField(req, "@CompName", My.Computer.Name)
-                Dim booh As Short = trans.Execute(req, "master", True)
+                Dim booh As Short = trans.ExecuteNonQuerySpecial(req, "master", True)
 
                 bl = CreateDatabase("master", "")
                 bl = CreateTables(strPath + "\Brasatia\DB\Organization\organization.mdf", "master")
@@ -1530,7 +1530,7 @@ Namespace WeldaTra
                     CreateDatabase("master", "")
                     Dim Gsql As String = "CREATE DATABASE [" + Replace(databasename, "]", "]]") + "]"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(Gsql, CommandType.Text)
-                    Dim bl As Short = trans.Execute(req, "master", True)
+                    Dim bl As Short = trans.ExecuteNonQuerySpecial(req, "master", True)
 
 
                     If CheckDatabaseExists(GetDatabasePath("Microsoft.SqlServer.Smo.Server"), GetUsername("Microsoft.SqlServer.Smo.Server"), GetMachineName(), databasename) = True Then
@@ -1604,7 +1604,7 @@ Namespace WeldaTra
                     Dim gsql As String
                     gsql = "Select count(ID) from tbl_Company"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(gsql, CommandType.Text)
-                    Dim comp As Double = trans.Scalar(req, "master", False)
+                    Dim comp As Double = trans.ExecuteScalar(req, "master", False)
                     If comp <= 0 Then
                         Return True
                     Else
@@ -1619,7 +1619,7 @@ Namespace WeldaTra
                     Dim gsql As String
                     gsql = "Select max(id) from tbl_Company"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(gsql, CommandType.Text)
-                    Dim comp As Double = trans.Scalar(req, "master", False)
+                    Dim comp As Double = trans.ExecuteScalar(req, "master", False)
                     If comp <= 0 Then
                         Return 0
                     Else
@@ -1644,7 +1644,7 @@ Namespace WeldaTra
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest
                 strSQL = "Select count(*) sl_no from tbl_Organisation where Deleted_Flag = 0"
                 req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                If Convert.ToDouble(trans.Scalar(req, DatabaseName, False)) >= 11 Then
+                If Convert.ToDouble(trans.ExecuteScalar(req, DatabaseName, False)) >= 11 Then
                     Return True
                 Else
                     Try
@@ -1669,7 +1669,7 @@ Namespace WeldaTra
                             DBService.DBQueryHelper.AddField(req, "@Status", Organisation.Status)
                             DBService.DBQueryHelper.AddField(req, "@IsAutoGenerated", Organisation.IsAutoGenerated)
                             DBService.DBQueryHelper.AddField(req, "@MasterCode", Organisation.MasterCode)
-                            Dim therr As Short = trans.Update(req, DatabaseName, False)
+                            Dim therr As Short = trans.ExecuteNonQuery(req, DatabaseName, False)
                             Insert = True
                         End While
                     Catch ex As Exception
@@ -1680,13 +1680,13 @@ Namespace WeldaTra
             Public Function OrganisationMaxID(ByVal DatabaseName As String) As Integer
                 strSQL = "Select isnull(max(ID),0) from tbl_Organisation where Deleted_Flag = 0"
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                Return trans.Scalar(req, DatabaseName, False)
+                Return trans.ExecuteScalar(req, DatabaseName, False)
             End Function
             Public Function CheckDuplicateOrganisation(ByVal OrgName As String, ByVal DatabaseName As String) As Boolean
                 strSQL = "Select count(*) from tbl_Organisation where Name=@Name and Deleted_Flag = 0"
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
                 DBService.DBQueryHelper.AddField(req, "@Name", OrgName, DbType.String, 50)
-                Return trans.Scalar(req, DatabaseName, False)
+                Return trans.ExecuteScalar(req, DatabaseName, False)
             End Function
             Public Sub Update(ByVal alist_Organisation As ArrayList, ByVal DatabaseName As String)
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest
@@ -1713,7 +1713,8 @@ Namespace WeldaTra
                         DBService.DBQueryHelper.AddField(req, "@Status", Organisation.Status)
                         DBService.DBQueryHelper.AddField(req, "@IsAutoGenerated", Organisation.IsAutoGenerated)
                         DBService.DBQueryHelper.AddField(req, "@MasterCode", Organisation.MasterCode)
-                        Dim therr As Short = trans.Update(req, DatabaseName, False)
+                        DBService.DBQueryHelper.AddField(req, "@ID", Organisation.ID)
+                        Dim therr As Short = trans.ExecuteNonQuery(req, DatabaseName, False)
                     End While
                     Return
                 Catch ex As Exception
@@ -1730,7 +1731,7 @@ Namespace WeldaTra
                                 strSQL = "update tbl_organisation set PCR_Freight=0,PCR_PackingExpense=0,PCR_Commission=0,PCR_Insurance=0, " & _
                                 "Reserved_4 = isnull(Reserved_4,16000) where Deleted_Flag = 0 and ISNULL(PCR_Freight,0) = 0 and ISNULL(PCR_PackingExpense,0) = 0 and ISNULL(PCR_Commission,0) = 0 and ISNULL(PCR_Insurance,0) = 0"
                                 req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
-                                Dim ace As Short = trans.Execute(req, "tbl_organisation" & CStr(j), False)
+                                Dim ace As Short = trans.ExecuteNonQuerySpecial(req, "tbl_organisation" & CStr(j), False)
                             End If
                         Next
 
@@ -1807,7 +1808,7 @@ Namespace WeldaTra
                     strSQL = "select COUNT(*) from Sales_Master where Delete_Flag = 0 and DisplayName = @DisplayName  and FinancialYear = " & FinancialYear & " and Issue_No != 'SO-'"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
                     DBService.DBQueryHelper.AddField(req, "@DisplayName", If(DisplayName, ""))
-                    Return CDbl(AppUtils.GetIsNull(trans.Scalar(req, DatabaseName, False)))
+                    Return CDbl(AppUtils.GetIsNull(trans.ExecuteScalar(req, DatabaseName, False)))
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -1818,7 +1819,7 @@ Namespace WeldaTra
                     strSQL = "select ID from Downloads where deleted = 0 and DatabaseName=@DisplayName  Order by ID desc"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
                     DBService.DBQueryHelper.AddField(req, "@DisplayName", If(DisplayName, ""))
-                    Return Val(AppUtils.GetIsNull(trans.Scalar(req, DatabaseName, False)))
+                    Return Val(AppUtils.GetIsNull(trans.ExecuteScalar(req, DatabaseName, False)))
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -1866,6 +1867,8 @@ Namespace WeldaTra
                 Dim req As DataRequest = DBService.DBQueryHelper.GetRequest
                 strSQL = "Update tbl_Organisation set Deleted_Flag=1 where Deleted_Flag = 0 and Id = @Id"
                 req = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
+                DBService.DBQueryHelper.AddField(req, "@Id", compID)
+                trans.ExecuteNonQuery(req, DatabaseName, False)
             End Sub
 
         End Class

@@ -1,5 +1,5 @@
 Option Explicit On
-Imports WeldaTra.Entity
+Imports RemoteClass.Entity
 Imports System.Security.Cryptography
 Namespace WeldaTra
 ''' <summary>
