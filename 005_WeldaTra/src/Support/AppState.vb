@@ -58,18 +58,6 @@ Public Module AppState
     Public Sub Errorlog(ByVal text As String)
         AppendLog("error", text)
     End Sub
-    Public Sub writeErrorLog(ByVal text As String)
-        AppendLog("error", text)
-    End Sub
-    Public Sub LogException(ByVal text As String)
-        AppendLog("error", text)
-    End Sub
-    Public Sub LogNewError(ByVal id As Object, ByVal text As String)
-        AppendLog("error", id & " " & text)
-    End Sub
-    Public Sub WriteEvent(ByVal location As String, ByVal text As String)
-        AppendLog("event", location & " " & text)
-    End Sub
 #End Region
 
 #Region "Paths"
@@ -82,11 +70,11 @@ Public Module AppState
     Public SystemDrive As String = Path.GetPathRoot(Application.StartupPath)
     Public dom As String = Environment.SystemDirectory
     Public DatabasePath As String = ""
-    Public TaxLocation As String = ""
     Public kbo As String = ""
 #End Region
 
 #Region "Forms"
+    ' frmWhatsNew, frmOrgList, WelcomeForm: AppState.Forms.vb.
     ''' <summary>The splash that is shown; its timer runs the licence checks only while it is visible.</summary>
     Public frmSplsh As frmSplash
     Private _registrationForm As Form
@@ -111,7 +99,6 @@ Public Module AppState
         End Set
     End Property
 
-    Public frmWhatsNew As Form
     Public HomeForm As Form
     Public MainForm As Form
     Public ProcessForm As Form
@@ -119,8 +106,6 @@ Public Module AppState
     Public Frm_SplashChild As Form
     Public frmLoading As Form
     Public fmFrmReg As Form
-    Public frmOrgList As Form
-    Public WelcomeForm As Form
 #End Region
 
 #Region "Start and licence state"

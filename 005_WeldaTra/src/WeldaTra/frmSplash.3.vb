@@ -447,6 +447,7 @@ Partial Public Class frmSplash
         ' The timer is off once loading finishes, so it can only close the program if something
         ' enables it later.
         tmr_Exit.Enabled = False
+        tmr_Splash.Start()
     End Sub
 
 #End Region
