@@ -102,9 +102,9 @@ Public Class Theme
         ' still has its case format set, and only "N" skips the case format.
         If CTL.Tag <> "N" Then
 
-            ' Proper case is used only when Initial.Theme equals "Value". Any other value sets
+            ' Proper case is used only when the text case setting equals "Value". Any other value sets
             ' Normal, which leaves typed text as entered.
-            If Initial.Theme = "Value" Then
+            If Initial.glb_Comp_TextCase = "Value" Then
 
                 CTL.StringFormat = WeldaTra.WebString.StringCase.ProperCase
 
@@ -423,8 +423,8 @@ Public Class Theme
     Public Sub LoadBackground_MDI(ByRef frm As Form)
 
         Dim DarkestColor As System.Drawing.Color, DarkColor As System.Drawing.Color, MediumColor As System.Drawing.Color, LightColor As System.Drawing.Color, LightestColor As System.Drawing.Color, HighLightColor As System.Drawing.Color
-        ' Initial.Theme must hold a whole number here, or CInt throws InvalidCastException.
-        DefaultTheme.BreakTheme(CType(CInt(Initial.Theme), Theme.ThemeOptions), DarkestColor, DarkColor, MediumColor, LightColor, LightestColor, HighLightColor)
+        ' The theme number comes from the shared settings (Initial).
+        DefaultTheme.BreakTheme(CType(CInt(Initial.glb_pub_THEME_NAME_int), Theme.ThemeOptions), DarkestColor, DarkColor, MediumColor, LightColor, LightestColor, HighLightColor)
         Dim Theimage As Bitmap = New Bitmap(frm.Width, frm.Height)
         Dim rect As New Rectangle(0, 0, frm.Width, frm.Height)
         Dim rect_name As New Rectangle(0, 0, frm.Width, frm.Height)
@@ -492,7 +492,7 @@ Public Class Theme
     End Function
 
     ''' <summary>
-    ''' Callers pass plain integers for these values (DrawTab's ThemeNo, and CInt of Initial.Theme).
+    ''' Callers pass plain integers for these values (DrawTab's ThemeNo, and the theme number of Initial).
     ''' Windows is 0 and Brown is 6, so reordering or inserting members changes which theme a stored
     ''' number selects.
     ''' </summary>

@@ -126,7 +126,7 @@ Public Class Web3DProgressBar
             ' pixels wide.
             Dim width As Integer = (mobjCurVal - mobjMinVal) * actualWidth / delta
 
-            Dim rect1 As New Rectangle(0, iHeight / 4, width, iHeight / 4)
+            Dim rect1 As New Rectangle(0, iHeight / 2, width, iHeight / 2)
             Dim lngbrush1 As New LinearGradientBrush(rect1, mobjMidColor, mobjSideColor, LinearGradientMode.Vertical)
             e.Graphics.FillRectangle(lngbrush1, rect1)
 

@@ -153,6 +153,14 @@ Public Class WebComboBox
 
 #End Region
 
+    ''' <summary>
+    ''' Colours of a suggestion list, set by Theme; kept for it, nothing draws a list.
+    ''' </summary>
+    Public Property SuggestionBackColor() As System.Drawing.Color
+    Public Property SuggestionBorderColor() As System.Drawing.Color
+    Public Property SuggestionControlBackColor() As System.Drawing.Color
+    Public Property SuggestionForeColor() As System.Drawing.Color
+
     Private Sub WebComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Enter
         Me.BackColor = Me.mobjEnterColor
 

@@ -12,7 +12,7 @@ Public Class WebString
 
         ConvertCase = STR
 
-        If STR <> StrConv(STR, vbProperCase) = False Then
+        If STR <> "" Then
             ' In server mode the text is always returned unchanged.
             If CurrentTerminal.ServerMode Then
                 ConvertCase = STR
@@ -39,7 +39,7 @@ Public Class WebString
         End If
     End Function
     ''' <summary>
-    ''' The value 4 is not assigned, and Numeric is 5. Numeric leaves text unchanged in ConvertCase.
+    ''' IgnoreSymbols is 4 and Numeric is 5; both leave text unchanged in ConvertCase.
     ''' </summary>
     Public Enum StringCase
         Normal
@@ -47,7 +47,14 @@ Public Class WebString
         ProperCase
         UpperCase
         LowerCase
+        ' Keeps digits and + - * / . \ only (WebTextBox); the text case is left as typed.
+        IgnoreSymbols = 4
         Numeric = 5
+        ' Other names the designers and forms use for the same settings.
+        None = Normal
+        Upper = UpperCase
+        FirstCharAllWordsUpper = ProperCase
+        CapsFirst = UpperCase
     End Enum
 End Class
 End Namespace

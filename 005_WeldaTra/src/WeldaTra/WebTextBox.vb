@@ -1004,6 +1004,14 @@ Public Class WebTextBox
 #End Region
 
     ''' <summary>
+    ''' Colours of a suggestion list, set by Theme; kept for it, nothing draws a list.
+    ''' </summary>
+    Public Property SuggestionBackColor() As System.Drawing.Color
+    Public Property SuggestionBorderColor() As System.Drawing.Color
+    Public Property SuggestionControlBackColor() As System.Drawing.Color
+    Public Property SuggestionForeColor() As System.Drawing.Color
+
+    ''' <summary>
     ''' The balloon is created for this control's handle and shown at x 0, y Top + Height.
     ''' </summary>
     Function ShowTip(ByRef ToolTipName As CBalloonToolTip)
