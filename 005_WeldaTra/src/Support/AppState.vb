@@ -90,11 +90,11 @@ Public Module AppState
         End Set
     End Property
 
-    Public Property RegistrationForm As Form
+    Public Property RegistrationForm As Frm_Registration
         Get
-            Return frmRegister
+            Return TryCast(frmRegister, Frm_Registration)
         End Get
-        Set(ByVal value As Form)
+        Set(ByVal value As Frm_Registration)
             frmRegister = value
         End Set
     End Property

@@ -44,7 +44,7 @@ Partial Public Class frmSplash
         ' An empty strLicenseText with neither file present leaves it empty, and the check at the
         ' end returns False.
         If strLicenseText = vbNullString Then
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     Dat = _fileSystem.OpenTextFile(fPath, IOMode.ForAppending, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -61,7 +61,7 @@ Partial Public Class frmSplash
                     If ExchangeMail = False Then
                         ' Overwrites the startup-folder copy, so the next start reads filePath
                         ' directly.
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 End If
             Else
@@ -76,7 +76,7 @@ Partial Public Class frmSplash
                 End If
             End If
         Else
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     _fileSystem.OpenTextFile(fPath, IOMode.ForReading, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -89,7 +89,7 @@ Partial Public Class frmSplash
                     s.Close()
                     s = Nothing
                     If ExchangeMail = False Then
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 Else
                     _fileSystem = Nothing
@@ -150,7 +150,7 @@ Partial Public Class frmSplash
         End If
 
         If strLicenseText = vbNullString Then
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     Dat = _fileSystem.OpenTextFile(fPath, IOMode.ForAppending, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -162,7 +162,7 @@ Partial Public Class frmSplash
                     ' Characters 8 to 65 of the joined lines.
                     strLicenseText = Mid(sFileText, 8, 58)
                     If ExchangeMail = False Then
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 End If
             Else
@@ -177,7 +177,7 @@ Partial Public Class frmSplash
                 End If
             End If
         Else
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     _fileSystem.OpenTextFile(fPath, IOMode.ForReading, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -189,7 +189,7 @@ Partial Public Class frmSplash
                     s.Close()
                     s = Nothing
                     If ExchangeMail = False Then
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 Else
                     _fileSystem = Nothing
@@ -248,7 +248,7 @@ Partial Public Class frmSplash
         End If
 
         If strLicenseText = vbNullString Then
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     _fileSystem.OpenTextFile(fPath, IOMode.ForAppending, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -260,7 +260,7 @@ Partial Public Class frmSplash
                     ' Characters 8 to 65 of the joined lines.
                     strLicenseText = Mid(sFileText, 8, 58)
                     If ExchangeMail = False Then
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 End If
             Else
@@ -275,7 +275,7 @@ Partial Public Class frmSplash
                 End If
             End If
         Else
-            If Not File.Exists(filePath) Then
+            If Not IO.File.Exists(filePath) Then
                 If _fileSystem.FileExists(fPath) Then
                     Dat = _fileSystem.OpenTextFile(fPath, IOMode.ForReading, False, Tristate.TristateFalse)
                     s = New StreamReader(fPath)
@@ -288,7 +288,7 @@ Partial Public Class frmSplash
                     s.Close()
                     s = Nothing
                     If ExchangeMail = False Then
-                        File.Copy(fPath, filePath, True)
+                        IO.File.Copy(fPath, filePath, True)
                     End If
                 Else
                     _fileSystem = Nothing
@@ -334,7 +334,7 @@ Partial Public Class frmSplash
         Dim filePath As String
         filePath = ""
         filePath = Strings.Left(CurrentFolder & LanguageString(3168), 3) & LanguageString(3202)
-        If Not File.Exists(filePath) Then
+        If Not IO.File.Exists(filePath) Then
             VerifyKeyFromLocalFile = False
         Else
             _fileSystem.OpenTextFile(filePath, IOMode.ForReading, False, Tristate.TristateFalse)
@@ -373,7 +373,7 @@ Partial Public Class frmSplash
         Dim filePath As String
         filePath = ""
         filePath = Strings.Left(CurrentFolder & LanguageString(3168), 3) & LanguageString(3229)
-        If Not File.Exists(filePath) Then
+        If Not IO.File.Exists(filePath) Then
             VerifyKeyFromLocalFileCopy = False
         Else
             Dat = _fileSystem.OpenTextFile(filePath, IOMode.ForReading, False, Tristate.TristateFalse)
@@ -411,7 +411,7 @@ Partial Public Class frmSplash
         Dim filePath As String
         filePath = ""
         filePath = Strings.Left(CurrentFolder & LanguageString(3168), 3) & LanguageString(3231)
-        If Not File.Exists(filePath) Then
+        If Not IO.File.Exists(filePath) Then
             VerifyKeyFromLocalFileBackup = False
         Else
             Dat = _fileSystem.OpenTextFile(filePath, IOMode.ForReading, False, Tristate.TristateFalse)
@@ -448,7 +448,7 @@ Partial Public Class frmSplash
         Dim filePath As String
         filePath = ""
         filePath = Strings.Left(CurrentFolder & LanguageString(3168), 3) & LanguageString(3233)
-        If Not File.Exists(filePath) Then
+        If Not IO.File.Exists(filePath) Then
             VerifyKeyFromLocalFileOnly = False
         Else
             _fileSystem.OpenTextFile(filePath, IOMode.ForReading, False, Tristate.TristateFalse)
@@ -488,7 +488,7 @@ Partial Public Class frmSplash
         Dim filePath As String
         filePath = ""
         filePath = Strings.Left(CurrentFolder & LanguageString(3168), 3) & LanguageString(3212) & strExpDate & LanguageString(3213)
-        If Not File.Exists(filePath) Then
+        If Not IO.File.Exists(filePath) Then
             VerifyKeyWithSuffix = False
         Else
             _fileSystem.OpenTextFile(filePath, IOMode.ForReading, False, Tristate.TristateFalse)
@@ -545,7 +545,7 @@ Partial Public Class frmSplash
 
         ' Order of sources: the startup-folder file first, then the Windows-folder file (copied to
         ' the startup folder), then the registry value written out by SaveRegistryToFile.
-        If Not File.Exists(Application.StartupPath & LanguageString(3216)) Then
+        If Not IO.File.Exists(Application.StartupPath & LanguageString(3216)) Then
             If _fileSystem.FileExists(fSpecial.ShortPath & LanguageString(3217)) Then
                 _fileSystem.OpenTextFile(fSpecial.ShortPath & LanguageString(3218), IOMode.ForReading, False, Tristate.TristateFalse)
                 s = New StreamReader(fSpecial.ShortPath & LanguageString(3219))
@@ -556,7 +556,7 @@ Partial Public Class frmSplash
                 strkeymadd = Mid(sFileText, 8, 58)
                 s.Close()
                 s = Nothing
-                File.Copy(fSpecial.ShortPath & LanguageString(3220), Application.StartupPath & LanguageString(3221), True)
+                IO.File.Copy(fSpecial.ShortPath & LanguageString(3220), Application.StartupPath & LanguageString(3221), True)
 
             Else
                 _fileSystem = Nothing

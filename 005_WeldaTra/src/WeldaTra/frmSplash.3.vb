@@ -23,7 +23,7 @@ Partial Public Class frmSplash
 
         End Try
         ' Only the drive letter of gaw is used. The path is rooted on that drive.
-        fzs = Left(gaw, 1) & ":\AR_RATES\SET1.inf"
+        fzs = Strings.Left(gaw, 1) & ":\AR_RATES\SET1.inf"
         If Not IO.File.Exists(fzs) Then
             ReturnedValue = Nothing
         Else
@@ -42,7 +42,7 @@ Partial Public Class frmSplash
             fileReader = Nothing
             ' fxv characters 9–10, which are file characters 19–20.
             fzu = Mid(fxv, 9, 2)
-            If Val(Left(fxv, 3)) >= 20 = 0 And Val(Left(fxv, 3)) < 29 Then
+            If Val(Strings.Left(fxv, 3)) >= 20 And Val(Strings.Left(fxv, 3)) < 29 Then
                 ' Offsets are relative to fxv, not the file. 11 + 3 = 14 is fxv characters 14–21,
                 ' which are file characters 24–31. The d field sits at fxv 27–34 and sn at fxv
                 ' 40–48.
@@ -59,7 +59,7 @@ Partial Public Class frmSplash
                 gac = True
                 gad = True
                 ReturnedValue = gbf(ardate, d, sn)
-            ElseIf Val(Left(fxv, 3)) >= 30 = 0 And Val(Left(fxv, 3)) < 49 Then
+            ElseIf Val(Strings.Left(fxv, 3)) >= 30 And Val(Strings.Left(fxv, 3)) < 49 Then
                 Dim ardate As String = gbj(Mid(fxv, 11 + 3, 8), 1, 8)
                 Dim d As String = gbj(Mid(fxv, 11 + 16, 8), 1, 8)
                 Dim sn As String = gbj(Mid(fxv, 11 + 29, 9), 1, 9)
@@ -73,7 +73,7 @@ Partial Public Class frmSplash
                 gac = True
                 gad = True
                 ReturnedValue = gbf(ardate, d, sn)
-            ElseIf Val(Left(fxv, 3)) >= 50 = 0 And Val(Left(fxv, 3)) < 59 Then
+            ElseIf Val(Strings.Left(fxv, 3)) >= 50 And Val(Strings.Left(fxv, 3)) < 59 Then
                 Dim ardate As String = gbj(Mid(fxv, 11 + 3, 8), 1, 8)
                 Dim d As String = gbj(Mid(fxv, 11 + 16, 8), 1, 8)
                 Dim sn As String = gbj(Mid(fxv, 11 + 29, 9), 1, 9)
@@ -105,7 +105,7 @@ Partial Public Class frmSplash
         Catch ex As Exception
 
         End Try
-        fzs = Left(gaw, 1) & ":\NC_RATES\SET1.inf"
+        fzs = Strings.Left(gaw, 1) & ":\NC_RATES\SET1.inf"
         If Not IO.File.Exists(fzs) Then
             ReturnedValue = Nothing
         Else
@@ -125,9 +125,9 @@ Partial Public Class frmSplash
 
             fzu = Mid(fxv, 9, 2)
 
-            If Val(Left(fxv, 3)) >= 20 = 0 And Val(Left(fxv, 3)) < 29 Or
-                    Val(Left(fxv, 3)) >= 30 = 0 And Val(Left(fxv, 3)) < 49 Or
-                Val(Left(fxv, 3)) >= 50 = 0 And Val(Left(fxv, 3)) < 59 Then
+            If Val(Strings.Left(fxv, 3)) >= 20 And Val(Strings.Left(fxv, 3)) < 29 Or
+                    Val(Strings.Left(fxv, 3)) >= 30 And Val(Strings.Left(fxv, 3)) < 49 Or
+                Val(Strings.Left(fxv, 3)) >= 50 And Val(Strings.Left(fxv, 3)) < 59 Then
                 Dim ardate As String = gbj(Mid(fxv, 11 + 3, 8), 1, 8)
                 Dim d As String = gbj(Mid(fxv, 11 + 16, 8), 1, 8)
                 Dim sn As String = gbj(Mid(fxv, 11 + 29, 9), 1, 9)
@@ -158,15 +158,15 @@ Partial Public Class frmSplash
         Catch ex As Exception
 
         End Try
-        fzs = Left(gaw, 1) & ":\NA_RATES\SET1.inf"
+        fzs = Strings.Left(gaw, 1) & ":\NA_RATES\SET1.inf"
         If Not IO.File.Exists(fzs) Then
             ReturnedValue = Nothing
         Else
             ' The root copy is made only once, on the first run that finds the file. Because of
             ' the guard, the overwrite flag never takes effect, so later changes to SET1.inf are
             ' not copied.
-            If Not IO.File.Exists(Left(gaw, 1) & ":\Brasatia whole salers.inf") Then
-                IO.File.Copy(fzs, Left(gaw, 1) & ":\Brasatia whole salers.inf", True)
+            If Not IO.File.Exists(Strings.Left(gaw, 1) & ":\Brasatia whole salers.inf") Then
+                IO.File.Copy(fzs, Strings.Left(gaw, 1) & ":\Brasatia whole salers.inf", True)
             End If
             pgt("Opening NA_RATES File " & fzs)
             _fileSystem.OpenTextFile(fzs, 1, True)
@@ -179,7 +179,7 @@ Partial Public Class frmSplash
             fileReader.Close()
             fileReader = Nothing
             fzu = Mid(fxv, 9, 2)
-            If Val(Left(fxv, 3)) >= 20 = 0 And Val(Left(fxv, 3)) < 29 Then
+            If Val(Strings.Left(fxv, 3)) >= 20 And Val(Strings.Left(fxv, 3)) < 29 Then
                 Dim ardate As String = gbj(Mid(fxv, 11 + 3, 8), 1, 8)
                 Dim d As String = gbj(Mid(fxv, 11 + 16, 8), 1, 8)
                 Dim sn As String = gbj(Mid(fxv, 11 + 29, 9), 1, 9)
@@ -219,12 +219,12 @@ Partial Public Class frmSplash
 
         End Try
         ' The per-key files are always read from AR_RATES, whatever the key.
-        fzs = Left(gaw, 1) & ":\AR_RATES\" & key & " digits inst.inf"
+        fzs = Strings.Left(gaw, 1) & ":\AR_RATES\" & key & " digits inst.inf"
         If Not IO.File.Exists(fzs) Then
             ReturnedValue = Nothing
         Else
-            If Not IO.File.Exists(Left(gaw, 1) & ":\Brasatia whole salers.inf") Then
-                IO.File.Copy(fzs, Left(gaw, 1) & ":\Brasatia whole salers.inf", True)
+            If Not IO.File.Exists(Strings.Left(gaw, 1) & ":\Brasatia whole salers.inf") Then
+                IO.File.Copy(fzs, Strings.Left(gaw, 1) & ":\Brasatia whole salers.inf", True)
             End If
             pgt("Opening " & key & " digits File " & fzs)
             Dim ts As Scripting.TextStream = _fileSystem.OpenTextFile(fzs, 1, True)
@@ -243,7 +243,7 @@ Partial Public Class frmSplash
             ' callers can tell the two apart.
             Select Case Val(key)
                 Case 12
-                    If Val(Left(fxv, 3)) >= 20 = 0 And Val(Left(fxv, 3)) < 29 Then
+                    If Val(Strings.Left(fxv, 3)) >= 20 And Val(Strings.Left(fxv, 3)) < 29 Then
                         ' This reader decodes with gbk and gbg rather than the gbj and gbf used by
                         ' the SET1.inf readers.
                         Dim ardate As String = gbk(Mid(fxv, 11 + 3, 8), 1, 8)
@@ -252,7 +252,7 @@ Partial Public Class frmSplash
                         LicenseValue = gbg(ardate, d, sn)
                     End If
                 Case 16
-                    If Val(Left(fxv, 3)) >= 30 = 0 And Val(Left(fxv, 3)) < 49 Then
+                    If Val(Strings.Left(fxv, 3)) >= 30 And Val(Strings.Left(fxv, 3)) < 49 Then
                         Dim ardate As String = gbk(Mid(fxv, 11 + 3, 8), 1, 8)
                         Dim d As String = gbk(Mid(fxv, 11 + 16, 8), 1, 8)
                         Dim sn As String = gbk(Mid(fxv, 11 + 29, 9), 1, 9)
@@ -311,10 +311,10 @@ Partial Public Class frmSplash
                 ' True the file goes to AR_RATES on the install drive, otherwise next to the
                 ' executable.
                 If fzq Then
-                    If Not IO.Directory.Exists(Left(gaw, 1) & ":\AR_RATES") Then
-                        Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(Left(gaw, 1) & ":\AR_RATES")
+                    If Not IO.Directory.Exists(Strings.Left(gaw, 1) & ":\AR_RATES") Then
+                        Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(Strings.Left(gaw, 1) & ":\AR_RATES")
                     End If
-                    FPath = Left(gaw, 1) & ":\AR_RATES\lastregar.dll"
+                    FPath = Strings.Left(gaw, 1) & ":\AR_RATES\lastregar.dll"
                 Else
                     FPath = Application.StartupPath & "\lastregar.dll"
                 End If
@@ -343,11 +343,11 @@ Partial Public Class frmSplash
         Try
             Try
                 If fzq Then
-                    If Not IO.Directory.Exists(Left(gaw, 1) & ":\AR_RATES") Then
-                        IO.Directory.CreateDirectory(Left(gaw, 1) & ":\AR_RATES")
+                    If Not IO.Directory.Exists(Strings.Left(gaw, 1) & ":\AR_RATES") Then
+                        IO.Directory.CreateDirectory(Strings.Left(gaw, 1) & ":\AR_RATES")
                     End If
                     ' This file is placed in AR_RATES as well, not in an NC_RATES folder.
-                    FPath = Left(gaw, 1) & ":\AR_RATES\lastregnc.dll"
+                    FPath = Strings.Left(gaw, 1) & ":\AR_RATES\lastregnc.dll"
                 Else
                     FPath = Application.StartupPath & "\lastregnc.dll"
                 End If
@@ -375,11 +375,11 @@ Partial Public Class frmSplash
         Try
             Try
                 If fzq Then
-                    If Not IO.Directory.Exists(Left(gaw, 1) & ":\AR_RATES") Then
-                        Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(Left(gaw, 1) & ":\AR_RATES")
+                    If Not IO.Directory.Exists(Strings.Left(gaw, 1) & ":\AR_RATES") Then
+                        Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(Strings.Left(gaw, 1) & ":\AR_RATES")
                     End If
                     ' This file is placed in AR_RATES as well, not in an NA_RATES folder.
-                    FPath = Left(gaw, 1) & ":\AR_RATES\lastregna.dll"
+                    FPath = Strings.Left(gaw, 1) & ":\AR_RATES\lastregna.dll"
                 Else
                     FPath = Application.StartupPath & "\lastregna.dll"
                 End If
