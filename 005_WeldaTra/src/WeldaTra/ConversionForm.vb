@@ -5,7 +5,7 @@ Imports System.Math
 Namespace WeldaTra
 Public Class ConversionForm
     Private Sub ConversionForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        AppUtils.DefaultTheme.SetTheme(Me, AppState.ThemeOptions)
+        AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
         ' This fires SelectedIndexChanged, so Calculate runs once on load with an empty amount.
         ComboBox1.SelectedIndex = 0
     End Sub

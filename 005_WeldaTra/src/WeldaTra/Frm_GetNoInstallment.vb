@@ -21,7 +21,7 @@ Partial Public Class Frm_GetNoInstallment
     End Sub
     Private Sub Frm_GetNoInstallment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        SetTheme(DefaultTheme, Me)
+        Support.AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(Support.AppState.gThemeOption, Theme.ThemeOptions))
         ' Selecting the first period here means one branch of the OK handler runs; at -1 no branch
         ' matches and nothing is shown.
         cmb_selectinstallment.SelectedIndex = 0

@@ -5,11 +5,27 @@ Partial Public Class HRA_Calculator
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Copies TextBox51 into every later box, TextBox52 to TextBox61, and overwrites anything typed
+    ''' Copies TextBox50 into every later box, TextBox51 to TextBox60, and overwrites anything typed
     ''' there. Calling an earlier Spread method after a later one undoes the later month's copy.
     ''' Text passed through Val is stored as its number, so non-numeric input becomes "0".
     ''' </summary>
     Private Sub SpreadZbValue()
+        TextBox51.Text = Val(TextBox50.Text)
+        TextBox52.Text = Val(TextBox50.Text)
+        TextBox53.Text = Val(TextBox50.Text)
+        TextBox54.Text = Val(TextBox50.Text)
+        TextBox55.Text = Val(TextBox50.Text)
+        TextBox56.Text = Val(TextBox50.Text)
+        TextBox57.Text = Val(TextBox50.Text)
+        TextBox58.Text = Val(TextBox50.Text)
+        TextBox59.Text = Val(TextBox50.Text)
+        TextBox60.Text = Val(TextBox50.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Same copy as SpreadZbValue, starting one box later with TextBox51 as the source.
+    ''' </summary>
+    Private Sub SpreadHpValue()
         TextBox52.Text = Val(TextBox51.Text)
         TextBox53.Text = Val(TextBox51.Text)
         TextBox54.Text = Val(TextBox51.Text)
@@ -19,13 +35,13 @@ Partial Public Class HRA_Calculator
         TextBox58.Text = Val(TextBox51.Text)
         TextBox59.Text = Val(TextBox51.Text)
         TextBox60.Text = Val(TextBox51.Text)
-        TextBox61.Text = Val(TextBox51.Text)
     End Sub
 
     ''' <summary>
-    ''' Same copy as SpreadZbValue, starting one box later with TextBox52 as the source.
+    ''' Same copy with TextBox52 as the source. Each Spread method in this run fills only the boxes
+    ''' after its own source.
     ''' </summary>
-    Private Sub SpreadHpValue()
+    Private Sub SpreadVqValue()
         TextBox53.Text = Val(TextBox52.Text)
         TextBox54.Text = Val(TextBox52.Text)
         TextBox55.Text = Val(TextBox52.Text)
@@ -34,14 +50,9 @@ Partial Public Class HRA_Calculator
         TextBox58.Text = Val(TextBox52.Text)
         TextBox59.Text = Val(TextBox52.Text)
         TextBox60.Text = Val(TextBox52.Text)
-        TextBox61.Text = Val(TextBox52.Text)
     End Sub
 
-    ''' <summary>
-    ''' Same copy with TextBox53 as the source. Each Spread method in this run fills only the boxes
-    ''' after its own source.
-    ''' </summary>
-    Private Sub SpreadVqValue()
+    Private Sub SpreadAvjValue()
         TextBox54.Text = Val(TextBox53.Text)
         TextBox55.Text = Val(TextBox53.Text)
         TextBox56.Text = Val(TextBox53.Text)
@@ -49,66 +60,55 @@ Partial Public Class HRA_Calculator
         TextBox58.Text = Val(TextBox53.Text)
         TextBox59.Text = Val(TextBox53.Text)
         TextBox60.Text = Val(TextBox53.Text)
-        TextBox61.Text = Val(TextBox53.Text)
     End Sub
 
-    Private Sub SpreadAvjValue()
+    Private Sub SpreadTxValue()
         TextBox55.Text = Val(TextBox54.Text)
         TextBox56.Text = Val(TextBox54.Text)
         TextBox57.Text = Val(TextBox54.Text)
         TextBox58.Text = Val(TextBox54.Text)
         TextBox59.Text = Val(TextBox54.Text)
         TextBox60.Text = Val(TextBox54.Text)
-        TextBox61.Text = Val(TextBox54.Text)
     End Sub
 
-    Private Sub SpreadTxValue()
+    Private Sub SpreadAonValue()
         TextBox56.Text = Val(TextBox55.Text)
         TextBox57.Text = Val(TextBox55.Text)
         TextBox58.Text = Val(TextBox55.Text)
         TextBox59.Text = Val(TextBox55.Text)
         TextBox60.Text = Val(TextBox55.Text)
-        TextBox61.Text = Val(TextBox55.Text)
     End Sub
 
-    Private Sub SpreadAonValue()
+    Private Sub SpreadAeeValue()
         TextBox57.Text = Val(TextBox56.Text)
         TextBox58.Text = Val(TextBox56.Text)
         TextBox59.Text = Val(TextBox56.Text)
         TextBox60.Text = Val(TextBox56.Text)
-        TextBox61.Text = Val(TextBox56.Text)
-    End Sub
-
-    Private Sub SpreadAeeValue()
-        TextBox58.Text = Val(TextBox57.Text)
-        TextBox59.Text = Val(TextBox57.Text)
-        TextBox60.Text = Val(TextBox57.Text)
-        TextBox61.Text = Val(TextBox57.Text)
     End Sub
 
     Private Sub SpreadXiValue()
-        TextBox59.Text = Val(TextBox58.Text)
-        TextBox60.Text = Val(TextBox58.Text)
-        TextBox61.Text = Val(TextBox58.Text)
+        TextBox58.Text = Val(TextBox57.Text)
+        TextBox59.Text = Val(TextBox57.Text)
+        TextBox60.Text = Val(TextBox57.Text)
     End Sub
 
     Private Sub SpreadMxValue()
-        TextBox60.Text = Val(TextBox59.Text)
-        TextBox61.Text = Val(TextBox59.Text)
+        TextBox59.Text = Val(TextBox58.Text)
+        TextBox60.Text = Val(TextBox58.Text)
     End Sub
 
     ''' <summary>
-    ''' Last of the run. TextBox61 has no later box, so it is never a source.
+    ''' Last of the run. TextBox60 has no later box, so it is never a source.
     ''' </summary>
     Private Sub SpreadAatValue()
-        TextBox61.Text = Val(TextBox60.Text)
+        TextBox60.Text = Val(TextBox59.Text)
     End Sub
 
     Private Sub NoOp2()
     End Sub
 
     Private Sub SumColumnOneTotal()
-        TotalBasic.Text = Val(BasicSalary1.Text) + Val(BasicSalary2.Text) + Val(BasicSalary3.Text) + Val(BasicSalary4.Text) + Val(BasicSalary5.Text) + Val(BasicSalary6.Text) + Val(BasicSalary7.Text) + Val(BasicSalary8.Text) + Val(BasicSalary9.Text) + Val(BasicSalary10.Text) + Val(BasicSalary11.Text) + Val(BasicSalary11.Text)
+        TotalBasic.Text = Val(BasicSalary1.Text) + Val(BasicSalary2.Text) + Val(BasicSalary3.Text) + Val(BasicSalary4.Text) + Val(BasicSalary5.Text) + Val(BasicSalary6.Text) + Val(BasicSalary7.Text) + Val(BasicSalary8.Text) + Val(BasicSalary9.Text) + Val(BasicSalary10.Text) + Val(BasicSalary11.Text) + Val(BasicSalary12.Text)
     End Sub
 
     Private Sub SumColumnTwoTotal()
@@ -129,10 +129,10 @@ Partial Public Class HRA_Calculator
     End Sub
 
     Private Sub SumAllRowValues()
-        ' TextBox50 to TextBox61 hold each month's allowance less exemption, as the panel handlers
+        ' TextBox49 to TextBox60 hold each month's allowance less exemption, as the panel handlers
         ' write them. Val reads blank months as zero, so a missing month adds nothing to the
         ' total.
-        TotalTaxableHra.Text = Val(TextBox50.Text) + Val(TextBox51.Text) + Val(TextBox52.Text) + Val(TextBox53.Text) + Val(TextBox54.Text) + Val(TextBox55.Text) + Val(TextBox56.Text) + Val(TextBox57.Text) + Val(TextBox58.Text) + Val(TextBox59.Text) + Val(TextBox60.Text) + Val(TextBox61.Text)
+        TotalTaxableHra.Text = Val(TextBox49.Text) + Val(TextBox50.Text) + Val(TextBox51.Text) + Val(TextBox52.Text) + Val(TextBox53.Text) + Val(TextBox54.Text) + Val(TextBox55.Text) + Val(TextBox56.Text) + Val(TextBox57.Text) + Val(TextBox58.Text) + Val(TextBox59.Text) + Val(TextBox60.Text)
     End Sub
 
     Private Sub ApplyGroup1Checks()
@@ -359,7 +359,7 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived1.Text)
         Dim rentPaid As Double = Val(RentPaid1.Text)
         Dim exempt As Double = Val(HraExempt1.Text)
-        Dim taxable As Double = Val(TextBox50.Text)
+        Dim taxable As Double = Val(TextBox49.Text)
 
         If CheckBox1.Checked = True Then
             ' Basic is rounded before it is multiplied, but the rent deduction below rounds the
@@ -383,7 +383,7 @@ Partial Public Class HRA_Calculator
         ' share of basic, and the allowance received. For example, limits of 20000, 15000 and
         ' 18000 give 15000. The inner Min runs first, so its order does not affect the result.
         HraExempt1.Text = Math.Min(Math.Min(maxCityBasic, balanceHraBasic), hraReceived)
-        TextBox50.Text = hraReceived - exempt
+        TextBox49.Text = hraReceived - exempt
         ' Each box in CheckBox2 to CheckBox12 that changes state raises its CheckedChanged event.
         ' For CheckBox2 and CheckBox3 that runs the middle and right panel handlers, which call
         ' ApplyGroup2Checks and ApplyGroup3Checks in turn. One toggle here can therefore
@@ -402,7 +402,7 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived2.Text)
         Dim rentPaid As Double = Val(RentPaid2.Text)
         Dim exempt As Double = Val(HraExempt2.Text)
-        Dim taxable As Double = Val(TextBox51.Text)
+        Dim taxable As Double = Val(TextBox50.Text)
 
         If CheckBox2.Checked = True Then
             maxCityBasic = Math.Round(basic) * NumericConstants.GetDouble(33476)
@@ -417,7 +417,7 @@ Partial Public Class HRA_Calculator
         End If
         ' Lowest of the three limits, as in month one.
         HraExempt2.Text = Math.Min(Math.Min(maxCityBasic, balanceHraBasic), hraReceived)
-        TextBox51.Text = hraReceived - exempt
+        TextBox50.Text = hraReceived - exempt
         ' Can be reached from ApplyGroup1Checks as well as from a direct click, so it may run as
         ' part of a month-one change.
         ApplyGroup2Checks()
@@ -432,7 +432,7 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived3.Text)
         Dim rentPaid As Double = Val(RentPaid3.Text)
         Dim exempt As Double = Val(HraExempt3.Text)
-        Dim taxable As Double = Val(TextBox52.Text)
+        Dim taxable As Double = Val(TextBox51.Text)
 
         If CheckBox3.Checked = True Then
             maxCityBasic = Math.Round(basic) * NumericConstants.GetDouble(33516)
@@ -446,7 +446,7 @@ Partial Public Class HRA_Calculator
         End If
         ' Lowest of the three limits, as in month one.
         HraExempt3.Text = Math.Min(Math.Min(maxCityBasic, balanceHraBasic), hraReceived)
-        TextBox52.Text = hraReceived - exempt
+        TextBox51.Text = hraReceived - exempt
         ' Continues the cascade into months four to twelve through their check boxes.
         ApplyGroup3Checks()
     End Sub

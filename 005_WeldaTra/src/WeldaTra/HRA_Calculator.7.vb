@@ -254,11 +254,11 @@ Partial Public Class HRA_Calculator
         Dim BasicSalaryTimesSubscribeEPF As Double
         Dim PaidBySchool As Double
 
-        Salary_basic = Val(TextBoxbasic.Text)
-        ActualRent = Val(TextBox6.Text)
-        HRA_Less_RentPaidLess10xofBasic = Val(TextBox7.Text)
-        HRA_85or40x = Val(TextBox9.Text)
-        PaidBySchool = Val(TextBox14.Text)
+        Salary_basic = Val(TextBox11.Text)
+        ActualRent = Val(TextBox23.Text)
+        HRA_Less_RentPaidLess10xofBasic = Val(TextBox35.Text)
+        HRA_85or40x = Val(TextBox47.Text)
+        PaidBySchool = Val(TextBox59.Text)
 
         If CheckBox11.Checked = True Then
             HRA_0x = Math.Round(Salary_basic) * NumericConstants.GetDouble(33836)
@@ -271,8 +271,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33868)
         End If
 
-        TextBox9.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
-        TextBox14.Text = ActualRent - HRA_85or40x
+        TextBox47.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox59.Text = ActualRent - HRA_85or40x
         ApplyGroup11Checks()
     End Sub
 
@@ -323,7 +323,7 @@ Partial Public Class HRA_Calculator
     ''' is first shown.
     ''' </summary>
     Private Sub ApplyThemeOnClick(sender As Object, e As EventArgs) Handles MyBase.Load
-        Theming_Engine.Theming_Engine.Theme_Change(AppUtils.DefaultTheme, Me, AppState.Program_Settings.Theme_Name)
+        AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
     End Sub
 
     ''' <summary>

@@ -100,7 +100,7 @@ Public Class RateCalculatorForm
         End If
     End Sub
     Private Sub RateCalculatorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ApplyTheme(AppUtils.DefaultTheme, Me, CType(AppState.ThemeOption, Theme.ThemeOptions))
+        AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()

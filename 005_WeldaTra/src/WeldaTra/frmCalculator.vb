@@ -23,6 +23,8 @@ Public Class frmCalculator
     Private sayi2 As Decimal
     Private Shared frm As frmCalculator
     Private Shared withoutFieldMode As Boolean = False
+    ' The operator waiting for its second operand (ChrW(0) when none); Calculate applies it.
+    Private pendingOperator As Char = ChrW(0)
 
 #End Region
 
@@ -63,7 +65,7 @@ Public Class frmCalculator
     ''' only.
     ''' </summary>
     Private Sub frmCalculator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AppUtils.DefaultTheme.ApplyTo(Me, CType(GetSetting("UseTheme"), Theme.ThemeOptions))
+        AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
         sayi1 = Val(txtData.Text)
         sayi2 = sayi1
     End Sub
@@ -139,6 +141,107 @@ Public Class frmCalculator
             End If
             aritmetikISlem = False
             txtData.Text = "0"
+        End If
+    End Sub
+
+#End Region
+
+#Region " Keypad "
+
+    ''' <summary>
+    ''' The on-screen keys go through the same routine as the keyboard: each button stands for its
+    ''' key; % has no key and goes straight to Calculate.
+    ''' </summary>
+    Private Sub Keypad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c0.Click, c1.Click, c2.Click, c3.Click, c4.Click, c5.Click, c6.Click, c7.Click, c8.Click, c9.Click, cDot.Click, cPlus.Click, cSub.Click, cMul.Click, cDiv.Click, cPer.Click
+        Dim key As Keys
+        If sender Is cPer Then
+            Calculate(sayi1, Val(txtData.Text), "%"c)
+            aritmetikISlem = False
+            Exit Sub
+        ElseIf sender Is cDot Then
+            key = Keys.Decimal
+        ElseIf sender Is cPlus Then
+            key = Keys.Add
+        ElseIf sender Is cSub Then
+            key = Keys.Subtract
+        ElseIf sender Is cMul Then
+            key = Keys.Multiply
+        ElseIf sender Is cDiv Then
+            key = Keys.Divide
+        Else
+            key = Keys.D0 + CInt(CType(sender, Button).Text)
+        End If
+        frmCalculator_KeyDown(sender, New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>
+    ''' Each call of dispalyCal starts afresh from the amount it shows (Load runs only before the
+    ''' first display of the shared instance): no operator waiting, the next digit starts a new entry.
+    ''' </summary>
+    Private Sub frmCalculator_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Not Visible Then Exit Sub
+        pendingOperator = ChrW(0)
+        aritmetikISlem = False
+        sayi1 = Val(txtData.Text)
+        sayi2 = sayi1
+    End Sub
+
+    ''' <summary>
+    ''' A digit or "." typed: a new entry starts after an operator or over "0"; one "." at most and
+    ''' no more than MaxLength characters. sayi2 (what Enter returns) follows: the display itself,
+    ''' or the waiting operator applied to sayi1 and the display.
+    ''' </summary>
+    Private Sub frmCalculator_KeyDown(ByVal key As Char)
+        If aritmetikISlem = False OrElse txtData.Text = "0" Then
+            txtData.Text = If(key = "."c, "0.", CStr(key))
+            aritmetikISlem = True
+        ElseIf key = "."c AndAlso txtData.Text.Contains(".") Then
+            Exit Sub
+        ElseIf txtData.Text.Length < txtData.MaxLength Then
+            txtData.Text &= key
+        End If
+        sayi2 = Apply(sayi1, Val(txtData.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The waiting operator applied to a and b (b alone when none waits). Division by zero gives 0.
+    ''' </summary>
+    Private Function Apply(ByVal a As Decimal, ByVal b As Decimal) As Decimal
+        Select Case pendingOperator
+            Case "+"c
+                Return a + b
+            Case "-"c
+                Return a - b
+            Case "*"c
+                Return a * b
+            Case "/"c
+                Return If(b = 0, 0D, a / b)
+        End Select
+        Return b
+    End Function
+
+    ''' <summary>
+    ''' Pending-operator arithmetic: b is the displayed operand, a the running result. The waiting
+    ''' operator (if any) is applied and the result goes to sayi1 and sayi2; "=" shows it and clears
+    ''' the waiting operator, any other operator becomes the waiting one. "%" turns the display into
+    ''' b percent of a (b / 100 with no operator waiting), for the next operator, "=" or Enter.
+    ''' </summary>
+    Private Sub Calculate(ByVal a As Decimal, ByVal b As Decimal, ByVal op As Char)
+        If op = "%"c Then
+            b = If(pendingOperator = ChrW(0), b / 100, a * b / 100)
+            txtData.Text = b.ToString(Globalization.CultureInfo.InvariantCulture)
+            sayi2 = Apply(a, b)
+            Exit Sub
+        End If
+        Dim result As Decimal = Apply(a, b)
+        sayi1 = result
+        sayi2 = result
+        If op = "="c Then
+            txtData.Text = result.ToString(Globalization.CultureInfo.InvariantCulture)
+            pendingOperator = ChrW(0)
+            aritmetikISlem = False
+        Else
+            pendingOperator = op
         End If
     End Sub
 

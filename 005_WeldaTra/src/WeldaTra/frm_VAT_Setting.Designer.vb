@@ -85,7 +85,7 @@ Partial Class frm_VAT_Setting
         Me.btn_ok.BackColor = System.Drawing.Color.AliceBlue
         Me.btn_ok.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btn_ok.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_ok.Image = CType(resources.GetObject("btn_ok.Image"), System.Drawing.Image)
+        Me.btn_ok.Image = New System.Drawing.Bitmap(32, 32) ' blank placeholder: the art (frm_VAT_Setting.resx) is not in the project
         Me.btn_ok.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_ok.Location = New System.Drawing.Point(12, 238)
         Me.btn_ok.Name = "btn_ok"
@@ -99,7 +99,7 @@ Partial Class frm_VAT_Setting
         Me.btn_Cancel.BackColor = System.Drawing.Color.AliceBlue
         Me.btn_Cancel.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btn_Cancel.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_Cancel.Image = CType(resources.GetObject("btn_Cancel.Image"), System.Drawing.Image)
+        Me.btn_Cancel.Image = New System.Drawing.Bitmap(32, 32) ' blank placeholder: the art (frm_VAT_Setting.resx) is not in the project
         Me.btn_Cancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_Cancel.Location = New System.Drawing.Point(260, 238)
         Me.btn_Cancel.Name = "btn_Cancel"
@@ -110,19 +110,19 @@ Partial Class frm_VAT_Setting
         '
         'WebLabel3D1
         '
-        Me.WebLabel3D1.ShowBorder = True
+        Me.WebLabel3D1.AutoSize = True
         Me.WebLabel3D1.Caption = ""
-        Me.WebLabel3D1.ShadowDepth = 2
-        Me.WebLabel3D1.ShowShadow = True
+        Me.WebLabel3D1.Depth_3D = 2
+        Me.WebLabel3D1.Fill3D = True
         Me.WebLabel3D1.Font = New System.Drawing.Font("Tahoma", 22.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.WebLabel3D1.GradientType = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
-        Me.WebLabel3D1.BakColor1 = System.Drawing.Color.DimGray
-        Me.WebLabel3D1.BakColor2 = System.Drawing.SystemColors.Control
-        Me.WebLabel3D1.BakColor3 = System.Drawing.Color.White
-        Me.WebLabel3D1.BorderColor = System.Drawing.Color.White
+        Me.WebLabel3D1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.WebLabel3D1.Label3DColor = System.Drawing.Color.DimGray
+        Me.WebLabel3D1.LabelBackColor = System.Drawing.SystemColors.Control
+        Me.WebLabel3D1.LabelForeColor1 = System.Drawing.Color.White
+        Me.WebLabel3D1.LabelForeColor2 = System.Drawing.Color.White
         Me.WebLabel3D1.Location = New System.Drawing.Point(8, 9)
         Me.WebLabel3D1.Name = "WebLabel3D1"
-        Me.WebLabel3D1.ShadowAlign = WeldaTra.WebLabel3D.ShadowAlign.FromLeft
+        Me.WebLabel3D1.Shadow_Alignment = WeldaTra.WebLabel3D.ShadowAlign.CenterLeft
         Me.WebLabel3D1.Size = New System.Drawing.Size(295, 52)
         Me.WebLabel3D1.TabIndex = 11
         '
