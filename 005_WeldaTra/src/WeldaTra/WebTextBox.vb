@@ -1012,6 +1012,32 @@ Public Class WebTextBox
     Public Property SuggestionForeColor() As System.Drawing.Color
 
     ''' <summary>
+    ''' Settings the forms' designers give the box that no code of the box acts on; kept as given.
+    ''' </summary>
+    Public Property Required() As Boolean
+    Public Property Personalize() As Boolean
+    Public Property RaiseErrorMessage() As Boolean
+    Public Property EndAllWithComa() As Boolean
+    Public Property EnglishCharacterOnly() As Boolean
+    Public Property OnlyLetters() As Boolean
+    Public Property DigitGrouping() As Boolean
+    Public Property OverColor() As Boolean
+    Public Property ChangeColorOnFocus() As Boolean
+    Public Property HighlightBackColor() As System.Drawing.Color
+    Public Property HighlightForeColor() As System.Drawing.Color
+    Public Property ReadOnlyBackColor() As System.Drawing.Color
+    Public Property ReadOnlyForeColor() As System.Drawing.Color
+    Public Property RoundDecimals() As Integer
+    Public Property SearchMinLength() As Integer
+    Public Property RoundCornerRadius() As Integer
+    Public Property ToolTipCloseAnimation() As Integer
+    Public Property BorderWidth() As Integer
+    Public Property ToolTipWidth() As Integer
+    Public Property FixedLength() As Short
+    Public Property ErrLocation() As Short
+    Public Property InputMask() As String
+
+    ''' <summary>
     ''' The balloon is created for this control's handle and shown at x 0, y Top + Height.
     ''' </summary>
     Function ShowTip(ByRef ToolTipName As CBalloonToolTip)
