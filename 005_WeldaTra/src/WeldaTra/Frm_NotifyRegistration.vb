@@ -16,6 +16,7 @@ Public Class Frm_NotifyRegistration
         Me.Location = New System.Drawing.Point(gW - Me.Width, gH - 0)
 
         NotifyIcon1.Text = ""
+        Timer1.Start()
 
 
 

@@ -6,7 +6,6 @@ Namespace WeldaTra
 Partial Public Class Frm_Registration
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal p0 As Integer) As Boolean
     Public Function getHScramble_2018(ByVal scdKey1 As String, ByVal scdKey2 As String, ByVal scdKey3 As String)
         Dim tmp_data As String = SingletonHolder285.Base64Decode(Me, txt_enc_key.Text)
         _cdKeyValue1 = Mid(tmp_data, 1, 25)

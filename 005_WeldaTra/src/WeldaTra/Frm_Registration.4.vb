@@ -5,7 +5,7 @@ Namespace WeldaTra
 Partial Public Class Frm_Registration
     Inherits Form
 
-    Private Sub SaveRegistrationFiles() Handles btn_get_activation1.Click
+    Private Sub SaveRegistrationFiles()
         If Directory.Exists(Strings.Left(AppState.SystemDrive, 3) + "PridaRex") Then
             If (Not Directory.Exists(Strings.Left(AppState.SystemDrive, 3) + "PridaRex\BrasaTia")) Then
                 Directory.CreateDirectory(Strings.Left(AppState.SystemDrive, 3) + "PridaRex\BrasaTia")
@@ -56,7 +56,7 @@ Partial Public Class Frm_Registration
             End If
         End If
     End Sub
-    Private Sub SaveRegistrationBackups() Handles grp_main.Enter
+    Private Sub SaveRegistrationBackups()
         If Directory.Exists(Strings.Left(AppState.SystemDrive, 3) + "PridaRex") Then
             If (Not Directory.Exists(Strings.Left(AppState.SystemDrive, 3) + "PridaRex\BrasaTia")) Then
                 Directory.CreateDirectory(Strings.Left(AppState.SystemDrive, 3) + "PridaRex\BrasaTia")
@@ -107,7 +107,7 @@ Partial Public Class Frm_Registration
             End If
         End If
     End Sub
-    Private Sub SaveRegistrationToStartup() Handles Btn_PreYear.Click
+    Private Sub SaveRegistrationToStartup()
         If Directory.Exists(Strings.Left(AppState.SystemDrive, 3) + "PridaRex") Then
             Dim systemfile As String
             If AppState.FromOnlineTRPS = True Then

@@ -5,9 +5,8 @@ Namespace WeldaTra
 Partial Public Class Frm_Registration
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Boolean
 
-    Private Sub SubmitRegistration()
+    Private Sub SubmitRegistration() Handles btn_ok.Click
         Dim strKey, strKey1, strKey2 As String
         ' Branches are tested top to bottom and the first matching range wins, so where ranges
         ' overlap the earlier branch takes the key. For example 2705 matches the 2661–2709 branch,
@@ -335,7 +334,7 @@ Partial Public Class Frm_Registration
 
     Private Sub OnHelpLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
-        If check_net() Then
+        If AppState.CheckDemoResult() Then
             Try
                 ' The DoEvents calls let the wait form and this form paint before the web call
                 ' blocks the UI thread.
@@ -348,15 +347,15 @@ Partial Public Class Frm_Registration
                 Application.DoEvents()
 
                 Dim ds As New System.Xml.XmlDocument
-                Dim xx As SmsWebService.Service1 = WickCheck()
+                Dim xx As SmsWebService.Service1 = clsWS.New_WS1
                 Dim aa As String = GetFirstValidSetting()
 
                 ' A non-null string always has a length of 0 or more, so the XML load is always
                 ' attempted.
                 If aa.Length >= 0 Then
-                    ds.LoadXml(VeraCheck(xx, aa, "Register"))
+                    ds.LoadXml(clsWS.GetRegistrationXml(xx, aa, "Register"))
                 End If
-                Mizo(Me, ds)
+                clsRegMain.RegOnline(Me, ds)
             Catch ex As Exception
                 obj.Close()
             End Try

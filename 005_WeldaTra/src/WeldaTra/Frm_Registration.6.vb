@@ -20,7 +20,7 @@ Partial Public Class Frm_Registration
             filepath = AppState.Start_Path & CommFun.CON_PATH
         End If
 
-        If File.Exists(filepath & CommFun.DES_REG_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.DES_REG_FILE) = True Then
             Try
                 Dim Sr1 As New StreamReader(filepath & CommFun.DES_REG_FILE)
                 Dim T1 As String = Sr1.ReadLine()
@@ -47,7 +47,7 @@ Partial Public Class Frm_Registration
             Dim MyApp1 As New FileSystemObjectClass
             filepath = AppState.Start_Path & CommFun.CON_PATH
         End If
-        If File.Exists(filepath & CommFun.AC_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.AC_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.AC_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -72,7 +72,7 @@ Partial Public Class Frm_Registration
         filepath = Microsoft.VisualBasic.Left(AppState.Start_Path & CommFun.CON_PATH, 3) & CommFun.Nirav
         ' The registration key file wins over the activation key file; the activation file is read
         ' only when the registration file is absent.
-        If File.Exists(filepath & CommFun.BC_REG_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.BC_REG_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.BC_REG_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -88,7 +88,7 @@ Partial Public Class Frm_Registration
                 Sr1.Close()
                 Sr1 = Nothing
             End Try
-        ElseIf File.Exists(filepath & CommFun.BC_ACTIVATION_KEY_FILE) = True Then
+        ElseIf IO.File.Exists(filepath & CommFun.BC_ACTIVATION_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.BC_ACTIVATION_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -113,7 +113,7 @@ Partial Public Class Frm_Registration
         Dim TaxKey As String = ""
         Dim filepath As String = ""
         filepath = Microsoft.VisualBasic.Left(AppState.Start_Path & CommFun.CON_PATH, 3) & CommFun.Nirav
-        If File.Exists(filepath & CommFun.T_REG_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.T_REG_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.T_REG_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -128,7 +128,7 @@ Partial Public Class Frm_Registration
                 Sr1.Close()
                 Sr1 = Nothing
             End Try
-        ElseIf File.Exists(filepath & CommFun.T_ACTIVATION_KEY_FILE) = True Then
+        ElseIf IO.File.Exists(filepath & CommFun.T_ACTIVATION_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.T_ACTIVATION_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -153,7 +153,7 @@ Partial Public Class Frm_Registration
         Dim ReskeyKey As String = ""
         Dim filepath As String = ""
         filepath = Microsoft.VisualBasic.Left(AppState.Start_Path & CommFun.CON_PATH, 3) & CommFun.Nirav
-        If File.Exists(filepath & CommFun.RS_REG_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.RS_REG_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.RS_REG_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -168,7 +168,7 @@ Partial Public Class Frm_Registration
                 Sr1.Close()
                 Sr1 = Nothing
             End Try
-        ElseIf File.Exists(filepath & CommFun.RS_ACTIVATION_KEY_FILE) = True Then
+        ElseIf IO.File.Exists(filepath & CommFun.RS_ACTIVATION_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.RS_ACTIVATION_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -193,7 +193,7 @@ Partial Public Class Frm_Registration
         Dim CrKey As String = ""
         Dim filepath As String = ""
         filepath = Microsoft.VisualBasic.Left(AppState.Start_Path & CommFun.CON_PATH, 3) & CommFun.Nirav
-        If File.Exists(filepath & CommFun.CR_REG_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.CR_REG_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.CR_REG_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -208,7 +208,7 @@ Partial Public Class Frm_Registration
                 Sr1.Close()
                 Sr1 = Nothing
             End Try
-        ElseIf File.Exists(filepath & CommFun.CR_ACTIVATION_KEY_FILE) = True Then
+        ElseIf IO.File.Exists(filepath & CommFun.CR_ACTIVATION_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.CR_ACTIVATION_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -233,7 +233,7 @@ Partial Public Class Frm_Registration
         Dim SubsKey As String = ""
         Dim filepath As String = ""
         filepath = Microsoft.VisualBasic.Left(AppState.Start_Path & CommFun.CON_PATH, 3) & CommFun.Nirav
-        If File.Exists(filepath & CommFun.SUBS_REG_KEY_FILE) = True Then
+        If IO.File.Exists(filepath & CommFun.SUBS_REG_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.SUBS_REG_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -248,7 +248,7 @@ Partial Public Class Frm_Registration
                 Sr1.Close()
                 Sr1 = Nothing
             End Try
-        ElseIf File.Exists(filepath & CommFun.SUBS_ACTIVATION_KEY_FILE) = True Then
+        ElseIf IO.File.Exists(filepath & CommFun.SUBS_ACTIVATION_KEY_FILE) = True Then
             Dim Sr1 As New StreamReader(filepath & CommFun.SUBS_ACTIVATION_KEY_FILE)
             Try
                 Dim Temp As String = Sr1.ReadLine()
@@ -278,26 +278,26 @@ Partial Public Class Frm_Registration
         'Cursors will jump automatically to next combo box ------------------------
 
         If txt_CdKey3.Text.Length = txt_CdKey3.MaxLength Then
-            txt_cdkey3_1.Focus()
+            txt_ActKey1.Focus()
         End If
     End Sub
     Private Function CheckConnection() As Boolean
         Dim objclass As RemoteClass.DALC_Combo.GetRemotClassObject = RemoteClass.DALC_Combo.GetRemote()
-        If RemoteClass.DALC_Combo.Grant_Reg_Access(objclass.RemoteObject, "", Application.StartupPath) = False Then
+        If RemoteClass.DALC_Combo.Grant_Reg_Access(objclass, "", Application.StartupPath) = False Then
             CheckConnection = False
         Else
             ' Val reads only the leading number, so "12abc" gives 12 and non-numeric text gives 0.
-            Dim registered As Boolean = RemoteClass.DALC_Combo.RegistrationComboInternet(objclass.RemoteObject, CInt(Val(Me.TextBox25.Text)), "")
+            Dim registered As Boolean = RemoteClass.DALC_Combo.RegistrationComboInternet(objclass, CInt(Val(Me.TextBox25.Text)), "")
         End If
     End Function
     Private Function WriteRegistrationFile() As Boolean
         Dim strData As String
         Try
-            If File.Exists(AppState.Start_Path & "") Then
+            If IO.File.Exists(AppState.Start_Path & "") Then
                 Dim MyFso As New FileSystemObjectClass
                 MyFso.DeleteFile(AppState.Start_Path & "", True)
                 GC.Collect()
-            ElseIf File.Exists(AppState.Start_Path & "") Then
+            ElseIf IO.File.Exists(AppState.Start_Path & "") Then
                 Dim MyFso As New FileSystemObjectClass
                 MyFso.DeleteFile(AppState.Start_Path & "", True)
                 GC.Collect()
@@ -319,7 +319,7 @@ Partial Public Class Frm_Registration
         Sw1.Dispose()
         ' Encryption runs only after the writer is closed, so all the text has been flushed to the
         ' file first.
-        AppUtils.EncryptFile(AppState.Start_Path & "", AppState.Start_Path & "", AppState.GetFileKey())
+        AppUtils.fxn(AppState.Start_Path & "", AppState.Start_Path & "", AppState.GetFileKey())
     End Function
     Private Sub OnLoadRequested(sender As System.Object, e As System.EventArgs) Handles btn_get_activation1.Click
         ' Online activation needs an active session; otherwise only the offline message is shown.

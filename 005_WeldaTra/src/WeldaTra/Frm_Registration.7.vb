@@ -5,9 +5,6 @@ Imports System.IO
 Namespace WeldaTra
 Partial Public Class Frm_Registration
     Inherits System.Windows.Forms.Form
-    <Runtime.InteropServices.DllImport("kernel32")>
-    Private Shared Function FreeLibrary(ByVal p0 As Integer) As Boolean
-    End Function
 
     Private Function SubmitRegistration2()
         Dim ActivationId, ActKey, RegId As String
@@ -56,10 +53,10 @@ Partial Public Class Frm_Registration
             If Val(txt_NumberOfLicense.Text) >= 1 And Val(txt_NumberOfLicense.Text) < 5 Then
 
                 LogCls.writetoLog("2-6 Lic")
-                Dim Key1 As String = getHScramble(txt_NumberOfLicense.Text, 68, 71)
-                Dim Key2 As String = getHScramble(txt_EngId.Text, 72, 75)
-                Dim Key3 As String = getHScramble(txt_Username.Text, 76, 79)
-                Getkeys(Key1, Key2, Key3, RegId, ActivationId, NOU)
+                Dim Key1 As String = cl(txt_NumberOfLicense.Text, 68, 71)
+                Dim Key2 As String = cl(txt_EngId.Text, 72, 75)
+                Dim Key3 As String = cl(txt_Username.Text, 76, 79)
+                getHScramble_Service(Key1, Key2, Key3, RegId, ActivationId, NOU)
 
             ElseIf Val(txt_NumberOfLicense.Text) >= 5 And Val(txt_NumberOfLicense.Text) < 25 Then
 
@@ -159,12 +156,12 @@ Partial Public Class Frm_Registration
             If ((Val(txt_NumberOfLicense.Text)) >= 1 AndAlso Val(txt_NumberOfLicense.Text) < 5) OrElse ((Val(txt_NumberOfLicense.Text)) >= 5 AndAlso Val(txt_NumberOfLicense.Text) < 25) Then
 
                 LogCls.writetoLog("1-6 Lic")
-                Dim Key1 As String = getHScramble(txt_NumberOfLicense.Text, 68, 71)
-                Dim Key2 As String = getHScramble(txt_EngId.Text, 72, 75)
+                Dim Key1 As String = cl(txt_NumberOfLicense.Text, 68, 71)
+                Dim Key2 As String = cl(txt_EngId.Text, 72, 75)
                 ' The service's NumberOfUsers replaces the literal 76 used in the other branch, so
                 ' Key3 here depends on the server reply.
-                Dim Key3 As String = getHScramble(txt_Username.Text, NOU, 79)
-                Getkeys(Key1, Key2, Key3, RegId, ActivationId, NOU)
+                Dim Key3 As String = cl(txt_Username.Text, NOU, 79)
+                getHScramble_Service(Key1, Key2, Key3, RegId, ActivationId, NOU)
 
             ElseIf Val(txt_NumberOfLicense.Text) >= 1000 And Val(txt_NumberOfLicense.Text) < 1200 Then
 

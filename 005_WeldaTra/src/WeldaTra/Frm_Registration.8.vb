@@ -2,9 +2,6 @@ Namespace WeldaTra
 Partial Class Frm_Registration
 	Inherits System.Windows.Forms.Form
 
-	<System.Runtime.InteropServices.DllImport("kernel32", EntryPoint:="FreeLibrary")>
-	Private Shared Function FreeLibrary(ByVal hModule As Integer) As Boolean
-	End Function
 
 	''' <summary>
 	''' Rebuilds the three expected key parts from each licence source in turn (0, 1, 2) and

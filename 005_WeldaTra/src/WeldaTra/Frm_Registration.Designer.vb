@@ -6,7 +6,7 @@ Partial Class Frm_Registration
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent()
+    Private Sub InitializeVoipComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_Registration))
         Dim CBalloonToolTip1 As WeldaTra.CBalloonToolTip = New WeldaTra.CBalloonToolTip()
         Dim CBalloonToolTip2 As WeldaTra.CBalloonToolTip = New WeldaTra.CBalloonToolTip()
@@ -802,5 +802,11 @@ Partial Class Frm_Registration
         Me.ResumeLayout(False)
 
     End Sub
+    ' This routine builds another form's view (a "VOIP" subscriber form) and nothing calls it;
+    ' the registration form is built by InitializeComponent in Frm_Registration.View.vb. Its controls are
+    ' declared here only so that it compiles, late bound, as WebString is no control.
+    Private gb_registr_individ, gb_registr_tasinm, cb_990288, rdbtn_inet_hds, rdbtn_inet_mob, rdbtn_vac, rdbtn_faks, rdbtn_inet, rdbtn_mob, rdbtn_stasionar As Object
+    Private lbl_communication_type, lbl_surname, lbl_subscribername, Button1, Button2, btn_individ_next, lbl_registr_forma As Object
+    Private txt_musteri_soyadi, txt_musteri_adi, WebString1, WebString2, WebString3, WebString4, WebString5, WebString6 As Object
 End Class
 End Namespace
