@@ -64,7 +64,7 @@ Partial Class frmExportImport
         Me.btn_exec.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btn_exec.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btn_exec.ForeColor = System.Drawing.Color.Black
-        Me.btn_exec.Image = CType(resources.GetObject("btn_exec.Image"), System.Drawing.Image)
+        Me.btn_exec.Image = CType(FormsArt.BlankImage("btn_exec.Image"), System.Drawing.Image)
         Me.btn_exec.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_exec.Location = New System.Drawing.Point(303, 489)
         Me.btn_exec.Name = "btn_exec"
@@ -108,7 +108,7 @@ Partial Class frmExportImport
         Me.Btn_TestConnection.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_TestConnection.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_TestConnection.ForeColor = System.Drawing.Color.Black
-        Me.Btn_TestConnection.Image = CType(resources.GetObject("Btn_TestConnection.Image"), System.Drawing.Image)
+        Me.Btn_TestConnection.Image = CType(FormsArt.BlankImage("Btn_TestConnection.Image"), System.Drawing.Image)
         Me.Btn_TestConnection.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_TestConnection.Location = New System.Drawing.Point(6, 489)
         Me.Btn_TestConnection.Name = "Btn_TestConnection"
@@ -136,7 +136,7 @@ Partial Class frmExportImport
         Me.Btn_Close.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Close.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_Close.ForeColor = System.Drawing.Color.Black
-        Me.Btn_Close.Image = CType(resources.GetObject("Btn_Close.Image"), System.Drawing.Image)
+        Me.Btn_Close.Image = CType(FormsArt.BlankImage("Btn_Close.Image"), System.Drawing.Image)
         Me.Btn_Close.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_Close.Location = New System.Drawing.Point(598, 140)
         Me.Btn_Close.Name = "Btn_Close"
@@ -169,7 +169,7 @@ Partial Class frmExportImport
         Me.btn_clear.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btn_clear.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btn_clear.ForeColor = System.Drawing.Color.Black
-        Me.btn_clear.Image = CType(resources.GetObject("btn_clear.Image"), System.Drawing.Image)
+        Me.btn_clear.Image = CType(FormsArt.BlankImage("btn_clear.Image"), System.Drawing.Image)
         Me.btn_clear.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_clear.Location = New System.Drawing.Point(173, 452)
         Me.btn_clear.Name = "btn_clear"
@@ -194,7 +194,7 @@ Partial Class frmExportImport
         Me.BtnBuscar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.BtnBuscar.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnBuscar.ForeColor = System.Drawing.Color.Black
-        Me.BtnBuscar.Image = CType(resources.GetObject("BtnBuscar.Image"), System.Drawing.Image)
+        Me.BtnBuscar.Image = CType(FormsArt.BlankImage("BtnBuscar.Image"), System.Drawing.Image)
         Me.BtnBuscar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.BtnBuscar.Location = New System.Drawing.Point(598, 102)
         Me.BtnBuscar.Name = "BtnBuscar"

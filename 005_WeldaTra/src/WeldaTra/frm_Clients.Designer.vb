@@ -42,7 +42,7 @@ Partial Class frm_Clients
         Me.btn_FillComputer.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btn_FillComputer.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btn_FillComputer.ForeColor = System.Drawing.Color.Black
-        Me.btn_FillComputer.Image = CType(resources.GetObject("btn_FillComputer.Image"), System.Drawing.Image)
+        Me.btn_FillComputer.Image = CType(FormsArt.BlankImage("btn_FillComputer.Image"), System.Drawing.Image)
         Me.btn_FillComputer.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_FillComputer.Location = New System.Drawing.Point(256, 385)
         Me.btn_FillComputer.Name = "btn_FillComputer"
@@ -86,7 +86,7 @@ Partial Class frm_Clients
         Me.Btn_TestConnection.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_TestConnection.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_TestConnection.ForeColor = System.Drawing.Color.Black
-        Me.Btn_TestConnection.Image = CType(resources.GetObject("Btn_TestConnection.Image"), System.Drawing.Image)
+        Me.Btn_TestConnection.Image = CType(FormsArt.BlankImage("Btn_TestConnection.Image"), System.Drawing.Image)
         Me.Btn_TestConnection.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_TestConnection.Location = New System.Drawing.Point(25, 385)
         Me.Btn_TestConnection.Name = "Btn_TestConnection"
@@ -114,7 +114,7 @@ Partial Class frm_Clients
         Me.Btn_Close.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Close.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_Close.ForeColor = System.Drawing.Color.Black
-        Me.Btn_Close.Image = CType(resources.GetObject("Btn_Close.Image"), System.Drawing.Image)
+        Me.Btn_Close.Image = CType(FormsArt.BlankImage("Btn_Close.Image"), System.Drawing.Image)
         Me.Btn_Close.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_Close.Location = New System.Drawing.Point(483, 55)
         Me.Btn_Close.Name = "Btn_Close"

@@ -59,8 +59,8 @@ Public Class frm_Clients
 
             DocMain = Nothing
             Try
-                If File.Exists(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54740)) & ResourceCache.eji(24235)) Then
-                    File.Delete(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54744)) & ResourceCache.eji(24235))
+                If IO.File.Exists(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54740)) & ResourceCache.eji(24235)) Then
+                    IO.File.Delete(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54744)) & ResourceCache.eji(24235))
                 End If
             Catch ex As Exception
                 Dim fso As Scripting.FileSystemObject
@@ -77,7 +77,7 @@ Public Class frm_Clients
             ' Rewrites the configuration from the saved copy, then removes that copy.
             AppUtils.fxn(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54756)) & ResourceCache.eji(27239), Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54760)) & ResourceCache.eji(24235), AppState.pgp())
             Try
-                File.Delete(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54764)) & ResourceCache.eji(27239))
+                IO.File.Delete(Strings.Left(AppState.gaw & ResourceCache.eji(14054), NumericConstants.ejg(54764)) & ResourceCache.eji(27239))
             Catch ex As Exception
                 Dim fso As Scripting.FileSystemObject
                 fso = New Scripting.FileSystemObjectClass
@@ -92,7 +92,7 @@ Public Class frm_Clients
     End Sub
 
     Private Sub lvw_databases_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lvw_databases.Click
-        ToolTip.Tt_Hide(tTooltip)
+        AppUtils.CloseBalloon(tTooltip)
     End Sub
 
     ''' <summary>
@@ -103,7 +103,7 @@ Public Class frm_Clients
         If Btn_TestConnection.Text <> ResourceCache.eji(27179) Then
             If lvw_databases.CheckedItems.Count + NumericConstants.ejg(54780) > ComputerCount Then
                 If e.NewValue = NumericConstants.ejg(54784) Then
-                    AppUtils.fxn(Me.lvw_databases, tTooltip, ResourceCache.eji(27356), ResourceCache.eji(27391) & ComputerCount & ResourceCache.eji(27440), NumericConstants.ejg(54788), NumericConstants.ejg(54792), NumericConstants.ejg(54796) <> 0)
+                    AppUtils.ShowBalloonTip(Me.lvw_databases, tTooltip, ResourceCache.eji(27356), ResourceCache.eji(27391) & ComputerCount & ResourceCache.eji(27440), NumericConstants.ejg(54788), NumericConstants.ejg(54792), NumericConstants.ejg(54796) <> 0)
                     e.NewValue = NumericConstants.ejg(54800)
                 End If
             End If

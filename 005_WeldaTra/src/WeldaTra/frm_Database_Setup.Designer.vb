@@ -71,7 +71,7 @@ Partial Class frm_Database_Setup
         Me.Btn_Close.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Btn_Close.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_Close.ForeColor = System.Drawing.Color.Black
-        Me.Btn_Close.Image = CType(resources.GetObject("Btn_Close.Image"), System.Drawing.Image)
+        Me.Btn_Close.Image = CType(FormsArt.BlankImage("Btn_Close.Image"), System.Drawing.Image)
         Me.Btn_Close.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_Close.Location = New System.Drawing.Point(281, 253)
         Me.Btn_Close.Name = "Btn_Close"
@@ -87,7 +87,7 @@ Partial Class frm_Database_Setup
         Me.Btn_TestConnection.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Btn_TestConnection.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Btn_TestConnection.ForeColor = System.Drawing.Color.Black
-        Me.Btn_TestConnection.Image = CType(resources.GetObject("Btn_TestConnection.Image"), System.Drawing.Image)
+        Me.Btn_TestConnection.Image = CType(FormsArt.BlankImage("Btn_TestConnection.Image"), System.Drawing.Image)
         Me.Btn_TestConnection.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Btn_TestConnection.Location = New System.Drawing.Point(183, 253)
         Me.Btn_TestConnection.Name = "Btn_TestConnection"

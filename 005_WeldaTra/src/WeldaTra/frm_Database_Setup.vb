@@ -29,7 +29,7 @@ Public Class frm_Database_Setup
         ' A name made only of spaces counts as empty. Nothing is written or attached until a name
         ' is given.
         If txt_ServerName.Text.Trim.Length = 0 Then
-            AppUtils.SetError(txt_ServerName, _
+            AppUtils.ShowBalloonTip(txt_ServerName, _
                                     balloonToolTip, _
                                     "Server Name is Required!", _
                                     "You must select or type a server name.", _

@@ -154,7 +154,7 @@ Partial Public Class frm_Links
     ''' Field initializers run before the constructor body, so this instance exists before
     ''' InitializeComponent creates any control. Each form gets its own instance.
     ''' </summary>
-    Dim _resizeControls As New ExtExpress.ResizeControls
+    Dim _resizeControls As New ResizeControls
 
     ''' <summary>
     ''' Every control field above stays Nothing until InitializeComponent returns, so any code added

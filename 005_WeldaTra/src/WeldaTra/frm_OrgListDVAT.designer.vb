@@ -278,17 +278,17 @@ Partial Class frm_OrgListDVAT
         Me.WebLabel3D1.AutoSize = True
         Me.WebLabel3D1.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.WebLabel3D1.Caption = "Company List"
-        Me.WebLabel3D1.Depth = 1
-        Me.WebLabel3D1.DrawGradient = True
+        Me.WebLabel3D1.Depth_3D = 1
+        Me.WebLabel3D1.Fill3D = True
         Me.WebLabel3D1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.WebLabel3D1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
-        Me.WebLabel3D1.ShadowColor = System.Drawing.Color.DimGray
-        Me.WebLabel3D1.OutlineColor = System.Drawing.Color.Black
-        Me.WebLabel3D1.GradientStartColor = System.Drawing.Color.White
-        Me.WebLabel3D1.GradientEndColor = System.Drawing.Color.White
+        Me.WebLabel3D1.Label3DColor = System.Drawing.Color.DimGray
+        Me.WebLabel3D1.LabelBackColor = System.Drawing.Color.Black
+        Me.WebLabel3D1.LabelForeColor1 = System.Drawing.Color.White
+        Me.WebLabel3D1.LabelForeColor2 = System.Drawing.Color.White
         Me.WebLabel3D1.Location = New System.Drawing.Point(22, 4)
         Me.WebLabel3D1.Name = "WebLabel3D1"
-        Me.WebLabel3D1.ShadowAlignment = WebLabel3D.ShadowAlign.TopLeft
+        Me.WebLabel3D1.Shadow_Alignment = WebLabel3D.ShadowAlign.TopLeft
         Me.WebLabel3D1.Size = New System.Drawing.Size(75, 13)
         Me.WebLabel3D1.TabIndex = 0
         '
@@ -296,7 +296,7 @@ Partial Class frm_OrgListDVAT
         '
         Me.btn_Cancel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btn_Cancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_Cancel.Image = CType(resources.GetObject("btn_Cancel.Image"), System.Drawing.Image)
+        Me.btn_Cancel.Image = CType(FormsArt.BlankImage("btn_Cancel.Image"), System.Drawing.Image)
         Me.btn_Cancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_Cancel.Location = New System.Drawing.Point(775, 312)
         Me.btn_Cancel.Name = "btn_Cancel"
@@ -343,14 +343,14 @@ Partial Class frm_OrgListDVAT
         CBalloonToolTip1.HeaderText = Nothing
         CBalloonToolTip1.TipText = Nothing
         CBalloonToolTip1.MaxWidth = 0
-        Me.cmb_Fyear.BaloonTip = CBalloonToolTip1
+        Me.cmb_Fyear.BaloonToolTip = CBalloonToolTip1
         Me.cmb_Fyear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmb_Fyear.FocusBackColor = System.Drawing.Color.White
-        Me.cmb_Fyear.FocusForeColor = System.Drawing.Color.Black
+        Me.cmb_Fyear.EnterColor = System.Drawing.Color.White
+        Me.cmb_Fyear.EnterForeColor = System.Drawing.Color.Black
         Me.cmb_Fyear.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmb_Fyear.ForeColor = System.Drawing.Color.Black
         Me.cmb_Fyear.Items.AddRange(New Object() {"2012-2013", "2013-2014"})
-        Me.cmb_Fyear.LeaveBackColor = System.Drawing.Color.White
+        Me.cmb_Fyear.LeaveColor = System.Drawing.Color.White
         Me.cmb_Fyear.LeaveForeColor = System.Drawing.Color.Black
         Me.cmb_Fyear.Location = New System.Drawing.Point(277, 5)
         Me.cmb_Fyear.Name = "cmb_Fyear"
@@ -372,34 +372,34 @@ Partial Class frm_OrgListDVAT
         CBalloonToolTip2.HeaderText = Nothing
         CBalloonToolTip2.TipText = Nothing
         CBalloonToolTip2.MaxWidth = 0
-        Me.txt_SelectCompany.BaloonTip = CBalloonToolTip2
+        Me.txt_SelectCompany.BaloonToolTip = CBalloonToolTip2
         Me.txt_SelectCompany.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.txt_SelectCompany.CheckEmpty = False
-        Me.txt_SelectCompany.CheckNumeric = False
-        Me.txt_SelectCompany.Decimals = CType(2, Short)
-        Me.txt_SelectCompany.FocusBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.txt_SelectCompany.FocusForeColor = System.Drawing.Color.Black
+        ' Me.txt_SelectCompany.CheckEmpty = False
+        Me.txt_SelectCompany.NumericOnly = False
+        Me.txt_SelectCompany.DecimalPlace = CType(2, Short)
+        Me.txt_SelectCompany.EnterColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txt_SelectCompany.EnterForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.ForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.LeaveBackColor = System.Drawing.Color.White
+        Me.txt_SelectCompany.LeaveColor = System.Drawing.Color.White
         Me.txt_SelectCompany.LeaveForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.ListViewControl = Me.LVW_CompanyList
+        Me.txt_SelectCompany.ListView = Me.LVW_CompanyList
         Me.txt_SelectCompany.Location = New System.Drawing.Point(241, 32)
-        Me.txt_SelectCompany.MaxValue = 0.0R
-        Me.txt_SelectCompany.MinValue = 0.0R
+        Me.txt_SelectCompany.Max = 0.0R
+        Me.txt_SelectCompany.Min = 0.0R
         Me.txt_SelectCompany.Name = "txt_SelectCompany"
         Me.txt_SelectCompany.Required = False
-        Me.txt_SelectCompany.SearchEnabled = True
+        Me.txt_SelectCompany.ConnectToListView = True
         Me.txt_SelectCompany.SearchMinLength = 0
         Me.txt_SelectCompany.Size = New System.Drawing.Size(492, 20)
-        Me.txt_SelectCompany.StringCase = WebString.StringCase.FirstCharAllWordsUpper
+        Me.txt_SelectCompany.StringFormat = WebString.StringCase.FirstCharAllWordsUpper
         Me.txt_SelectCompany.TabIndex = 27
-        Me.txt_SelectCompany.TipBackColor = System.Drawing.Color.LightYellow
-        Me.txt_SelectCompany.TipDelay = 0
-        Me.txt_SelectCompany.TipFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.txt_SelectCompany.TipForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.TipIconType = CBalloonToolTip.ttIconType.NoIcon
-        Me.txt_SelectCompany.TipStyle = CBalloonToolTip.ttStyleEnum.Office11
-        Me.txt_SelectCompany.TipWidth = 0
+        Me.txt_SelectCompany.ToolTipBackColor = System.Drawing.Color.LightYellow
+        Me.txt_SelectCompany.ToolTipDelayTime = 0
+        Me.txt_SelectCompany.ToolTipFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.txt_SelectCompany.ToolTipForeColor = System.Drawing.Color.Black
+        Me.txt_SelectCompany.ToolTipIconType = CBalloonToolTip.ttIconType.NoIcon
+        Me.txt_SelectCompany.ToolTipStyle = CBalloonToolTip.ttStyleEnum.Office11
+        ' Me.txt_SelectCompany.TipWidth = 0
         '
         'frm_OrgListDVAT
         '

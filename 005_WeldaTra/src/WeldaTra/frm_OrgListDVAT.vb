@@ -17,7 +17,7 @@ Public Class frm_OrgListDVAT
     ''' closes.
     ''' </summary>
     Private Sub frm_OrgListDVAT_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        CBalloonToolTip.ClearTip(objBaloon)
+        AppUtils.CloseBalloon(objBaloon)
         AppState.frmOrgList.Show()
     End Sub
     Private Sub frm_OrgListDVAT_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -30,10 +30,10 @@ Public Class frm_OrgListDVAT
         Try
 
 
-            Dim objReadLog As Object = rs.ReadLog(Me)
-            Dim objSetLog As Object = rs.SetLog(Me)
-            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyTheme(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
-            AppUtils.ApplyFormSettings(Me)
+            Dim objReadLog As Object = rs.ReadPositions(Me)
+            Dim objSetLog As Object = rs.SetPositions(Me)
+            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
+            AppUtils.InitForm(Me)
             ' KeyPreview lets the form see Escape even when a child control has focus.
             Me.KeyPreview = True
 
@@ -152,7 +152,7 @@ Public Class frm_OrgListDVAT
             ofdialog.FileName = "HRIS"
             If ofdialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If File.Exists(ofdialog.FileName) Then
-                    If New FileInfo(ofdialog.FileName).Name.ToLower.Trim = "HRIS" Then
+                    If New FileInfo(ofdialog.FileName).Name.ToLower.Trim = "hris.mdb" Then
                         Return ofdialog.FileName
                     End If
                 End If
@@ -211,7 +211,7 @@ Public Class frm_OrgListDVAT
             Dim cmd As String = ""
             If Me.LVW_CompanyList.SelectedItems.Count <= 0 Then
                 Me.LVW_CompanyList.Focus()
-                AppUtils.ShowTip(LVW_CompanyList, objBaloon, "Company List ", "Please Select Company to Edit!", CBalloonToolTip.ttIconType.Info, CBalloonToolTip.ttStyleEnum.Office11, True)
+                AppUtils.ShowBalloonTip(LVW_CompanyList, objBaloon, "Company List ", "Please Select Company to Edit!", CBalloonToolTip.ttIconType.Info, CBalloonToolTip.ttStyleEnum.Office11, True)
                 Exit Sub
             End If
             index = Me.LVW_CompanyList.SelectedItems.Item(0).Index

@@ -113,7 +113,7 @@ Partial Class frm_OrgListMVAT
         '
         Me.btn_Cancel.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btn_Cancel.Font = New System.Drawing.Font("Calibri", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_Cancel.Image = CType(resources.GetObject("btn_Cancel.Image"), System.Drawing.Image)
+        Me.btn_Cancel.Image = CType(FormsArt.BlankImage("btn_Cancel.Image"), System.Drawing.Image)
         Me.btn_Cancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_Cancel.Location = New System.Drawing.Point(498, 344)
         Me.btn_Cancel.Name = "btn_Cancel"
@@ -291,17 +291,17 @@ Partial Class frm_OrgListMVAT
         Me.WebLabel3D1.AutoSize = False
         Me.WebLabel3D1.BackColor = System.Drawing.Color.FromArgb(CType(CType(107, Byte), Integer), CType(CType(122, Byte), Integer), CType(CType(142, Byte), Integer))
         Me.WebLabel3D1.Caption = "Organization List"
-        Me.WebLabel3D1.Depth = 1
-        Me.WebLabel3D1.DrawGradient = False
+        Me.WebLabel3D1.Depth_3D = 1
+        Me.WebLabel3D1.Fill3D = False
         Me.WebLabel3D1.Font = New System.Drawing.Font("Calibri", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.WebLabel3D1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
-        Me.WebLabel3D1.Shadowcolor = System.Drawing.Color.DimGray
+        Me.WebLabel3D1.Label3DColor = System.Drawing.Color.DimGray
         Me.WebLabel3D1.ForeColor = System.Drawing.Color.Black
-        Me.WebLabel3D1.Highlightcolor = System.Drawing.Color.White
-        Me.WebLabel3D1.Gradientcolor = System.Drawing.Color.White
+        Me.WebLabel3D1.LabelForeColor1 = System.Drawing.Color.White
+        Me.WebLabel3D1.LabelForeColor2 = System.Drawing.Color.White
         Me.WebLabel3D1.Location = New System.Drawing.Point(3, 7)
         Me.WebLabel3D1.Name = "WebLabel3D1"
-        Me.WebLabel3D1.Shadowalign = WeldaTra.WebLabel3D.ShadowAlign.BottomRight
+        Me.WebLabel3D1.Shadow_Alignment = WeldaTra.WebLabel3D.ShadowAlign.BottomRight
         Me.WebLabel3D1.Size = New System.Drawing.Size(111, 29)
         Me.WebLabel3D1.TabIndex = 15
         '
@@ -319,34 +319,34 @@ Partial Class frm_OrgListMVAT
         CBalloonToolTip1.ToolTipOwner = Nothing
         CBalloonToolTip1.ToolTipParent = Nothing
         CBalloonToolTip1.Width = 0
-        Me.txt_SelectCompany.BalloonTip = CBalloonToolTip1
+        Me.txt_SelectCompany.BaloonToolTip = CBalloonToolTip1
         Me.txt_SelectCompany.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.txt_SelectCompany.CheckEmpty = False
-        Me.txt_SelectCompany.DecimalOnly = False
+        ' Me.txt_SelectCompany.CheckEmpty = False
+        Me.txt_SelectCompany.NumericOnly = False
         Me.txt_SelectCompany.ErrLocation = CType(4, Short)
-        Me.txt_SelectCompany.FocusBackColor = System.Drawing.Color.FromArgb(CType(CType(233, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(63, Byte), Integer))
-        Me.txt_SelectCompany.FocusForeColor = System.Drawing.Color.Black
+        Me.txt_SelectCompany.EnterColor = System.Drawing.Color.FromArgb(CType(CType(233, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(63, Byte), Integer))
+        Me.txt_SelectCompany.EnterForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.ForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.HighlightBackColor = System.Drawing.Color.White
         Me.txt_SelectCompany.HighlightForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.LinkedListView = Me.LVW_CompanyList
+        Me.txt_SelectCompany.ListView = Me.LVW_CompanyList
         Me.txt_SelectCompany.Location = New System.Drawing.Point(802, 3)
-        Me.txt_SelectCompany.MaxValue = 99999.0R
-        Me.txt_SelectCompany.MinValue = 0.0R
+        Me.txt_SelectCompany.Max = 99999.0R
+        Me.txt_SelectCompany.Min = 0.0R
         Me.txt_SelectCompany.Name = "txt_SelectCompany"
         Me.txt_SelectCompany.Personalize = True
         Me.txt_SelectCompany.RaiseErrorMessage = False
         Me.txt_SelectCompany.RoundDecimals = 0
         Me.txt_SelectCompany.Size = New System.Drawing.Size(33, 20)
-        Me.txt_SelectCompany.StringCase = WeldaTra.WebString.StringCase.None
+        Me.txt_SelectCompany.StringFormat = WeldaTra.WebString.StringCase.None
         Me.txt_SelectCompany.TabIndex = 14
-        Me.txt_SelectCompany.RaisedErrorBackColor = System.Drawing.Color.LightYellow
-        Me.txt_SelectCompany.RaisedErrorDelay = 0
-        Me.txt_SelectCompany.RaisedErrorFont = New System.Drawing.Font("Calibri", 11.0!)
-        Me.txt_SelectCompany.RaisedErrorForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.RaisedErrorIcon = WeldaTra.CBalloonToolTip.ttIconType.Warning
-        Me.txt_SelectCompany.RaisedErrorStyle = WeldaTra.CBalloonToolTip.ttStyleEnum.Balloon
-        Me.txt_SelectCompany.RaisedErrorTimeout = 0
+        Me.txt_SelectCompany.ToolTipBackColor = System.Drawing.Color.LightYellow
+        Me.txt_SelectCompany.ToolTipDelayTime = 0
+        Me.txt_SelectCompany.ToolTipFont = New System.Drawing.Font("Calibri", 11.0!)
+        Me.txt_SelectCompany.ToolTipForeColor = System.Drawing.Color.Black
+        Me.txt_SelectCompany.ToolTipIconType = WeldaTra.CBalloonToolTip.ttIconType.Warning
+        Me.txt_SelectCompany.ToolTipStyle = WeldaTra.CBalloonToolTip.ttStyleEnum.Balloon
+        Me.txt_SelectCompany.ToolTipVisibleTime = 0
         '
         'lnk_SetTaxPath
         '

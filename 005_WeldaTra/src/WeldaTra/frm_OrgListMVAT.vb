@@ -20,7 +20,7 @@ Public Class frm_OrgListMVAT
 
 
     Private Sub frm_OrgListMVAT_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        Call CloseBallonTooltips(BalloonTip)
+        Call AppUtils.CloseBalloon(BalloonTip)
         FrmCompany.Show()
     End Sub
 
@@ -33,10 +33,10 @@ Public Class frm_OrgListMVAT
 
     Private Sub frm_OrgListMVAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            DefaultTheme.applyFormTheme(Me, FORM_STYLE)
-            Dim IsLoaded As Object = applyFormTheme(Me)
-            ReSizeControl.getallcontrols(Me)
-            Dim IsResized As Object = ReSizeControl.ResizeForm(Me)
+            DefaultTheme.ApplyThemeToForm(Me, CType(FORM_STYLE, Theme.ThemeOptions))
+            AppUtils.InitForm(Me)
+            ReSizeControl.ReadPositions(Me)
+            Dim IsResized As Object = ReSizeControl.SetPositions(Me)
             Me.KeyPreview = True
             If CoverID = "" Then
                 lbl_TaxLocation.Text = "No Cover has been selected"
@@ -66,7 +66,7 @@ Public Class frm_OrgListMVAT
 
             If LVW_CompanyList.SelectedItems.Count <= 0 Then
                 Me.LVW_CompanyList.Focus()
-                Call DisplayToolTip(LVW_CompanyList, BalloonTip, "Select Company", "No Company has been selected ...", CBalloonToolTip.ttIconType.Warning, CBalloonToolTip.ttStyleEnum.Balloon, False)
+                Call AppUtils.ShowBalloonTip(LVW_CompanyList, BalloonTip, "Select Company", "No Company has been selected ...", CBalloonToolTip.ttIconType.Warning, CBalloonToolTip.ttStyleEnum.Balloon, False)
                 Exit Sub
             End If
             Dim Selected_ID As Integer = LVW_CompanyList.SelectedItems(0).Index
@@ -237,12 +237,12 @@ Public Class frm_OrgListMVAT
             Try
                 For i = 0 To OrgListArray.Count - 1
                     NewOrg = OrgListArray.Item(i)
-                    Dim Lvi As ListViewItem = LVW_CompanyList.Items.Add(CStr(agOrgColHeads.GetOrgId(NewOrg)))
-                    Lvi.SubItems.Add(agOrgColHeads.GetShortCoName(NewOrg))
-                    Dim colOrgAdd As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(agOrgColHeads.GetAddress(NewOrg))
-                    Dim colOrgFName As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(agOrgColHeads.GetEmail(NewOrg))
-                    Lvi.SubItems.Add(agOrgColHeads.GetPhoneNo(NewOrg))
-                    XMLString.Append(Entity.OrganisationXML(NewOrg))
+                    Dim Lvi As ListViewItem = LVW_CompanyList.Items.Add(CStr(NewOrg.ID))
+                    Lvi.SubItems.Add(NewOrg.OrgName)
+                    Dim colOrgAdd As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(NewOrg.OrgAdd)
+                    Dim colOrgFName As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(NewOrg.Email)
+                    Lvi.SubItems.Add(NewOrg.Phone1)
+                    XMLString.Append(ClsTaxList.GetOrgXmlValue(NewOrg))
 
                 Next
 

@@ -27,11 +27,11 @@ Public Class frm_OrgListServiceTax
 
     Private Sub frm_OrgListServiceTax_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            ResCtl.ResizeAllControls(Me)
-            ResCtl.SetResolution(Me)
+            ResCtl.ReadPositions(Me)
+            ResCtl.SetPositions(Me)
 
-            Dim objStyle As Object = AppUtils.DefaultTheme.ApplyStyleSheet(Me, CType(SelectedTheme, Theme.ThemeOptions))
-            SetSkin(Me)
+            Dim objStyle As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(SelectedTheme, Theme.ThemeOptions))
+            AppUtils.InitForm(Me)
 
             Me.KeyPreview = True
 
@@ -121,11 +121,11 @@ Public Class frm_OrgListServiceTax
             cmd.CommandText = strServiceTaxCompanyFetchQuery
             cmd.CommandTimeout = 0
             cmd.CommandType = System.Data.CommandType.Text
-            FProConn.openOleConnection()
+            FProConn.Open()
 
-            If (FProConn.isConnected) Then
-                DsTempVFP = FProConn.RunCMDToGelDataSet(cmd)
-                Dim IsClosed As Boolean = FProConn.CloseOleConnection()
+            If (FProConn.ConOpened) Then
+                DsTempVFP = FProConn.GetDataSet(cmd)
+                FProConn.Close()
             End If
         Catch ex As Exception
             WarningMessage(sErrFoxProInst + ex.Message)
@@ -153,7 +153,7 @@ Public Class frm_OrgListServiceTax
                 st = MainPathMDB & strAm_OrgID & SelOrgPath & strWithSpaceU & userName
             End If
 
-            Dim i As Int32 = Shell(st, vbDefault, False, 0)
+            Dim i As Int32 = Shell(st, AppWinStyle.NormalFocus, False, 0)
             frmMainService.Show()
             Me.Close()
         Catch ex As Exception
@@ -175,7 +175,7 @@ Public Class frm_OrgListServiceTax
             Else
                 st = MainPathMDB & strAm_OrgID & 0 & strWithSpaceU & userName
             End If
-            Shell(st, vbDefault, False, 0)
+            Shell(st, AppWinStyle.NormalFocus, False, 0)
             frmMainService.Show()
             Me.Close()
         Catch ex As Exception

@@ -256,20 +256,20 @@ Partial Class frm_OrgListTax
         '
         'WebLabel3D1
         '
-        Me.WebLabel3D1.AutoAdjustColor = True
+        Me.WebLabel3D1.AutoSize = True
         Me.WebLabel3D1.BackColor = System.Drawing.Color.FromArgb(CType(CType(200, Byte), Integer), CType(CType(200, Byte), Integer), CType(CType(200, Byte), Integer))
         Me.WebLabel3D1.Caption = "Select Organisation"
-        Me.WebLabel3D1.BorderWidth = 0
-        Me.WebLabel3D1.ImageFit = False
+        Me.WebLabel3D1.Depth_3D = 0
+        Me.WebLabel3D1.Fill3D = False
         Me.WebLabel3D1.Font = New System.Drawing.Font("Verdana", CType(9.0!, Single), System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.WebLabel3D1.Gradient = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
-        Me.WebLabel3D1.PenColor = System.Drawing.Color.DimGray
-        Me.WebLabel3D1.ShadowColor = System.Drawing.Color.Black
-        Me.WebLabel3D1.TextColor = System.Drawing.Color.White
-        Me.WebLabel3D1.TextHighlightColor = System.Drawing.Color.White
+        Me.WebLabel3D1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.WebLabel3D1.Label3DColor = System.Drawing.Color.DimGray
+        Me.WebLabel3D1.LabelBackColor = System.Drawing.Color.Black
+        Me.WebLabel3D1.LabelForeColor1 = System.Drawing.Color.White
+        Me.WebLabel3D1.LabelForeColor2 = System.Drawing.Color.White
         Me.WebLabel3D1.Location = New System.Drawing.Point(16, 32)
         Me.WebLabel3D1.Name = "WebLabel3D1"
-        Me.WebLabel3D1.ShadowAlignment = WebLabel3D.ShadowAlign.BottomRight
+        Me.WebLabel3D1.Shadow_Alignment = WebLabel3D.ShadowAlign.BottomRight
         Me.WebLabel3D1.Size = New System.Drawing.Size(424, 48)
         Me.WebLabel3D1.TabIndex = 15
         '
@@ -287,29 +287,29 @@ Partial Class frm_OrgListTax
         objBalloonToolTip.TipText = Nothing
         objBalloonToolTip.Title = Nothing
         objBalloonToolTip.VisibleTime = 5000
-        Me.txt_SelectCompany.ToolTipObject = objBalloonToolTip
+        Me.txt_SelectCompany.BaloonToolTip = objBalloonToolTip
         Me.txt_SelectCompany.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_SelectCompany.DigitGrouping = False
         Me.txt_SelectCompany.NumericOnly = False
-        Me.txt_SelectCompany.DecimalPlaces = CType(0, Short)
-        Me.txt_SelectCompany.FocusBackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.txt_SelectCompany.FocusForeColor = System.Drawing.Color.Black
+        Me.txt_SelectCompany.DecimalPlace = CType(0, Short)
+        Me.txt_SelectCompany.EnterColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.txt_SelectCompany.EnterForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.ForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.ReadOnlyBackColor = System.Drawing.Color.White
         Me.txt_SelectCompany.ReadOnlyForeColor = System.Drawing.Color.Black
-        Me.txt_SelectCompany.DataSource = Me.LVW_CompanyList
+        Me.txt_SelectCompany.ListView = Me.LVW_CompanyList
         Me.txt_SelectCompany.Location = New System.Drawing.Point(288, 72)
-        Me.txt_SelectCompany.MaxValue = 0
-        Me.txt_SelectCompany.MinValue = 0
+        Me.txt_SelectCompany.Max = 0
+        Me.txt_SelectCompany.Min = 0
         Me.txt_SelectCompany.Name = "txt_SelectCompany"
         Me.txt_SelectCompany.OverColor = True
         Me.txt_SelectCompany.Required = False
         Me.txt_SelectCompany.BorderWidth = 1
         Me.txt_SelectCompany.Size = New System.Drawing.Size(120, 20)
-        Me.txt_SelectCompany.Header = WebString.StringCase.None
+        Me.txt_SelectCompany.StringFormat = WebString.StringCase.None
         Me.txt_SelectCompany.TabIndex = 1
         Me.txt_SelectCompany.ToolTipBackColor = System.Drawing.Color.LightYellow
-        Me.txt_SelectCompany.ToolTipDelay = 500
+        Me.txt_SelectCompany.ToolTipDelayTime = 500
         Me.txt_SelectCompany.ToolTipFont = New System.Drawing.Font("Verdana", 9.0!)
         Me.txt_SelectCompany.ToolTipForeColor = System.Drawing.Color.Black
         Me.txt_SelectCompany.ToolTipWidth = 200
@@ -318,7 +318,7 @@ Partial Class frm_OrgListTax
         '
         Me.btn_Cancel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btn_Cancel.Font = New System.Drawing.Font("Verdana", CType(9.0!, Single), System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_Cancel.Image = CType(resources.GetObject("btn_Cancel.Image"), System.Drawing.Image)
+        Me.btn_Cancel.Image = CType(FormsArt.BlankImage("btn_Cancel.Image"), System.Drawing.Image)
         Me.btn_Cancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_Cancel.Location = New System.Drawing.Point(179, 468)
         Me.btn_Cancel.Name = "btn_Cancel"

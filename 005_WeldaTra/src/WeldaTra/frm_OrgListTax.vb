@@ -16,8 +16,8 @@ Public Class frm_OrgListTax
         InitializeComponent()
         lvwSorter = New ShortListView
         Me.LVW_CompanyList.ListViewItemSorter = lvwSorter
-        lvwSorter.AttachListView(Me.LVW_CompanyList)
-        lvwSorter.AttachSorter(lvwSorter)
+        lvwSorter.SetProperty(Me.LVW_CompanyList)
+        lvwSorter.SetTypeOrderColumn(lvwSorter)
     End Sub
 
     Private Function LoadOrgTaxList() As Boolean
@@ -35,7 +35,7 @@ Public Class frm_OrgListTax
             Dim sbFinal As New StringBuilder
 
             'read the file before populating----
-            If Not ClsRTM.CheckIfFileExists(_oGetDal.DataSet, ClsHC.TaxOrgFileName, Application.StartupPath) Then
+            If Not ClsRTM.CheckIfFileExists(_oGetDal.Organization_DALC_Object(), ClsHC.TaxOrgFileName, Application.StartupPath) Then
                 AppState.WriteLog("No Orgnasation TAx File Found...")
                 Return False
             End If
@@ -45,7 +45,7 @@ Public Class frm_OrgListTax
 
             'reading the file in object -----
             Dim arrColl2 As ArrayList = New ArrayList
-            arrColl2 = Sentinel01.ReadAcctObj(_oGetDal_Tax.DataTable, ClsHC.TaxOrgFileName)
+            arrColl2 = Sentinel01.ReadAcctObj(_oGetDal_Tax.Organization_DALC_Object(), ClsHC.TaxOrgFileName)
 
             Try
                 objColl = CType(arrColl2.Item(0), ArrayList)
@@ -61,7 +61,7 @@ Public Class frm_OrgListTax
             End Try
 
             If objColl.Count > 1 Then
-                Dim Pressed As Boolean = ClsTaxList.TestDateCollection(_oGetDal_Tax.DataTable, objColl.Count)
+                Dim Pressed As Boolean = ClsTaxList.TestDateCollection(_oGetDal_Tax.Organization_DALC_Object(), objColl.Count)
             End If
 
             LVW_CompanyList.Items.Clear()
@@ -71,11 +71,11 @@ Public Class frm_OrgListTax
             Try
                 For loop_i = 0.0 To objColl.Count - 1
                     oCOrgTax = CType(objColl.Item(CInt(loop_i)), RemoteClass.Entity.Organisation)
-                    Dim item As ListViewItem = Me.LVW_CompanyList.Items.Add(CStr(oCOrgTax.Id))
-                    Dim emailSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.Orgname)
-                    item.SubItems.Add(oCOrgTax.Address)
-                    item.SubItems.Add(oCOrgTax.HostName)
-                    Dim statusSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.AccountName)
+                    Dim item As ListViewItem = Me.LVW_CompanyList.Items.Add(CStr(oCOrgTax.ID))
+                    Dim emailSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.OrgName)
+                    item.SubItems.Add(oCOrgTax.OrgAdd)
+                    item.SubItems.Add(oCOrgTax.Email)
+                    Dim statusSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.Phone1)
                     sbFinal.Append(ClsTaxList.GetOrgXmlValue(oCOrgTax))
                 Next
             Catch ex As Exception
@@ -281,10 +281,10 @@ Public Class frm_OrgListTax
     End Sub
     Private Sub Companies_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyTheme(Me, CType(InstanceHolder339.GetThemeOption(AppState.ThemeSelection), Theme.ThemeOptions))
+            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.ThemeSelection, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
-            _oResize.ResizeControlTrigger(Me)
-            _oResize.ResizeControl(Me)
+            _oResize.ReadPositions(Me)
+            _oResize.SetPositions(Me)
             Me.KeyPreview = True
             If AppState.TaxLocation = "" Then
                 lbl_TaxLocation.Text = "Sorry, No Client is present in the software!"
@@ -316,7 +316,7 @@ Public Class frm_OrgListTax
             Dim task As String
             If Me.LVW_CompanyList.SelectedItems.Count <= 0 Then
                 Me.LVW_CompanyList.Focus()
-                AppUtils.ShowBalloon(Me.LVW_CompanyList, _oBalloonToolTip, "Information", "No account name is selected from the list. Select account name from the list to login.", CBalloonToolTip.ttIconType.Info, CBalloonToolTip.ttStyleEnum.Balloon, False)
+                AppUtils.ShowBalloonTip(Me.LVW_CompanyList, _oBalloonToolTip, "Information", "No account name is selected from the list. Select account name from the list to login.", CBalloonToolTip.ttIconType.Info, CBalloonToolTip.ttStyleEnum.Balloon, False)
                 Exit Sub
             End If
 

@@ -27,8 +27,8 @@ Public Class frm_TDSCompanyList
         InitializeComponent()
         sort = New ShortListView
         LVW_CompanyList.ListViewItemSorter = sort
-        sort.SetListView(LVW_CompanyList)
-        sort.SetSorter(sort)
+        sort.SetProperty(LVW_CompanyList)
+        sort.SetTypeOrderColumn(sort)
     End Sub
 
 #Region "Form Event"
@@ -37,7 +37,7 @@ Public Class frm_TDSCompanyList
     ''' Every way of closing, including the window's close button, returns to frm_TDSSelection.
     ''' </summary>
     Private Sub frm_TDSCompanyList_Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        iToolTip.Dispose()
+        AppUtils.CloseBalloon(iToolTip)
         frm_TDSSelection.Show()
     End Sub
 
@@ -50,11 +50,11 @@ Public Class frm_TDSCompanyList
 
     Private Sub frm_TDSCompanyList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim objLog = m_ResizeControls.ReadLog(Me)
-            m_ResizeControls.SetLog(Me)
+            Dim objLog = m_ResizeControls.ReadPositions(Me)
+            m_ResizeControls.SetPositions(Me)
 
-            DefaultTheme.SetTheme(Me, CType(gThemeOption, Theme.ThemeOptions))
-            Dim objForm = SetFormProperties(Me)
+            DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
+            AppUtils.InitForm(Me)
             ' Without KeyPreview, Escape pressed while a child control has focus would not reach
             ' frm_TDSCompanyList_KeyDown.
             Me.KeyPreview = True
@@ -303,11 +303,11 @@ Public Class frm_TDSCompanyList
             sSelQuery = ""
             sSelQuery = mSessionPath()
             ' On False, the list is left as it was and False is returned.
-            If PoeDynamicRW.POE_Read_GetOrgList(mDalcRemoteObj.Get_POE_RemoteObject, sSelQuery, mcDefaultsFile, Application.StartupPath) = False Then
+            If PoeDynamicRW.POE_Read_GetOrgList(mDalcRemoteObj.Organization_DALC_Object(), sSelQuery, mcDefaultsFile, Application.StartupPath) = False Then
 
                 Return False
             End If
-            poeDS = DB_Operation.LoadDataSet(Common.dalc.Get_DALC_RemoteObject, mcDefaultsFile)
+            poeDS = DB_Operation.LoadDataSet(Common.dalc.Organization_DALC_Object(), mcDefaultsFile)
             If poeDS.Tables.Count() > 0 Then
                 LVW_CompanyList.Items.Clear()
 
@@ -439,12 +439,12 @@ Public Class frm_TDSCompanyList
             Dim sFYear As String
             If LVW_CompanyList.SelectedItems.Count <= 0 Then
                 LVW_CompanyList.Focus()
-                ShowBalloonTip(LVW_CompanyList, iToolTip, "Select Company", "Kindly select a company from the list", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
+                AppUtils.ShowBalloonTip(LVW_CompanyList, iToolTip, "Select Company", "Kindly select a company from the list", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
                 Exit Sub
             End If
             If cmb_Fyear.SelectedIndex < 0 Then
                 Dim bFocus As Boolean = cmb_Fyear.Focus()
-                ShowBalloonTip(cmb_Fyear, iToolTip, "Financial Year", "Kindly select the financial year", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
+                AppUtils.ShowBalloonTip(cmb_Fyear, iToolTip, "Financial Year", "Kindly select the financial year", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
                 Exit Sub
             End If
             Arg = ""
@@ -460,9 +460,9 @@ Public Class frm_TDSCompanyList
             ' only when the year lookup returns 0. Without a client link, it gets just two.
             If gTdsClientLink Then
                 Dim orgDalc As New Organization_DALC
-                sCurrentFY = DALC.gGetFYYear(orgDalc.Get_DALC_RemoteObject, LVW_CompanyList.Items(lItem).SubItems(3).Text, Val(sFYear), mcDefaultsFile)
+                sCurrentFY = DALC.gGetFYYear(orgDalc.Organization_DALC_Object(), LVW_CompanyList.Items(lItem).SubItems(3).Text, Val(sFYear), mcDefaultsFile)
                 If sCurrentFY = 0 Then
-                    OrgCode = DALC.gGetCode(orgDalc.Get_DALC_RemoteObject, LVW_CompanyList.Items(lItem).SubItems(4).Text, mcDefaultsFile)
+                    OrgCode = DALC.gGetCode(orgDalc.Organization_DALC_Object(), LVW_CompanyList.Items(lItem).SubItems(4).Text, mcDefaultsFile)
                 End If
 
                 ' TDSUtility.exe is chosen only when all five files exist under the setup path.
@@ -625,7 +625,7 @@ Public Class frm_TDSCompanyList
             Dim sFYear As String
             If cmb_Fyear.SelectedIndex < 0 Then
                 cmb_Fyear.Focus()
-                ShowBalloonTip(cmb_Fyear, iToolTip, "Financial Year", "Kindly select the financial year", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
+                AppUtils.ShowBalloonTip(cmb_Fyear, iToolTip, "Financial Year", "Kindly select the financial year", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
                 Exit Sub
             End If
             sCurrentFY = 0
@@ -635,10 +635,10 @@ Public Class frm_TDSCompanyList
             sFYear = cmb_Fyear.ItemData(cmb_Fyear.SelectedIndex).ToString
             If gTdsClientLink Then
                 Dim remoteDalc As RemoteClass.DALC_Combo.GetRemotClassObject = Common.dalc
-                sCurrentFY = DALC.gGetFYYear(remoteDalc.Get_DALC_RemoteObject, LVW_CompanyList.Items(lItem).SubItems(3).Text, Val(sFYear), mcDefaultsFile)
+                sCurrentFY = DALC.gGetFYYear(remoteDalc.Organization_DALC_Object(), LVW_CompanyList.Items(lItem).SubItems(3).Text, Val(sFYear), mcDefaultsFile)
                 LogException("sCurrentFY : " & sCurrentFY.ToString)
                 If sCurrentFY = 0 Then
-                    OrgCode = DALC.gGetCode(remoteDalc.Get_DALC_RemoteObject, LVW_CompanyList.Items(lItem).SubItems(4).Text, mcDefaultsFile)
+                    OrgCode = DALC.gGetCode(remoteDalc.Organization_DALC_Object(), LVW_CompanyList.Items(lItem).SubItems(4).Text, mcDefaultsFile)
                 End If
                 LogException("OrgCode : " & OrgCode.ToString)
 
