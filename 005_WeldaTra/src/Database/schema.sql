@@ -67,3 +67,7 @@ CREATE TABLE Org_Master (Org_Code INT PRIMARY KEY, Company_Name VARCHAR(150), Fi
   State_Code VARCHAR(5), PAN_Code CHAR(10), TAN_Code CHAR(10), Organization_Type VARCHAR(40)) ENGINE=MyISAM;
 INSERT INTO Org_Master VALUES (101, 'Iyer Consultants', '2024-2025', '5 Residency Rd', 'Bengaluru', '', '', '', '29',
   'AAAPI1234C', 'BLRI01234E', 'Firm');
+-- Service-tax assessee list (frm_OrgListServiceTax: strServiceTaxCompanyFetchQuery; ServiceTax.acc or the server copy)
+CREATE TABLE ServiceTaxCompany (CmpID INT PRIMARY KEY, CmpName VARCHAR(150), CmpAdd VARCHAR(255), Email VARCHAR(100),
+  Phone VARCHAR(40)) ENGINE=MyISAM;
+INSERT INTO ServiceTaxCompany VALUES (1, 'Mehta Pharma', '3 MG Road, Pune', 'mehta@example.in', '020-2551234');
