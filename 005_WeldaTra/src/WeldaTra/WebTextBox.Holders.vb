@@ -28,11 +28,11 @@ End Class
 
 Friend NotInheritable Class SingletonHolder2985
     ''' <summary>
-    ''' The keypad digit appended to the number, as typing it would; what the hidden flag switches
-    ''' is not known, so it changes nothing here.
+    ''' The keypad calculator: frmCalculator.dispalyCal has this very signature. It opens with the
+    ''' box's value and the digit pressed, and its result becomes the box's text.
     ''' </summary>
     Public Shared Function FormatDigit(ByVal digit As Char, ByVal value As Decimal, ByVal flag As Boolean) As String
-        Return value.ToString(Globalization.CultureInfo.InvariantCulture) & digit
+        Return frmCalculator.dispalyCal(digit, value, flag)
     End Function
 End Class
 
