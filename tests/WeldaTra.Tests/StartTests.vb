@@ -50,6 +50,19 @@ Public Class StartRun
 
     Private Sub Start()
         Dim exe As Assembly = GetType(frmSplash).Assembly
+        ' The licence server is unreachable for this run (a closed port on this machine): its check
+        ' in ChkLastReg then looks only for the marker files, which a fresh install lacks.
+        Dim settings As Configuration.ApplicationSettingsBase = CType(exe.GetType("My.MySettings", True).GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim url As Object = settings("WeldaTra_com_lansavia_www_Service1")
+        settings("WeldaTra_com_lansavia_www_Service1") = "http://127.0.0.1:9/srv_mail.asmx"
+        Try
+            StartSplash(exe)
+        Finally
+            settings("WeldaTra_com_lansavia_www_Service1") = url
+        End Try
+    End Sub
+
+    Private Sub StartSplash(ByVal exe As Assembly)
         Dim app As Object = Activator.CreateInstance(exe.GetType("My.MyApplication", True), True)
         Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         app.GetType().GetMethod("OnCreateMainForm", Hidden).Invoke(app, Nothing)

@@ -112,7 +112,7 @@ Partial Public Class frmSplash
                     Me.tmr_Exit.Enabled = False
 
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationNew"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationNew")
                     AppState.RegistrationForm.ShowDialog()
                 End If
             Else
@@ -187,7 +187,7 @@ Partial Public Class frmSplash
                     ' because nothing in this method re-enables it.
                     Me.tmr_Exit.Enabled = False
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationNew"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationNew")
 
                     Dim result_foamtobemounted As DialogResult
                     result_foamtobemounted = AppState.RegistrationForm.ShowDialog()
@@ -222,7 +222,7 @@ Partial Public Class frmSplash
                     Me.tmr_Exit.Enabled = False
 
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationPass"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationPass")
                     AppState.RegistrationForm.ShowDialog()
                 End If
             Else
@@ -289,7 +289,7 @@ Partial Public Class frmSplash
 
                     Me.tmr_Exit.Enabled = False
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationPass"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationPass")
 
                     Dim result_foamtobemounted As DialogResult
                     result_foamtobemounted = AppState.RegistrationForm.ShowDialog()
@@ -330,7 +330,7 @@ Partial Public Class frmSplash
                     Me.tmr_Exit.Enabled = False
 
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationNew"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationNew")
                     AppState.RegistrationForm.ShowDialog()
                 End If
             Else
@@ -398,7 +398,7 @@ Partial Public Class frmSplash
 
                     Me.tmr_Exit.Enabled = False
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationNew"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationNew")
                     AppState.RegistrationForm.ShowDialog()
 
                 End If
@@ -430,7 +430,7 @@ Partial Public Class frmSplash
                     Me.tmr_Exit.Enabled = False
 
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationPass"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationPass")
                     AppState.RegistrationForm.ShowDialog()
                 End If
             Else
@@ -493,7 +493,7 @@ Partial Public Class frmSplash
 
                     Me.tmr_Exit.Enabled = False
                     AppState.RegistrationForm = SingletonHolder0913.Instance
-                    AppState.RegistrationForm.SetTagValue(CShort("RegistrationPass"))
+                    AppState.RegistrationForm.SetTagValue("RegistrationPass")
                     AppState.RegistrationForm.ShowDialog()
 
                 End If
