@@ -19,7 +19,7 @@ Public Class ClsHC
     Public Const TaxOrgFileNameXmlTemp As String = "ORG.tmp"
     Public Const DeletetaxOrgfileXml As String = "ORG.dec"
     ''' <summary>Database (connection) name of the organisation table.</summary>
-    Public Const TaxOrgFileName As String = "IntelliTaxOrg"
+    Public Shared TaxOrgFileName As String = "IntelliTaxOrg"
     ''' <summary>Program under TaxLocation, followed by the organisation name.</summary>
     Public Const DatabaseFolder As String = "IntelliTax.exe "
     Public Const fileSeparator As String = " "

@@ -152,7 +152,7 @@ Public Class frm_OrgListDVAT
             ofdialog.FileName = "HRIS"
             If ofdialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If File.Exists(ofdialog.FileName) Then
-                    If New FileInfo(ofdialog.FileName).Name.ToLower.Trim = "hris.mdb" Then
+                    If New FileInfo(ofdialog.FileName).Name.ToLower.Trim = "HRIS" Then
                         Return ofdialog.FileName
                     End If
                 End If
