@@ -119,6 +119,7 @@ Public Class RegistrationTests
         Assert.Equal(0, exitCode)
         Assert.Equal("install = 0", File.ReadAllText(Path.Combine(dir, "install.par")))
         Assert.Equal("Installtype = 2", File.ReadAllText(Path.Combine(dir, "msinstall.par")))
+        Directory.Delete(dir, True)
     End Sub
 
     <Fact>
@@ -136,5 +137,6 @@ Public Class RegistrationTests
         Assert.Equal(0, exitCode)
         Assert.False(File.Exists(Path.Combine(dir, "still-running.txt")))
         Assert.False(File.Exists(Path.Combine(dir, "install.par")))
+        Directory.Delete(dir, True)
     End Sub
 End Class
