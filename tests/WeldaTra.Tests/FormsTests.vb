@@ -2,6 +2,9 @@ Imports System.Reflection
 Imports Support
 Imports WeldaTra
 
+' Mono's WinForms runs on one UI thread: test classes that open forms must not run side by side.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The main window and the setup forms, opened directly (the main window is behind the licence). The
 ''' five list forms cannot be made here: their WebTextBox needs its hidden font (see README).
