@@ -1,6 +1,6 @@
 ' The main window after the licence (AppState.frmWhatsNew). The list forms return to it under the
 ' names AppState.frmOrgList, FrmCompany, frmMainService, AppState.WelcomeForm and frm_TDSSelection
-' (Support/AppState.Forms.vb). One button per list and calculator: the window hides itself, opens
+' (Support/AppState.Forms.vb). One button per list, calculator and setup form: the window hides itself, opens
 ' the form, and is shown again when that form closes.
 Namespace WeldaTra
 Public Class frmWhatsNew
@@ -12,7 +12,9 @@ Public Class frmWhatsNew
         {"MVAT", "frm_OrgListMVAT"}, {"Service Tax", "frm_OrgListServiceTax"}, _
         {"HRA Calculator", "HRA_Calculator"}, {"Rate Calculator", "RateCalculatorForm"}, _
         {"Calculator", "frmCalculator"}, {"Conversion", "ConversionForm"}, _
-        {"Instalments", "Frm_GetNoInstallment"}, {"VAT Setting", "frm_VAT_Setting"}}
+        {"Instalments", "Frm_GetNoInstallment"}, {"VAT Setting", "frm_VAT_Setting"}, _
+        {"Clients", "frm_Clients"}, {"Connection Info", "frm_Database_Setup"}, {"Drive", "Frm_DriveList"}, _
+        {"Export / Import", "frmExportImport"}, {"Links", "frm_Links"}}
 
     Public Sub New()
         Me.Text = "WeldaTra"
