@@ -2,17 +2,6 @@ Imports WeldaTra
 
 Namespace Support
 Partial Module AppUtils
-    ''' <summary>Shows a balloon tip with title and text under the control.</summary>
-    Public Sub BlockButtonViaBalloon(ByVal ctl As Control, ByVal tip As CBalloonToolTip, ByVal title As String, ByVal text As String,
-                                     ByVal icon As CBalloonToolTip.ttIconType, ByVal style As CBalloonToolTip.ttStyleEnum, ByVal centered As Boolean)
-        tip.Title = title
-        tip.TipText = text
-        tip.Icon = icon
-        tip.Style = style
-        tip.Centered = centered
-        tip.ShowBalloon(0, ctl.Height, ctl.Handle.ToInt32())
-    End Sub
-
     Public Sub setFocus(ByVal ctl As Control, ByVal frm As Form)
         frm.ActiveControl = ctl
     End Sub

@@ -742,7 +742,7 @@ Namespace WeldaTra
                     ' This runs only when every derived value is non-empty but at least one of
                     ' them does not match. The balloon is attached to trnCode, and focus is moved
                     ' there so the code can be corrected.
-                    BlockButtonViaBalloon(trnCode, _balloonToolTip, "Registration unsuccessful ", "Transaction code and Security Master ID does not match properly. Please check and try again", ttIconType.Warning, ttStyleEnum.BalloonStyle, True)
+                    ShowBalloonTip(trnCode, _balloonToolTip, "Registration unsuccessful ", "Transaction code and Security Master ID does not match properly. Please check and try again", ttIconType.Warning, ttStyleEnum.BalloonStyle, True)
                     setFocus(trnCode, Me)
                     trnCode.Focus()
                 End If

@@ -208,7 +208,7 @@ Partial Public Class Frm_Registration
                     End If
                 End If
             Else
-                AppUtils.BlockButtonViaBalloon(txt_key1, _balloonToolTip, "Invalid Registration Key.", "Invalid Registration Key", CBalloonToolTip.ttIconType.NoIcon, CBalloonToolTip.ttStyleEnum.Balloon, True)
+                AppUtils.ShowBalloonTip(txt_key1, _balloonToolTip, "Invalid Registration Key.", "Invalid Registration Key", CBalloonToolTip.ttIconType.NoIcon, CBalloonToolTip.ttStyleEnum.Balloon, True)
                 Dim regs As Boolean = txt_key1.Focus
             End If
         End If
