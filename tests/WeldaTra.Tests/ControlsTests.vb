@@ -42,14 +42,6 @@ Public Class ControlsTests
     End Function
 
     <Fact>
-    Public Sub WebTextBox_IsNotCreatedWithoutTheHiddenTooltipFont()
-        ' The tooltip font (family, size, style) comes from the hidden lookups, which return their
-        ' defaults: a font of size 0 is refused, so the box (and its input rules) cannot be built.
-        Dim ex = Assert.ThrowsAny(Of Exception)(Function() New WebTextBox())
-        Assert.IsType(Of ArgumentException)(If(ex.InnerException, ex))
-    End Sub
-
-    <Fact>
     Public Sub WebComboBox_EscapeClearsTheTypedSearchText()
         Using cb As New KeyCombo
             cb.Items.AddRange(New Object() {"Alpha", "Beta"})

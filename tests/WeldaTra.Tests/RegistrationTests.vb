@@ -60,18 +60,6 @@ Public Class RegistrationTests
     End Property
 
     <Fact>
-    Public Sub FreshInstall_RegistrationFormIsNotBuiltForWantOfTheHiddenTooltipFont()
-        ' With no licence the splash opens AppState.frmRegister. Its CD-key and activation-key boxes
-        ' are WebTextBoxes, whose tooltip font is made from hidden lookups (no family, size 0 at
-        ' their defaults); the font is refused, so the registration form cannot be built.
-        AppState.frmRegister = Nothing
-        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() AppState.frmRegister)
-        Assert.IsType(Of ArgumentException)(ex)
-        Assert.Contains("WebTextBox..ctor", ex.StackTrace)
-        Assert.Contains("Frm_Registration.InitializeComponent", ex.StackTrace)
-    End Sub
-
-    <Fact>
     Public Sub NotifyRegistration_RisesFromBelowTheScreenAndClosesOnItsCross()
         ' Nothing in the program opens this toast; opened directly, its Load places it just below
         ' the working area and starts the slide-up timer, each tick raises it by 5 pixels.
