@@ -133,7 +133,6 @@ Partial Module AppState
         Return "Admin"
     End Function
     ' MVAT
-    Public FORM_STYLE As Integer = 0
     Public DLLOrEXEPresent As Boolean = False
     Public GetQueryString As String = ""
     Public CleanExtractText As String = ""
@@ -145,14 +144,12 @@ Partial Module AppState
     Public IsServerConnected As Boolean = False
     Public serverAuth As Boolean = False
     Public userName As String = ""
-    Public SelectedTheme As Integer = 0
     Public Function GetServerPass() As String
         Return ""
     End Function
     ' Tax
     Public IsBeta As Boolean = False
     Public Version As String = ""
-    Public ThemeSelection As Integer = 0
     Public Function GetAccountName() As String
         Return Environment.UserName
     End Function
@@ -168,8 +165,15 @@ Partial Module AppState
     Public gTdsUseSetupYear As Boolean = False
     Public gTdsSetupYear As String = ""
     Public gTdsClientLink As Boolean = False
-    ''' <summary>Theme number (Theme.ThemeOptions) of the DVAT and TDS lists.</summary>
-    Public gThemeOption As Integer = 0
+    ''' <summary>The current theme number (Theme.ThemeOptions), kept in Initial.glb_pub_THEME_NAME_int.</summary>
+    Public Property gThemeOption As Integer
+        Get
+            Return Initial.glb_pub_THEME_NAME_int
+        End Get
+        Set(ByVal value As Integer)
+            Initial.glb_pub_THEME_NAME_int = value
+        End Set
+    End Property
 #End Region
 
 #Region "Log aliases of the list forms (all go to WriteLog)"

@@ -33,7 +33,7 @@ Public Class frm_OrgListMVAT
 
     Private Sub frm_OrgListMVAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            DefaultTheme.ApplyThemeToForm(Me, CType(FORM_STYLE, Theme.ThemeOptions))
+            DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
             ReSizeControl.ReadPositions(Me)
             Dim IsResized As Object = ReSizeControl.SetPositions(Me)

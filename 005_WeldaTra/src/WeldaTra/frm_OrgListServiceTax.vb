@@ -30,7 +30,7 @@ Public Class frm_OrgListServiceTax
             ResCtl.ReadPositions(Me)
             ResCtl.SetPositions(Me)
 
-            Dim objStyle As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(SelectedTheme, Theme.ThemeOptions))
+            Dim objStyle As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
 
             Me.KeyPreview = True

@@ -281,7 +281,7 @@ Public Class frm_OrgListTax
     End Sub
     Private Sub Companies_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.ThemeSelection, Theme.ThemeOptions))
+            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
             _oResize.ReadPositions(Me)
             _oResize.SetPositions(Me)
