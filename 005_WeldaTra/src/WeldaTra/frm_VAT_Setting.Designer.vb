@@ -85,7 +85,7 @@ Partial Class frm_VAT_Setting
         Me.btn_ok.BackColor = System.Drawing.Color.AliceBlue
         Me.btn_ok.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btn_ok.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_ok.Image = New System.Drawing.Bitmap(32, 32) ' blank placeholder: the art (frm_VAT_Setting.resx) is not in the project
+        Me.btn_ok.Image = CType(FormsArt.BlankImage("btn_ok.Image"), System.Drawing.Image)
         Me.btn_ok.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_ok.Location = New System.Drawing.Point(12, 238)
         Me.btn_ok.Name = "btn_ok"
@@ -99,7 +99,7 @@ Partial Class frm_VAT_Setting
         Me.btn_Cancel.BackColor = System.Drawing.Color.AliceBlue
         Me.btn_Cancel.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btn_Cancel.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btn_Cancel.Image = New System.Drawing.Bitmap(32, 32) ' blank placeholder: the art (frm_VAT_Setting.resx) is not in the project
+        Me.btn_Cancel.Image = CType(FormsArt.BlankImage("btn_Cancel.Image"), System.Drawing.Image)
         Me.btn_Cancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btn_Cancel.Location = New System.Drawing.Point(260, 238)
         Me.btn_Cancel.Name = "btn_Cancel"
