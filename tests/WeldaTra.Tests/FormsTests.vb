@@ -79,6 +79,46 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub DatabaseSetup_TestConnection_WritesTheBackupPathOnlyWhenTheDataFileIsAttached()
+        Dim conFile As String = Application.StartupPath & DatabaseSetupSupport.ConnectionFile
+        File.WriteAllText(conFile, "[GENERAL]" & vbNewLine & "Connection=c:\W\BrasatiaBill\Brasatia.mdf" & vbNewLine)
+        Dim keyName As String = "SOFTWARE\Brasatia\PrimaryBackup"
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(keyName, False)
+        Dim dataFile As String = "c:/BrasatiaBill/Brasatia.mdf"
+        If File.Exists(dataFile) Then File.Delete(dataFile)
+        Dim frm As Form = Open(New frm_Database_Setup())
+        Ctl(Of ComboBox)(frm, "txt_ServerName").Text = "PC1"
+        Handler(frm, "Btn_TestConnection_Click")
+        Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(keyName))
+
+        Directory.CreateDirectory("c:/BrasatiaBill")
+        File.WriteAllText(dataFile, "")
+        Handler(frm, "Btn_TestConnection_Click")
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(keyName)
+        Assert.Equal("c:\W\BrasatiaBill\Brasatia.mdf", CStr(key.GetValue("BackupPath")))
+        key.Close()
+        Assert.False(frm.Visible)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(keyName, False)
+        File.Delete(dataFile)
+        File.Delete(conFile)
+    End Sub
+
+    <Fact>
+    Public Sub ExportImport_OpensFromTheMainWindow_AndListsEachNameOnceTicked()
+        Dim main As frmWhatsNew = CType(Open(AppState.frmWhatsNew), frmWhatsNew)
+        Dim frm As Form = main.OpenForm("frmExportImport")
+        opened.Add(frm)
+        Application.DoEvents()
+        For Each name As String In {"sales", " Stock ", "SALES"}
+            Ctl(Of TextBox)(frm, "txt_xmlpath").Text = name
+            Ctl(Of Button)(frm, "btn_export").PerformClick()
+        Next
+        Dim items As List(Of ListViewItem) = Ctl(Of ListView)(frm, "lvw_databases").Items.Cast(Of ListViewItem)().ToList()
+        Assert.Equal({"SALES", "STOCK"}, items.Select(Function(i) i.Text))
+        Assert.True(items.All(Function(i) i.Checked))
+    End Sub
+
+    <Fact>
     Public Sub Links_OpensWithItsTabs_AndEscapeCloses()
         Dim frm As Form = Open(New frm_Links())
         Assert.Equal(3, Ctl(Of TabControl)(frm, "tab_Links").TabPages.Count)

@@ -49,19 +49,28 @@ Partial Module AppState
     End Property
 #End Region
 
-#Region "Product folders (set by each list's path link)"
+#Region "Product folders (set by each list's path link, read back at start)"
     ''' <summary>DVAT folder holding Backup\Modify.Exe; "" = not defined.</summary>
-    Public gCompanyname As String = ""
+    Public gCompanyname As String = StoredProductPath(2, "")
     ''' <summary>MVAT product folder (payload.log, IssueList.exe).</summary>
-    Public CoverID As String = ""
+    Public CoverID As String = StoredProductPath(3, "")
     ''' <summary>Service tax folder holding ServiceTax.acc.</summary>
-    Public MainPathMDB As String = ""
+    Public MainPathMDB As String = StoredProductPath(5, "")
     ''' <summary>IntelliTax folder, with a trailing "\".</summary>
-    Public TaxLocation As String = ""
+    Public TaxLocation As String = StoredProductPath(0, "\")
     ''' <summary>TDS setup folder (TDSUtility.exe / TDS.exe).</summary>
-    Public gTdsSetupPath As String = ""
+    Public gTdsSetupPath As String = StoredProductPath(1, "")
 
     Private Const ProductPathKey As String = "Software\WeldaTra\ProductPaths"
+
+    ''' <summary>The folder stored in the slot by StoreProductPath, followed by suffix; "" when none is stored.</summary>
+    Private Function StoredProductPath(ByVal slot As Integer, ByVal suffix As String) As String
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(ProductPathKey)
+        If key Is Nothing Then Return ""
+        Dim folder As String = CStr(key.GetValue(CStr(slot), ""))
+        key.Close()
+        Return If(folder = "", "", folder & suffix)
+    End Function
 
     ''' <summary>
     ''' The product-path writer pair: the folder of the picked file becomes the product's folder and

@@ -268,10 +268,9 @@ Public Module DatabaseSetupSupport
     Public Function ChangeConnectionString(ByVal server As Boolean) As Boolean
         Return SetConnectionString() <> ""
     End Function
-    ''' <summary>Attaching Brasatia.mdf needs SQL Server, which is not here: logged, returns False.</summary>
+    ''' <summary>Attaches the data folder's Brasatia.mdf on the server (SQL Server's work: the stand-in in stubs/ComStandIns).</summary>
     Public Function RunDatabaseAttach(ByVal owner As Form, ByVal title As String, ByVal product As String, ByVal server As String, ByVal dataFolder As String) As Boolean
-        AppState.WriteLog(title & " : " & product & " : no SQL Server to attach " & dataFolder & " on " & server)
-        Return False
+        Return SqlServerStandIn.Server.AttachDatabase(server, "Brasatia", dataFolder & "\Brasatia.mdf")
     End Function
     Public Sub SetServerConnection(ByVal server As Boolean)
         NetworkConnection = server

@@ -1,4 +1,5 @@
 Namespace WeldaTra
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmExportImport
     Inherits System.Windows.Forms.Form
 
