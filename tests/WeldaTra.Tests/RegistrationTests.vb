@@ -61,10 +61,10 @@ Public Class RegistrationTests
 
     <Fact>
     Public Sub NotifyRegistration_RisesFromBelowTheScreenAndClosesOnItsCross()
-        ' Nothing in the program opens this toast; opened directly, its Load places it just below
-        ' the working area and starts the slide-up timer, each tick raises it by 5 pixels.
-        Using f As New Frm_NotifyRegistration()
-            f.Show()
+        ' Opened from the main window, its Load places it just below the working area and starts
+        ' the slide-up timer, each tick raises it by 5 pixels.
+        Using main As New frmWhatsNew(), f As Form = main.OpenForm("Frm_NotifyRegistration")
+            Assert.Single(main.Controls.Find("btn_Frm_NotifyRegistration", True))
             Dim area As Rectangle = Screen.GetWorkingArea(f)
             Assert.Equal(New Point(area.Width - f.Width, area.Height), f.Location)
             Dim slideUp As Timer = Member(Of Timer)(f, "Timer1")
@@ -78,14 +78,14 @@ Public Class RegistrationTests
 
     <Fact>
     Public Sub PopUp_ShowsTheBannerItIsGivenAndClosesOnEnter()
-        ' Nothing in the program opens the banner; Sendoption gives it its picture and link.
+        ' Opened from the main window; Sendoption gives it its picture and link.
         Dim banner As String = Path.Combine(TempDir(), "banner.png")
         Using b As New Bitmap(40, 20)
             b.Save(banner, Imaging.ImageFormat.Png)
         End Using
-        Using f As New frm_PopUp()
-            f.Sendoption(banner, "http://127.0.0.1:8731/banner")
-            f.Show()
+        Using main As New frmWhatsNew(), f As Form = main.OpenForm("frm_PopUp")
+            Assert.Single(main.Controls.Find("btn_frm_PopUp", True))
+            CType(f, frm_PopUp).Sendoption(banner, "http://127.0.0.1:8731/banner")
             Assert.Equal(New Size(40, 20), f.BackgroundImage.Size)
             Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.True(f.IsDisposed OrElse Not f.Visible)
@@ -95,8 +95,8 @@ Public Class RegistrationTests
     <Fact>
     Public Sub SoftwareSetup_SingleUserWritesTheInstallFilesBesideTheProgram()
         If IsChild Then
-            Using f As New Frm_SoftwareSetup()
-                f.Show()
+            Using main As New frmWhatsNew(), f As Form = main.OpenForm("Frm_SoftwareSetup")
+                Assert.Single(main.Controls.Find("btn_Frm_SoftwareSetup", True))
                 Member(Of Button)(f, "btn_Single").PerformClick()
                 Assert.True(f.IsDisposed OrElse Not f.Visible)
             End Using
@@ -113,8 +113,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub SoftwareSetup_CancelEndsTheProgramWritingNothing()
         If IsChild Then
-            Using f As New Frm_SoftwareSetup()
-                f.Show()
+            Using main As New frmWhatsNew(), f As Form = main.OpenForm("Frm_SoftwareSetup")
                 Member(Of Button)(f, "btn_Cancel").PerformClick()
                 File.WriteAllText(Path.Combine(Application.StartupPath, "still-running.txt"), "")
             End Using

@@ -14,7 +14,9 @@ Public Class frmWhatsNew
         {"Calculator", "frmCalculator"}, {"Conversion", "ConversionForm"}, _
         {"Instalments", "Frm_GetNoInstallment"}, {"VAT Setting", "frm_VAT_Setting"}, _
         {"Clients", "frm_Clients"}, {"Connection Info", "frm_Database_Setup"}, {"Drive", "Frm_DriveList"}, _
-        {"Export / Import", "frmExportImport"}, {"Links", "frm_Links"}}
+        {"Export / Import", "frmExportImport"}, {"Links", "frm_Links"}, _
+        {"Installation Type", "Frm_SoftwareSetup"}, {"Registration Notice", "Frm_NotifyRegistration"}, _
+        {"Banner", "frm_PopUp"}}
 
     Public Sub New()
         Me.Text = "WeldaTra"
