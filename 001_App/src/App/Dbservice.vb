@@ -74,7 +74,7 @@ Public Class DataRequest
             Return Parameter_
         End Get
         Set(ByVal value As ArrayList)
-            Parameter.Add(value)
+            Parameter_ = value
         End Set
     End Property
     ''' <summary>
