@@ -9,7 +9,7 @@ Public Class ThrowawayDatabase
 
     Public Sub New()
         Run("DROP DATABASE IF EXISTS " & Name & "; CREATE DATABASE " & Name & ";")
-        Run("CREATE TABLE " & Name & ".item (ID INT AUTO_INCREMENT PRIMARY KEY, Name VARCHAR(50), Qty INT) ENGINE=MyISAM;" &
+        Run("CREATE TABLE " & Name & ".item (ID INT AUTO_INCREMENT PRIMARY KEY, Name VARCHAR(50), Qty INT) ENGINE=InnoDB;" &
             "INSERT INTO " & Name & ".item (Name, Qty) VALUES ('pen', 3), ('ink', 7);" &
             "CREATE TABLE " & Name & ".doclog (Doc TEXT) ENGINE=MyISAM;" &
             "CREATE PROCEDURE " & Name & ".SaveDoc(IN doc TEXT) INSERT INTO doclog (Doc) VALUES (doc);")

@@ -113,6 +113,9 @@ Namespace DBService
 
                 End If
             Catch ex As Exception
+                If objCon IsNot Nothing Then
+                    objCon.Close()
+                End If
                 ShowError("123Error : " + ex.Message, "GetData")
             End Try
             Return dsResult
@@ -157,6 +160,7 @@ Namespace DBService
                 If objCon IsNot Nothing Then
                     objCon.Close()
                 End If
+                ShowError("Error : " + ex.Message, "GetDataset")
             End Try
         End Function
 
@@ -165,7 +169,7 @@ Namespace DBService
                 ' Hashtable.Remove does nothing for a missing key, so the Add succeeds whether or
                 ' not the name was already pooled.
                 htDBConData.Remove(DatabaseName.ToUpper())
-                htDBConData.Add(DatabaseName.ToUpper(), Con)
+                htDBConData.Add(DatabaseName.ToUpper(), Con.ConnectionString)
                 Return True
             Catch ex As Exception
                 Return False
@@ -235,6 +239,8 @@ Namespace DBService
                     Return prm
                 End If
             Catch ex As Exception
+                ShowError(dp.Name + "Error : " + ex.Message, "BuildParameterMySql")
+                Throw
             End Try
         End Function
         Private Function ConvertDbTypeMysql(ByVal dt As DbType) As MySql.Data.MySqlClient.MySqlDbType
@@ -256,6 +262,14 @@ Namespace DBService
                     Return MySql.Data.MySqlClient.MySqlDbType.Decimal
                 Case DbType.Byte
                     Return MySql.Data.MySqlClient.MySqlDbType.LongBlob
+                Case DbType.Boolean
+                    Return MySql.Data.MySqlClient.MySqlDbType.Bit
+                Case DbType.Date
+                    Return MySql.Data.MySqlClient.MySqlDbType.Date
+                Case DbType.Guid
+                    Return MySql.Data.MySqlClient.MySqlDbType.Guid
+                Case DbType.Int64
+                    Return MySql.Data.MySqlClient.MySqlDbType.Int64
             End Select
         End Function
         Public Function ExecuteNonQuery(ByVal request As DataRequest, ByVal DatabaseName As String, Optional ByVal ShowErrMsg As Boolean = True) As Short
@@ -294,6 +308,7 @@ Namespace DBService
                 ' returns -1 for that case instead.
                 Try
                     ExecNonQ = SqlCmnd.ExecuteNonQuery()
+                    If request.Transactional = True Then SqlCmnd.Transaction.Commit()
 
                 Catch ex As Exception
                     objCon.Close()
@@ -310,11 +325,10 @@ Namespace DBService
                     request.Transactional = False
                     SqlCmnd.Dispose()
                 End Try
-                ' A count above 32767 does not fit Short. For example, 40000 affected rows makes
-                ' the conversion throw, and the outer Catch then ends the function with its
-                ' default result of 0.
-                Return CType(ExecNonQ, Int16)
+                ' A count above 32767 does not fit Short, so it is reported as 32767.
+                Return CType(Math.Min(ExecNonQ, CInt(Short.MaxValue)), Int16)
             Catch ex As Exception
+                ShowError("Error : " + ex.Message, "ExecuteNonQuery")
                 objCon.Close()
             End Try
         End Function
@@ -345,6 +359,7 @@ Namespace DBService
 
                 Try
                     ExecNonQ = SqlCmnd.ExecuteNonQuery()
+                    If request.Transactional = True Then SqlCmnd.Transaction.Commit()
 
                 Catch ex As Exception
                     flag = False
@@ -369,13 +384,13 @@ Namespace DBService
             If flag = False Then
                 Return -1
             Else
-                Return CType(ExecNonQ, Int16)
+                Return CType(Math.Min(ExecNonQ, CInt(Short.MaxValue)), Int16)
             End If
 
         End Function
         ''' <summary>
-        ''' strSQL is run as plain text, not as a stored procedure name. All errors are swallowed
-        ''' without logging, and a short string or a failure returns 0.
+        ''' strSQL is run as plain text, not as a stored procedure name. Errors are logged, and a
+        ''' short string or a failure returns 0.
         ''' </summary>
         Public Function ExecuteProcedure(ByVal strSQL As String, ByVal DatabaseName As String, Optional ByVal ShowErrMsg As Boolean = True) As Short
 
@@ -399,6 +414,7 @@ Namespace DBService
                     Exit Function
                 End If
             Catch ex As Exception
+                ShowError(strSQL + "Error : " + ex.Message, "ExecuteProcedure")
             Finally
                 If objCon IsNot Nothing Then
                     objCon.Close()
@@ -454,6 +470,7 @@ Namespace DBService
                 Dim str As String = StrConnVal(DatabaseName)
                 If str.Length >= 10 Then
                     objCon = New MySql.Data.MySqlClient.MySqlConnection(str)
+                    Con = objCon
                     objCon.Open()
 
                     SqlCmnd.Connection = objCon
@@ -482,6 +499,7 @@ Namespace DBService
                     Exit Function
                 End If
             Catch ex As Exception
+                Con.Close()
                 If ShowErrMsg Then
                     SucResult = False
                 End If
