@@ -80,5 +80,9 @@ Imports System.ServiceProcess
         ' Interactive services must run as LocalSystem, which ServiceProcessInstaller1 sets.
         objParams("DesktopInteract") = True
         Dim objABC As ManagementBaseObject = obj.InvokeMethod("Change", objParams, Nothing)
+        Dim returnCode As UInteger = Convert.ToUInt32(objABC("ReturnValue"))
+        If returnCode <> 0UI Then
+            Throw New InstallException("Win32_Service.Change failed with return code " & returnCode.ToString() & ".")
+        End If
     End Sub
 End Class
