@@ -47,11 +47,15 @@ Public Class Service1
         If System.IO.File.Exists(filepath) = False Then
             WritePortSetting("3306")
         Else
-            xmlDoc.Load(filepath)
-            xmlnodelist = xmlDoc.GetElementsByTagName("port")
-            If xmlnodelist.Count <= 0 Then
+            Try
+                xmlDoc.Load(filepath)
+                xmlnodelist = xmlDoc.GetElementsByTagName("port")
+                If xmlnodelist.Count <= 0 Then
+                    WritePortSetting("3306")
+                End If
+            Catch ex As Exception
                 WritePortSetting("3306")
-            End If
+            End Try
         End If
 
         Try

@@ -77,10 +77,13 @@ Public Class ServiceTests
         AssertPorts()
     End Sub
 
-    <Fact>
-    Public Sub PortSettingWithoutPortIsRewrittenAndTdsAddedBack()
+    ' A file without a port, or one cut off mid-write, is rewritten.
+    <Theory>
+    <InlineData("<root><mysqlportTDS>3310</mysqlportTDS></root>")>
+    <InlineData("<root><port>33")>
+    Public Sub PortSettingWithoutPortIsRewrittenAndTdsAddedBack(ByVal stored As String)
         Directory.CreateDirectory(Path.GetDirectoryName(portFile))
-        File.WriteAllText(portFile, "<root><mysqlportTDS>3310</mysqlportTDS></root>")
+        File.WriteAllText(portFile, stored)
         StartService("")
         WaitFor(Function() Log().Contains("n/w available"))
         AssertPorts()
