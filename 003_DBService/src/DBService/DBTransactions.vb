@@ -27,15 +27,15 @@ Public Class DBTransactions
     Public Function CreateConnection(ByVal DataSource As String, ByVal UserName As String, ByVal Password As String, ByVal ServerName As String) As Boolean
         ' The port is always 3306 and the Database= part comes from root/database_pos in
         ' dbname.xml. With ServerName "localhost" and DataSource "POS", the string starts
-        ' "server=localhost;port=3306;Data Source=POS;".
-        DBConString = "server=" & ServerName & ";port=3306;Data Source=" & DataSource & ";" & "User Id=" & UserName & ";Password=" & Password & ";Database=" & Me.ReadDatabaseNameText & ";"
+        ' "Data Source=POS;server=localhost;port=3306;".
+        DBConString = "Data Source=" & DataSource & ";server=" & ServerName & ";port=3306;" & "User Id=" & UserName & ";Password=" & Password & ";Database=" & Me.ReadDatabaseNameText & ";"
         ' The name is read before SetGlobalConnection's Try, so an error reading dbname.xml
         ' reaches this method's caller unlogged.
         Return (Me.SetGlobalConnection(DBConString, DataSource))
     End Function
     Public Function CreateConnectionForTDS(ByVal DataSource As String, ByVal UserName As String, ByVal Password As String, ByVal ServerName As String) As Boolean
         ' Same layout as CreateConnection, but the database name comes from root/database_tds.
-        DBConString = "server=" & ServerName & ";port=3306;Data Source=" & DataSource & ";" & "User Id=" & UserName & ";Password=" & Password & ";Database=" & Me.ReadDatabaseNameTextTDS & ";"
+        DBConString = "Data Source=" & DataSource & ";server=" & ServerName & ";port=3306;" & "User Id=" & UserName & ";Password=" & Password & ";Database=" & Me.ReadDatabaseNameTextTDS & ";"
         Return (Me.SetGlobalConnection(DBConString, DataSource))
     End Function
 
@@ -141,8 +141,8 @@ Public Class DBTransactions
     End Function
 
     ''' <summary>
-    ''' An error before Fill, such as an unregistered name, is swallowed without logging and the
-    ''' function returns Nothing.
+    ''' An error before Fill, such as an unregistered name, is written to the log file and the
+    ''' function returns an empty DataSet.
     ''' </summary>
     Public Function GetDataset(ByVal request As DataRequest, ByVal DatabaseName As String, Optional ByVal ShowErrMsg As Boolean = True) As DataSet
         Dim connection As MySqlConnection = Nothing
@@ -179,7 +179,9 @@ Public Class DBTransactions
             End Try
             Return oSQLDS
         Catch ex As Exception
+            CreateErrorLogFile("Error in DBTransactions.vb " & " public function GetDataset()" & vbNewLine & ex.Message, "DBTransactions.vb")
             If connection IsNot Nothing Then connection.Close()
+            Return New DataSet
         End Try
     End Function
 
@@ -189,7 +191,7 @@ Public Class DBTransactions
             ' Hashtable.Remove does nothing for a missing key, so this also works for a name not
             ' yet registered. Removing first keeps Add from failing on a duplicate key.
             ConnectionPool.Remove(DatabaseName.ToUpper())
-            ConnectionPool.Add(DatabaseName.ToUpper(), Con)
+            ConnectionPool.Add(DatabaseName.ToUpper(), Con.ConnectionString)
             Return True
         Catch ex As Exception
             Return False
@@ -254,12 +256,14 @@ Public Class DBTransactions
     Private Function ToSqlParameter(ByVal dataParameter As DataParameter) As MySqlParameter
         Try
             ' Size goes through CInt, so it must fit in an Integer. If anything here throws, the
-            ' function returns Nothing.
+            ' error is logged and passed on to the caller.
             Dim Parameter As New MySqlParameter(dataParameter.Parameter, ToOleDbType(dataParameter.ParameterType), CInt(dataParameter.Size))
             Parameter.Value = dataParameter.Value
             Parameter.Direction = dataParameter.Direction
             Return Parameter
         Catch ex As Exception
+            CreateErrorLogFile("Error in DBTransactions.vb " & " private function ToSqlParameter()" & vbNewLine & ex.Message, "DBTransactions.vb")
+            Throw
         End Try
     End Function
     Private Function ToOleDbType(ByVal dbType As System.Data.DbType) As MySqlDbType
@@ -283,16 +287,17 @@ Public Class DBTransactions
             Case DbType.Binary
 
             Case DbType.Boolean
-
+                Return MySqlDbType.Bit
             Case DbType.Currency
 
             Case DbType.Date
-
+                Return MySqlDbType.Date
             Case DbType.Guid
-
+                Return MySqlDbType.Guid
             Case DbType.Int16
 
             Case DbType.Int64
+                Return MySqlDbType.Int64
 
             Case DbType.SByte
 
@@ -344,6 +349,7 @@ Public Class DBTransactions
             Try
                 ' If execution fails, i keeps its initial 0, and 0 is what is returned.
                 i = SQLCmd.ExecuteNonQuery()
+                If request.IsTransaction Then SQLCmd.Transaction.Commit()
             Catch ex As Exception
                 oconnection.Close()
                 CreateErrorLogFile(SQLCmd.CommandText & vbNewLine & ex.Message, "DBTransactions.vb")
@@ -357,6 +363,7 @@ Public Class DBTransactions
             End Try
             Return i
         Catch ex As Exception
+            CreateErrorLogFile("Error in DBTransactions.vb " & " public function ExecuteNonQuery()" & vbNewLine & ex.Message, "DBTransactions.vb")
             oconnection.Close()
         End Try
     End Function
@@ -399,6 +406,7 @@ Public Class DBTransactions
             End If
             Try
                 i = SQLCmd.ExecuteNonQuery()
+                If request.IsTransaction Then SQLCmd.Transaction.Commit()
             Catch ex As Exception
                 bolRes = False
                 oconnection.Close()
@@ -426,8 +434,8 @@ Public Class DBTransactions
 
 
     ''' <summary>
-    ''' strSQL is a stored procedure name run with no parameters. Errors are not logged, and the
-    ''' result is 0 on failure.
+    ''' strSQL is a stored procedure name run with no parameters. Errors are written to the log
+    ''' file, and the result is 0 on failure.
     ''' </summary>
     Public Function ExecuteProcedure(ByVal strSQL As String, ByVal DatabaseName As String, Optional ByVal ShowErrMsg As Boolean = True) As Short
         Dim oConnection As MySqlConnection = Nothing
@@ -447,6 +455,7 @@ Public Class DBTransactions
             SQLCmd.CommandType = Data.CommandType.StoredProcedure
             i = SQLCmd.ExecuteNonQuery()
         Catch ex As Exception
+            CreateErrorLogFile(strSQL & vbNewLine & ex.Message, "DBTransactions.vb")
         Finally
             If oConnection IsNot Nothing Then oConnection.Close()
         End Try
