@@ -21,7 +21,7 @@ Public Class DataParameter
         ' DBNull.Value is how ADO.NET marks a SQL NULL, so an unset value means NULL rather than
         ' Nothing.
         m_Value = DBNull.Value
-        m_dbtype = SqlDbType.VarChar
+        m_dbtype = System.Data.DbType.AnsiString
         m_Direction = ParameterDirection.Input
     End Sub
     Public Sub New(ByVal inName As String, ByVal inValue As Object, ByVal inDbType As DbType, ByVal inDirection As ParameterDirection, ByVal inSize As Int16)
