@@ -50,7 +50,7 @@ Public Class DataRequest
         End Get
         'Set: mParamter
         Set(ByVal Value As ArrayList)
-            m_params.Add(Value)
+            m_params = Value
         End Set
     End Property
     ''' <summary>
