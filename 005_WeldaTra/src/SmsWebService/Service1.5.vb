@@ -108,7 +108,7 @@ Namespace SmsWebService
         Public Function getReportDateWise(ByVal CompanyID As Double, ByVal Fromdate As Double, ByVal Todate As Double) As <System.Xml.Serialization.XmlElementAttribute("getReportDateWiseResult")> String
             ' MessageName "getReportDateWise1" keeps this overload distinct from the four-argument
             ' one. Its attribute sends the getReportDateWise element without Place.
-            Dim results() As Object = Me.Invoke("getReportDateWise", New Object() {CompanyID, Fromdate, Todate})
+            Dim results() As Object = Me.Invoke("getReportDateWise1", New Object() {CompanyID, Fromdate, Todate})
             Return CType(results(0),String)
         End Function
         
@@ -123,9 +123,9 @@ Namespace SmsWebService
             If (Me._getReportDateWise1Callback Is Nothing) Then
                 Me._getReportDateWise1Callback = AddressOf Me.OnGetReportDateWise1Completed
             End If
-            ' The operation name is the same as in the Place variant. The separate callback makes
+            ' The operation name is the MessageName of the overload without Place. The separate callback makes
             ' completion raise getReportDateWise1Completed rather than getReportDateWiseCompleted.
-            Me.InvokeAsync("getReportDateWise", New Object() {CompanyID, Fromdate, Todate}, Me._getReportDateWise1Callback, userState)
+            Me.InvokeAsync("getReportDateWise1", New Object() {CompanyID, Fromdate, Todate}, Me._getReportDateWise1Callback, userState)
         End Sub
         
         Private Sub OnGetReportDateWise1Completed(ByVal e As Object)
@@ -169,7 +169,7 @@ Namespace SmsWebService
         Public Function getReportMobileNumberwise(ByVal CompanyID As Double, ByVal MobileNumber As String) As <System.Xml.Serialization.XmlElementAttribute("oldgetReportMobileNumberwiseResult")> String
             ' This overload sends oldgetReportMobileNumberwise without Place. MessageName
             ' "getReportMobileNumberwise1" separates it from the Place overload.
-            Dim results() As Object = Me.Invoke("getReportMobileNumberwise", New Object() {CompanyID, MobileNumber})
+            Dim results() As Object = Me.Invoke("getReportMobileNumberwise1", New Object() {CompanyID, MobileNumber})
             Return CType(results(0),String)
         End Function
         
@@ -183,9 +183,9 @@ Namespace SmsWebService
             If (Me._getReportMobileNumberwise1Callback Is Nothing) Then
                 Me._getReportMobileNumberwise1Callback = AddressOf Me.OnGetReportMobileNumberwise1Completed
             End If
-            ' This uses the same operation name as the Place variant. Its own callback routes
+            ' This uses the MessageName of the overload without Place. Its own callback routes
             ' completion to getReportMobileNumberwise1Completed.
-            Me.InvokeAsync("getReportMobileNumberwise", New Object() {CompanyID, MobileNumber}, Me._getReportMobileNumberwise1Callback, userState)
+            Me.InvokeAsync("getReportMobileNumberwise1", New Object() {CompanyID, MobileNumber}, Me._getReportMobileNumberwise1Callback, userState)
         End Sub
         
         Private Sub OnGetReportMobileNumberwise1Completed(ByVal e As Object)
