@@ -4,8 +4,12 @@ Namespace Support
 Partial Module AppUtils
     Private _sharedValue As String
 
-    <System.Runtime.InteropServices.DllImport("user32", CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
+    <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="GetKeyState", CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
+    Private Function GetKeyStateNative(ByVal nVirtKey As Integer) As Integer
+    End Function
+
     Public Function GetKeyState(ByVal nVirtKey As Long) As Integer
+        Return GetKeyStateNative(CInt(nVirtKey))
     End Function
 
     Public DefaultTheme As Theme = Function_Theme()
