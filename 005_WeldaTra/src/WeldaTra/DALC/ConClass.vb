@@ -320,7 +320,7 @@ Public Class ConClass
     Public Function GetDataSet(ByVal Command As OleDbCommand) As DataSet
         Dim ds As New DataSet
         ' When the pool check fails the command is not run and an empty DataSet is returned; a
-        ' failed fill returns whatever was filled before the error.
+        ' failed fill also returns an empty DataSet.
         If SingletonHolder1373.Pool(Me) Then
             Try
                 ' Zero means no time limit for the fill, whatever CommandTimeOut was set to.
@@ -335,6 +335,8 @@ Public Class ConClass
                 Dim da As New OleDbDataAdapter(Command)
                 da.Fill(ds)
             Catch ex As Exception
+                ds = New DataSet
+                AppState.Errorlog("Error in GetDataSet " & ex.Message)
                 FileLog(ex.Message)
             End Try
         End If
@@ -356,11 +358,12 @@ Public Class ConClass
                 Command.Transaction = myTran
             End If
 
-            ' A failed command returns 0, the same as one that changed no rows.
+            ' A failed command is logged and passed on to the caller.
             ret = Command.ExecuteNonQuery
 
         Catch ex As Exception
             FileLog(ex.Message)
+            Throw
         End Try
 
         Return ret
@@ -371,9 +374,8 @@ Public Class ConClass
     ''' </summary>
     ''' <param name="Command">The command.</param>
     Public Function ExecuteScalar(ByVal Command As OleDbCommand) As Object
-        ' If the command throws, this placeholder Object is returned; a query that yields no rows
-        ' returns Nothing instead.
-        Dim ret As Object = New Object
+        ' If the command throws, Nothing is returned, as for a query that yields no rows.
+        Dim ret As Object = Nothing
         Try
             Command.CommandTimeout = cmdTimeout
             Command.Connection = myCon
@@ -383,6 +385,7 @@ Public Class ConClass
 
             ret = Command.ExecuteScalar
         Catch ex As Exception
+            AppState.Errorlog("Error in ExecuteScalar " & ex.Message)
             FileLog(ex.Message)
         End Try
         Return ret
