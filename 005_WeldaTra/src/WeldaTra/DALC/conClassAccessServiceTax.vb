@@ -314,6 +314,8 @@ Public Class conClassAccessServiceTax
                 Dim da As New OleDbDataAdapter(Command)
                 da.Fill(ds)
             Catch ex As Exception
+                ds = New DataSet
+                AppState.Errorlog("Error in GetDataSet " & ex.Message)
                 FileLog(ex.Message)
             End Try
         End If
@@ -335,11 +337,12 @@ Public Class conClassAccessServiceTax
                 Command.Transaction = myTran
             End If
 
-            ' A failed command returns 0, the same as one that changed no rows.
+            ' A failed command is logged and passed on to the caller.
             ret = Command.ExecuteNonQuery
 
         Catch ex As Exception
             FileLog(ex.Message)
+            Throw
         End Try
 
         Return ret
@@ -350,7 +353,7 @@ Public Class conClassAccessServiceTax
     ''' </summary>
     ''' <param name="Command">The command.</param>
     Public Function ExecuteScalar(ByVal Command As OleDbCommand) As Object
-        ' If the command throws, this placeholder Object is returned; a query with no rows returns
+        ' If the command throws, the exception is logged and passed on; a query with no rows returns
         ' Nothing.
         Dim ret As Object = New Object
         Try
@@ -363,6 +366,7 @@ Public Class conClassAccessServiceTax
             ret = Command.ExecuteScalar
         Catch ex As Exception
             FileLog(ex.Message)
+            Throw
         End Try
         Return ret
     End Function
