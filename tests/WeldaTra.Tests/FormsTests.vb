@@ -61,7 +61,9 @@ Public Class FormsTests
         lv.Items(0).Checked = True
         Dim drive As String = CStr(lv.Items(0).Tag)
         Ctl(Of Button)(frm, "Button1").PerformClick()
-        Assert.Contains("<remoteIP>" & drive & ":\</remoteIP>", File.ReadAllText(startup))
+        Dim doc As New Xml.XmlDocument()
+        doc.Load(startup)
+        Assert.Equal(drive & ":\", doc.SelectSingleNode("remoteIP").InnerText)
         File.Delete(startup)
     End Sub
 

@@ -65,7 +65,7 @@ Public Class Frm_DriveList
             For Each lstItm As ListViewItem In ListView1.Items
                 If lstItm.Checked = True Then
                     Select Case True
-                        Case Not IO.Directory.Exists(lstItm.Tag & "\Brasatia")
+                        Case Not IO.Directory.Exists(lstItm.Tag & ":\Brasatia")
                             Dim mss As MsgBoxResult = MsgBox("You haven't chosen the drive on which you had previousely used during your last 'SERVER INSTALLATION'." & vbNewLine & "Please Use the same Drive.", MsgBoxStyle.Exclamation, "Note")
                             Exit Sub
                     End Select
@@ -76,7 +76,7 @@ Public Class Frm_DriveList
         ' anyway.
         Try
             Select Case True
-                Case IO.File.Exists(Application.StartupPath & "\startup.xml")
+                Case IO.File.Exists(Application.StartupPath & "\startup.xml") AndAlso ListView1.CheckedItems.Count > 0
                     IO.File.Delete(Application.StartupPath & "\startup.xml")
             End Select
         Catch fso As Exception
@@ -89,7 +89,7 @@ Public Class Frm_DriveList
                     Showed = True
                     Dim XMLData As String = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "UTF-8" & Chr(34) & "?>"
                     XMLData &= "<remoteIP>" & lstItm.Tag & ":\" & "</remoteIP>"
-                    XMLData &= "</List>"
+                    XMLData &= vbNewLine
                     Dim swt As New System.IO.StreamWriter(Application.StartupPath & "\startup.xml")
                     swt.Write(XMLData)
                     swt.Close()
