@@ -118,10 +118,10 @@ Public Class CalcTests
         End Using
     End Sub
 
-    ' Days to repay 1000 at 300 a period and 10 % per period (balances 800, 580, 338, 72, -221: the
-    ' form shows one period fewer than it counted), and 1000 at 200 with no interest.
+    ' Days to repay 1000 at 300 a period and 10 % per period (balances 800, 580, 338, 72, -221: five
+    ' periods), and 1000 at 200 with no interest.
     <Theory>
-    <InlineData("300", "10", "120")>
+    <InlineData("300", "10", "150")>
     <InlineData("200", "0", "150")>
     Public Sub DaysToRepay(ByVal instalment As String, ByVal rate As String, ByVal days As String)
         Using f As New Frm_GetNoInstallment()

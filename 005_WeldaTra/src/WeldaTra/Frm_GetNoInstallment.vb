@@ -37,13 +37,12 @@ Partial Public Class Frm_GetNoInstallment
         ins = 0
         pre_amt = 0
         app_int = 0
-        ' With Option Strict Off the text boxes are converted to Double implicitly, so each must
-        ' hold a number or the conversion throws.
-        ins = txt_amount.Text
-        pre_amt = txt_Instalment.Text
-        app_int = txt_interestrate.Text
+        ' The text boxes are read with Val, so empty or non-numeric text counts as 0.
+        ins = Val(txt_amount.Text)
+        pre_amt = Val(txt_Instalment.Text)
+        app_int = Val(txt_interestrate.Text)
         If cmb_selectinstallment.SelectedIndex = 0 Then
-            If txt_amount.Text > 0 Then
+            If ins > 0 Then
 
                 newbalance_amt = ins
                 ' The loop ends once the balance reaches zero or below. Every pass that goes on
@@ -69,12 +68,12 @@ Partial Public Class Frm_GetNoInstallment
                 End While
                 If amt > 0 Then
                     ' Example: amount 1000, instalment 300, rate 10, 30 days. The balances run
-                    ' 800, 580, 338, 72, then -221, so 150 days are counted and 120 are shown. At
-                    ' rate 0 the count is shown as is.
-                    If txt_interestrate.Text = 0 Then
+                    ' 800, 580, 338, 72, then -221, so 150 days are counted and shown. At
+                    ' rate 0 the count is shown as is too.
+                    If app_int = 0 Then
                         txt_noofinstallment.Text = amt
                     Else
-                        txt_noofinstallment.Text = amt - 30
+                        txt_noofinstallment.Text = amt
                     End If
                 Else
                     txt_noofinstallment.Text = 0
@@ -82,7 +81,7 @@ Partial Public Class Frm_GetNoInstallment
             End If
         End If
         If cmb_selectinstallment.SelectedIndex = 1 Then
-            If txt_amount.Text > 0 Then
+            If ins > 0 Then
 
                 newbalance_amt = ins
                 While (newbalance_amt > 0)
@@ -100,10 +99,10 @@ Partial Public Class Frm_GetNoInstallment
                     End If
                 End While
                 If amt > 0 Then
-                    If txt_interestrate.Text = 0 Then
+                    If app_int = 0 Then
                         txt_noofinstallment.Text = amt
                     Else
-                        txt_noofinstallment.Text = amt - 7
+                        txt_noofinstallment.Text = amt
                     End If
                 Else
                     txt_noofinstallment.Text = 0
@@ -111,7 +110,7 @@ Partial Public Class Frm_GetNoInstallment
             End If
         End If
         If cmb_selectinstallment.SelectedIndex = 2 Then
-            If txt_amount.Text > 0 Then
+            If ins > 0 Then
 
                 newbalance_amt = ins
                 While (newbalance_amt > 0)
@@ -129,10 +128,10 @@ Partial Public Class Frm_GetNoInstallment
                     End If
                 End While
                 If amt > 0 Then
-                    If txt_interestrate.Text = 0 Then
+                    If app_int = 0 Then
                         txt_noofinstallment.Text = amt
                     Else
-                        txt_noofinstallment.Text = amt - 15
+                        txt_noofinstallment.Text = amt
                     End If
                 Else
                     txt_noofinstallment.Text = 0
@@ -140,7 +139,7 @@ Partial Public Class Frm_GetNoInstallment
             End If
         End If
         If cmb_selectinstallment.SelectedIndex = 3 Then
-            If txt_amount.Text > 0 Then
+            If ins > 0 Then
 
                 newbalance_amt = ins
                 While (newbalance_amt > 0)
@@ -158,10 +157,10 @@ Partial Public Class Frm_GetNoInstallment
                     End If
                 End While
                 If amt > 0 Then
-                    If txt_interestrate.Text = 0 Then
+                    If app_int = 0 Then
                         txt_noofinstallment.Text = amt
                     Else
-                        txt_noofinstallment.Text = amt - 30
+                        txt_noofinstallment.Text = amt
                     End If
                 Else
                     txt_noofinstallment.Text = 0
