@@ -498,7 +498,7 @@ Partial Class Frm_Registration
         Me.txt_musteri_adi.InactiveBackColor = System.Drawing.Color.White
         Me.txt_musteri_adi.InactiveForeColor = System.Drawing.Color.Black
         Me.txt_musteri_adi.InputMask = Nothing
-        Me.txt_musteri_adi.Location = New System.Drawing.Point(321, 345)
+        Me.txt_musteri_adi.Location = New System.Drawing.Point(370, 7)
         Me.txt_musteri_adi.MaxAmount = 0R
         Me.txt_musteri_adi.MaxLength = 200
         Me.txt_musteri_adi.MinAmount = 0R
