@@ -38,8 +38,10 @@ Public Class Frm_SoftwareSetup
             IO.File.WriteAllText(sPath1, Content1)
 
         Catch exx As Exception
+            MessageBox.Show(exx.Message)
+            Exit Sub
         End Try
-        ' Reached even when a write failed, since errors are swallowed.
+        ' Reached only when both writes succeeded.
         Me.Close()
     End Sub
 
@@ -50,11 +52,13 @@ Public Class Frm_SoftwareSetup
     Private Sub btn_Multi_Click(sender As Object, e As EventArgs) Handles btn_Multi.Click
         '-----Delettion of msg.ran
         If File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "\msg.ran") Then
-            ' If the delete throws, the write below is skipped too, so install.par stays as it
-            ' was. This path never writes msinstall.par.
+            ' A failed delete does not stop the write below. This path never writes msinstall.par.
             Try
                 ' '' Delete the file.
                 File.Delete(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "\msg.ran")
+            Catch ex As Exception
+            End Try
+            Try
                 '----create par file
                 Dim sPath As String = Application.StartupPath + "\install.par"
                 Dim Content As String = "install = 0"
@@ -62,6 +66,8 @@ Public Class Frm_SoftwareSetup
 
                 IO.File.WriteAllText(sPath, Content)
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
         Else
             Try
@@ -73,6 +79,8 @@ Public Class Frm_SoftwareSetup
                 IO.File.WriteAllText(sPath, Content)
 
             Catch exx As Exception
+                MessageBox.Show(exx.Message)
+                Exit Sub
             End Try
         End If
         Me.Close()
