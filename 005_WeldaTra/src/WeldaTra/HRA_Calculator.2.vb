@@ -39,8 +39,8 @@ Partial Class HRA_Calculator
         ' give 3000. The Double is turned into text implicitly, so a fractional result keeps its
         ' decimals in the box.
         txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        ' This goes negative when the earlier exempt value exceeds DA; nothing clamps it at zero.
-        txtHRAtaxable1.Text = DA - HRAamt
+        ' This cannot go negative, since the exempt amount above is never more than DA.
+        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         ' Copying runs before the total is refreshed. If the total reads any box the copy fills,
         ' it sees the new values only in this order.
         CopyFourthToRest()
@@ -71,7 +71,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30740)
         End If
         txtHRAexempt2.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable2.Text = DA - HRAamt
+        txtHRAtaxable2.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         CopyFifthToRest()
         SumColumnOneTotal()
     End Sub
@@ -99,7 +99,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30780)
         End If
         txtHRAexempt3.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable3.Text = DA - HRAamt
+        txtHRAtaxable3.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopySixthToRest()
         SumColumnOneTotal()
@@ -128,7 +128,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30820)
         End If
         txtHRAexempt4.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable4.Text = DA - HRAamt
+        txtHRAtaxable4.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopySeventhToRest()
         SumColumnOneTotal()
@@ -157,7 +157,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30860)
         End If
         txtHRAexempt5.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable5.Text = DA - HRAamt
+        txtHRAtaxable5.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyEighthToRest()
         SumColumnOneTotal()
@@ -187,7 +187,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30900)
         End If
         txtHRAexempt6.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable6.Text = DA - HRAamt
+        txtHRAtaxable6.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         CopyNinthToRest()
         SumColumnOneTotal()
     End Sub
@@ -216,7 +216,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30940)
         End If
         txtHRAexempt7.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable7.Text = DA - HRAamt
+        txtHRAtaxable7.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyTenthToLast()
         SumColumnOneTotal()
@@ -246,7 +246,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(30980)
         End If
         txtHRAexempt8.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable8.Text = DA - HRAamt
+        txtHRAtaxable8.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         NoOp()
         SumColumnOneTotal()
     End Sub
@@ -276,7 +276,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31020)
         End If
         txtHRAexempt9.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable9.Text = DA - HRAamt
+        txtHRAtaxable9.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         ' The copy runs before the column-two total so the total can see any box the copy fills.
         CopyDpToAll()
         SumColumnTwoTotal()
@@ -305,7 +305,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31060)
         End If
         txtHRAexempt10.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable10.Text = DA - HRAamt
+        txtHRAtaxable10.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         CopyKrToRest()
         SumColumnTwoTotal()
     End Sub
@@ -334,7 +334,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31100)
         End If
         txtHRAexempt11.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable11.Text = DA - HRAamt
+        txtHRAtaxable11.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         CopyAivToRest()
         SumColumnTwoTotal()
     End Sub
@@ -362,7 +362,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31140)
         End If
         txtHRAexempt12.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable12.Text = DA - HRAamt
+        txtHRAtaxable12.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyIyToRest()
         SumColumnTwoTotal()
@@ -392,7 +392,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31180)
         End If
         txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable1.Text = DA - HRAamt
+        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyAtdToRest()
         SumColumnTwoTotal()
@@ -422,7 +422,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31220)
         End If
         txtHRAexempt2.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable2.Text = DA - HRAamt
+        txtHRAtaxable2.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyYoToRest()
         SumColumnTwoTotal()
@@ -452,7 +452,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31260)
         End If
         txtHRAexempt3.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable3.Text = DA - HRAamt
+        txtHRAtaxable3.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         CopyHcToRest()
         SumColumnTwoTotal()
@@ -482,7 +482,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31300)
         End If
         txtHRAexempt4.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable4.Text = DA - HRAamt
+        txtHRAtaxable4.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         PropagateFromSourceVd()
         SumColumnTwoTotal()
@@ -512,7 +512,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31340)
         End If
         txtHRAexempt5.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable5.Text = DA - HRAamt
+        txtHRAtaxable5.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         PropagateFromValueBoxOne()
         SumColumnTwoTotal()
@@ -542,7 +542,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31380)
         End If
         txtHRAexempt6.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable6.Text = DA - HRAamt
+        txtHRAtaxable6.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
 
         PropagateFromValueBoxTwo()
@@ -573,7 +573,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31420)
         End If
         txtHRAexempt7.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable7.Text = DA - HRAamt
+        txtHRAtaxable7.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         PropagateFromValueBoxThree()
         SumColumnTwoTotal()
@@ -603,7 +603,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31460)
         End If
         txtHRAexempt8.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable8.Text = DA - HRAamt
+        txtHRAtaxable8.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         NoOpHandlerOne()
         SumColumnTwoTotal()
     End Sub
@@ -632,7 +632,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31500)
         End If
         txtHRAexempt9.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable9.Text = DA - HRAamt
+        txtHRAtaxable9.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
         PropagateFromSourceValueBoxTwo()
         SumColumnThreeTotal()
@@ -661,7 +661,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31540)
         End If
         txtHRAexempt10.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable10.Text = DA - HRAamt
+        txtHRAtaxable10.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         PropagateFromValueBoxFive()
         SumColumnThreeTotal()
     End Sub
@@ -689,7 +689,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31580)
         End If
         txtHRAexempt11.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable11.Text = DA - HRAamt
+        txtHRAtaxable11.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         PropagateFromValueBoxSix()
         SumColumnThreeTotal()
     End Sub
@@ -717,7 +717,7 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31620)
         End If
         txtHRAexempt12.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable12.Text = DA - HRAamt
+        txtHRAtaxable12.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         PropagateFromValueBoxSeven()
         SumColumnThreeTotal()
     End Sub
@@ -750,7 +750,7 @@ Partial Class HRA_Calculator
         End If
         ' Least of HRA, the floored figure and DA; 2500, 1800 and 2000 give 1800.
         txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable1.Text = DA - HRAamt
+        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         PropagateFromValueBoxEight()
         SumColumnThreeTotal()
     End Sub
