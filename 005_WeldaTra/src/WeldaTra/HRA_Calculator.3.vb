@@ -44,7 +44,8 @@ Partial Public Class HRA_Calculator
         ' The smallest of the three terms wins. An empty allowance box makes hraD 0, so the result
         ' is then never above 0. The Double is turned into text using the current culture, and Val
         ' reads it back stopping at any comma.
-        ExemptionBox01.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox01.Text = exemptD
 
         TaxableHraBox01.Text = hraD - exemptD
 
@@ -78,7 +79,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31740)
         End If
 
-        ExemptionBox02.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox02.Text = exemptD
 
         TaxableHraBox02.Text = hraD - exemptD
 
@@ -111,7 +113,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31780)
         End If
 
-        ExemptionBox03.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox03.Text = exemptD
 
         TaxableHraBox03.Text = hraD - exemptD
 
@@ -144,7 +147,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31820)
         End If
 
-        ExemptionBox04.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox04.Text = exemptD
 
         TaxableHraBox04.Text = hraD - exemptD
 
@@ -177,7 +181,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31860)
         End If
 
-        ExemptionBox05.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox05.Text = exemptD
 
         TaxableHraBox05.Text = hraD - exemptD
 
@@ -210,7 +215,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31900)
         End If
 
-        ExemptionBox06.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox06.Text = exemptD
 
         TaxableHraBox06.Text = hraD - exemptD
 
@@ -243,7 +249,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31940)
         End If
 
-        ExemptionBox07.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox07.Text = exemptD
 
         TaxableHraBox07.Text = hraD - exemptD
 
@@ -276,7 +283,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(31980)
         End If
 
-        ExemptionBox08.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox08.Text = exemptD
 
         TaxableHraBox08.Text = hraD - exemptD
 
@@ -309,7 +317,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32020)
         End If
 
-        ExemptionBox09.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox09.Text = exemptD
 
         TaxableHraBox09.Text = hraD - exemptD
 
@@ -342,7 +351,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32060)
         End If
 
-        ExemptionBox10.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox10.Text = exemptD
 
         TaxableHraBox10.Text = hraD - exemptD
 
@@ -375,7 +385,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32100)
         End If
 
-        ExemptionBox11.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox11.Text = exemptD
 
         TaxableHraBox11.Text = hraD - exemptD
 
@@ -408,7 +419,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32140)
         End If
 
-        ExemptionBox12.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox12.Text = exemptD
 
         TaxableHraBox12.Text = hraD - exemptD
 
@@ -442,7 +454,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32180)
         End If
 
-        ExemptionBox01.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox01.Text = exemptD
 
         TaxableHraBox01.Text = hraD - exemptD
 
@@ -475,7 +488,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32220)
         End If
 
-        ExemptionBox02.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox02.Text = exemptD
 
         TaxableHraBox02.Text = hraD - exemptD
 
@@ -508,7 +522,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32260)
         End If
 
-        ExemptionBox03.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox03.Text = exemptD
 
         TaxableHraBox03.Text = hraD - exemptD
 
@@ -541,7 +556,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32300)
         End If
 
-        ExemptionBox04.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox04.Text = exemptD
 
         TaxableHraBox04.Text = hraD - exemptD
 
@@ -574,7 +590,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32340)
         End If
 
-        ExemptionBox05.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox05.Text = exemptD
 
         TaxableHraBox05.Text = hraD - exemptD
 
@@ -607,7 +624,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32380)
         End If
 
-        ExemptionBox06.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox06.Text = exemptD
 
         TaxableHraBox06.Text = hraD - exemptD
 
@@ -640,7 +658,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32420)
         End If
 
-        ExemptionBox07.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox07.Text = exemptD
 
         TaxableHraBox07.Text = hraD - exemptD
 
@@ -673,7 +692,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32460)
         End If
 
-        ExemptionBox08.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox08.Text = exemptD
 
         TaxableHraBox08.Text = hraD - exemptD
 
@@ -706,7 +726,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32500)
         End If
 
-        ExemptionBox09.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox09.Text = exemptD
 
         TaxableHraBox09.Text = hraD - exemptD
 
@@ -739,7 +760,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32540)
         End If
 
-        ExemptionBox10.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox10.Text = exemptD
 
         TaxableHraBox10.Text = hraD - exemptD
 
@@ -772,7 +794,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32580)
         End If
 
-        ExemptionBox11.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox11.Text = exemptD
 
         TaxableHraBox11.Text = hraD - exemptD
 
@@ -805,7 +828,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32620)
         End If
 
-        ExemptionBox12.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox12.Text = exemptD
 
         TaxableHraBox12.Text = hraD - exemptD
 
@@ -838,7 +862,8 @@ Partial Public Class HRA_Calculator
             leftAmt = NumericConstants.GetValue(32660)
         End If
 
-        ExemptionBox01.Text = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        ExemptionBox01.Text = exemptD
 
         TaxableHraBox01.Text = hraD - exemptD
 
