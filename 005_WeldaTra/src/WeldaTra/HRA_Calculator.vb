@@ -87,8 +87,9 @@ Partial Public Class HRA_Calculator
         End If
         ' The exempt amount is the smallest of the three candidates. For example, 12000, 9000 and
         ' 10000 give 9000. Assigning a Double to Text formats it with the current culture.
-        Slot24.GetControl(Me).Text = Math.Min(Math.Min(Number6, Number5), Number4)
-        ' Number40 still holds the text read at the start, before the line above rewrote that box.
+        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
+        Slot24.GetControl(Me).Text = Number40
+        ' Number40 now holds the exempt amount just written to that box.
         SingletonHolder173.GetControl(Me).Text = Number4 - Number40
         ' The later months are updated before the column total is summed, so the sum includes
         ' them.
@@ -125,7 +126,8 @@ Partial Public Class HRA_Calculator
         If Number5 <= NumericConstants.GetValue(30572) Then
             Number5 = NumericConstants.GetValue(30580)
         End If
-        InstanceHolder095.GetControl(Me).Text = Math.Min(Math.Min(Number6, Number5), Number4)
+        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
+        InstanceHolder095.GetControl(Me).Text = Number40
         InstanceHolder359.GetControl(Me).Text = Number4 - Number40
         CopyFirstToRest()
         SumColumnOneTotal()
@@ -160,7 +162,8 @@ Partial Public Class HRA_Calculator
         If Number5 <= NumericConstants.GetValue(30612) Then
             Number5 = NumericConstants.GetValue(30620)
         End If
-        SingletonHolder2584.GetControl(Me).Text = Math.Min(Math.Min(Number6, Number5), Number4)
+        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
+        SingletonHolder2584.GetControl(Me).Text = Number40
         InstanceHolder119.GetControl(Me).Text = Number4 - Number40
         CopySecondToRest()
         SumColumnOneTotal()
@@ -195,7 +198,8 @@ Partial Public Class HRA_Calculator
         If Number5 <= NumericConstants.GetValue(30652) Then
             Number5 = NumericConstants.GetValue(30660)
         End If
-        ControlAccessor40.GetControl(Me).Text = Math.Min(Math.Min(Number6, Number5), Number4)
+        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
+        ControlAccessor40.GetControl(Me).Text = Number40
         InstanceHolder311.GetControl(Me).Text = Number4 - Number40
         CopyThirdToRest()
         SumColumnOneTotal()
