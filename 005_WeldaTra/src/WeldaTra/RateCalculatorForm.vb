@@ -3,9 +3,9 @@ Imports Support
 Namespace WeldaTra
 Public Class RateCalculatorForm
     Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
-        ' Enter fires each time focus moves into the group, so the frequency resets to monthly
-        ' every time.
-        ComboBox1.SelectedIndex = 0
+        ' Enter fires each time focus moves into the group, so monthly is set only when no
+        ' frequency has been chosen yet.
+        If ComboBox1.SelectedIndex = -1 Then ComboBox1.SelectedIndex = 0
     End Sub
     Private Sub Calculate()
         Dim Frequency As Integer
