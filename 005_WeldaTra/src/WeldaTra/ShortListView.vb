@@ -79,8 +79,8 @@ Public Class ResizeControls
                         ctl.Height = Frm.SubItems(i).Height * HeightRatio
 
 
-                        ' Only Panel, PictureBox and GroupBox children are recursed into here.
-                        If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Then
+                        ' Panel, PictureBox, GroupBox, TabControl and TabPage children are recursed into here.
+                        If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Or TypeOf ctl Is TabControl Or TypeOf ctl Is TabPage Then
                             Dim gg As Object = SetKids(ctl, Frm.SubItems(i), levels & "  ")
                         End If
                     End If
