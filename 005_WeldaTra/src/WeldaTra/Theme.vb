@@ -17,6 +17,8 @@ Public Class Theme
         Dim lgbrsh As LinearGradientBrush = New Drawing2D.LinearGradientBrush(rect, Color1, Color2, Mode)
 
         GR.FillRectangle(lgbrsh, rect)
+        lgbrsh.Dispose()
+        GR.Dispose()
         ControlName.BackgroundImage = Theimage
 
     End Function
@@ -30,6 +32,8 @@ Public Class Theme
         Dim lgbrsh As LinearGradientBrush = New Drawing2D.LinearGradientBrush(rect, Color1, Color2, Mode)
 
         GR.FillRectangle(lgbrsh, rect)
+        lgbrsh.Dispose()
+        GR.Dispose()
         ControlName.BackgroundImage = Theimage
     End Function
 
@@ -163,8 +167,8 @@ Public Class Theme
     Public Function ApplyThemeToSingleGroup(ByRef GroupName As Control, ByVal ThemeName As ThemeOptions)
         Dim DarkestColor As System.Drawing.Color, DarkColor As System.Drawing.Color, MediumColor As System.Drawing.Color, LightColor As System.Drawing.Color, LightestColor As System.Drawing.Color, HighLightColor As System.Drawing.Color
 
+        Me.BreakTheme(ThemeName, DarkestColor, DarkColor, MediumColor, LightColor, LightestColor, HighLightColor)
         If GroupName.Tag <> "D" Then
-            Me.BreakTheme(ThemeName, DarkestColor, DarkColor, MediumColor, LightColor, LightestColor, HighLightColor)
             GroupName.BackColor = LightestColor
         End If
         Me.ApplyThemeToGroup(GroupName, DarkestColor, DarkColor, MediumColor, LightColor, LightestColor, HighLightColor)
@@ -392,6 +396,9 @@ Public Class Theme
 
         brushBg.Dispose()
         brushFg.Dispose()
+        brushBg2.Dispose()
+        pennormal.Dispose()
+        pen.Dispose()
 
     End Function
     ''' <summary>
@@ -419,6 +426,7 @@ Public Class Theme
         Dim PointArray As Point()
         PointArray = pa
         G.DrawPolygon(p, PointArray)
+        p.Dispose()
     End Function
     Public Sub LoadBackground_MDI(ByRef frm As Form)
 
@@ -461,6 +469,11 @@ Public Class Theme
             Next
 
         Next
+        GR.Dispose()
+        lgbrsh.Dispose()
+        lgbrsh_name.Dispose()
+        myBrush1.Dispose()
+        drawFont.Dispose()
         frm.BackgroundImage = Theimage
 
     End Sub
