@@ -178,8 +178,8 @@ Public Class WebComboBox
         ' Every arrow key is marked handled while this option is on, so arrows never move the
         ' caret or change the selected item. Focus moves only from the text edges.
         If Me.mobjOnLeftRightMoveFocus Then
-            If e.KeyValue = 39 Or e.KeyValue = 40 Then
-                ' Right or Down with the caret at the start and nothing selected goes to the
+            If e.KeyValue = 37 Or e.KeyValue = 38 Then
+                ' Left or Up with the caret at the start and nothing selected goes to the
                 ' previous control.
                 If Me.SelectionStart = 0 And Me.SelectionLength = 0 Then
                     e.Handled = True
@@ -187,8 +187,8 @@ Public Class WebComboBox
                 Else
                     e.Handled = True
                 End If
-            ElseIf e.KeyValue = 37 Or e.KeyValue = 38 Then
-                ' Left or Up with the caret after the last character and nothing selected goes to
+            ElseIf e.KeyValue = 39 Or e.KeyValue = 40 Then
+                ' Right or Down with the caret after the last character and nothing selected goes to
                 ' the next control.
                 If Me.SelectionStart = Len(MyBase.Text) And Me.SelectionLength = 0 Then
                     e.Handled = True
