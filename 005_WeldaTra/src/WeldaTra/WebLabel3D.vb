@@ -212,7 +212,7 @@ Public Property Depth_3D() As Int32
     ' allows 3d font to be filled with de backgrond color ( ensure better contrast against an image background)
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim o_Font As Font = Me.Font ' Drawing Font
-        Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
+        Dim rect As New Rectangle(0, 0, Math.Max(1, Me.Width), Math.Max(1, Me.Height))
         Dim backgBrush As New SolidBrush(m_backgcol) 'back color for filling the 3D effect
         ' The gradient spans the whole client rectangle, not the text bounds, so a control wider
         ' than its text shows only part of the colour range. LinearGradientBrush rejects a
@@ -404,6 +404,9 @@ Public Property Depth_3D() As Int32
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
 
         e.Graphics.DrawString(m_text, o_Font, letteringBrush, (orig_x + (delta_x * m_3d_deepth)), (orig_y + (delta_y * m_3d_deepth)))
+
+        letteringBrush.Dispose()
+        backgBrush.Dispose()
 
     End Sub
 
