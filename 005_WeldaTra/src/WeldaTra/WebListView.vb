@@ -142,7 +142,7 @@ Public Class WebListView
     Private Sub _TextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ext_TextBox.TextChanged
         ' event_throw is 1 while ProcessTask loads the cell text into the box, so that load is not
         ' written back as an edit.
-        If event_throw = 0 Then
+        If event_throw = 0 AndAlso em_conn Then
 
 
             If (SelectedItems.Count > 0) Then
@@ -211,11 +211,11 @@ Public Class WebListView
 
     Function ProcessTask()
         Try
-            If (SelectedItems.Count > 0) Then
+            If em_conn AndAlso SelectedItems.Count > 0 Then
                 Dim selectedX As ListViewItem = SelectedItems(0)
-                ' Assumes 13-pixel rows and adds the list view's own Top and Left, so the box must
-                ' share the list view's parent. Row 4 with Top 100 gives 155.
-                TextBox.Top = selectedX.Index * 13 + Me.Top + 3
+                ' Uses the row's bounds within the list view and adds the list view's own Top and
+                ' Left, so the box must share the list view's parent.
+                TextBox.Top = selectedX.Bounds.Top + Me.Top + 3
                 TextBox.Left = _GetCoordinates(Me.edit_colum) + Me.Left + 3
                 TextBox.Width = Columns.Item(Me.edit_colum).Width
                 event_throw = 1
