@@ -437,9 +437,7 @@ Public Class WebTextBox
         If Len(MyBase.Text) > 0 Then
             ' Replacing Text moves the caret, so its position is saved in G_Loop and put back
             ' after the case formatting.
-            If SelectionStart >= 1 Then
-                G_Loop = SelectionStart
-            End If
+            G_Loop = SelectionStart
             E_Loading_Data = True
             MyBase.Text = SingletonHolder3133.ApplyCase(txtMascara, MyBase.Text, E_StringFormat)
             E_Loading_Data = False
@@ -529,12 +527,12 @@ Public Class WebTextBox
 
                 If IsNumeric(e.KeyChar) = True Then
                     ' The limit test uses the text as it would be with the digit inserted at the
-                    ' caret. For example, Max 100 with "10" and the caret at the end refuses "5",
-                    ' because 105 > 100.
-                    If Val(MyBase.Text.Insert(Me.SelectionStart, e.KeyChar)) > NumericMaximum Then
+                    ' caret in place of any selected text. For example, Max 100 with "10" and the
+                    ' caret at the end refuses "5", because 105 > 100.
+                    If Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) > NumericMaximum Then
                         e.Handled = True
                     End If
-                    If Val(MyBase.Text.Insert(Me.SelectionStart, e.KeyChar)) < NumericMinimum Then
+                    If Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) < NumericMinimum And Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) < 0 Then
                         e.Handled = True
                     End If
                 End If
@@ -553,10 +551,10 @@ Public Class WebTextBox
                 ElseIf InStr(1, MyBase.Text, ".") > 0 Then
                     E_Arry = Split(MyBase.Text, ".")
                     ' E_Arry(1) is the text after the first point. Once it holds DecimalPlace
-                    ' digits, a key typed with the caret past Len - DecimalPlace is refused. This
+                    ' digits, a key typed with the caret at or past Len - DecimalPlace is refused. This
                     ' branch also runs for "-".
                     If Len(E_Arry(1)) >= E_DecimalPlace Then
-                        If Me.SelectionStart > Len(MyBase.Text) - E_DecimalPlace Then
+                        If Me.SelectionStart >= Len(MyBase.Text) - E_DecimalPlace Then
                             e.Handled = True
                         End If
                     End If
