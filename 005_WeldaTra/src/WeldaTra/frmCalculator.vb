@@ -46,11 +46,13 @@ Public Class frmCalculator
             frm = New frmCalculator
         End If
         frm.WindowState = FormWindowState.Normal
-        frm.KeyPreview = False
+        frm.KeyPreview = True
         frm.FormBorderStyle = FormBorderStyle.FixedToolWindow
         frm.StartPosition = FormStartPosition.CenterScreen
 
         frm.txtData.Text = value
+        frm.sayi1 = Val(frm.txtData.Text)
+        frm.sayi2 = frm.sayi1
         Dim rslt As DialogResult = frm.ShowDialog()
         Return mesaj
     End Function
@@ -61,8 +63,8 @@ Public Class frmCalculator
 
     ''' <summary>
     ''' Load is raised only before the first display. Because frm is reused and closing a modal
-    ''' dialog only hides it, sayi1 and sayi2 are seeded from the starting amount on the first call
-    ''' only.
+    ''' dialog only hides it, dispalyCal also seeds sayi1 and sayi2 from the starting amount on
+    ''' every call.
     ''' </summary>
     Private Sub frmCalculator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
