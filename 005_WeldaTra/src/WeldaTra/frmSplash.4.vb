@@ -138,7 +138,7 @@ Partial Public Class frmSplash
             End Try
         Else
             Try
-                If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 0 Then
+                If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
                     CheckInstance = True
                 End If
             Catch exx As Exception
@@ -193,9 +193,11 @@ Partial Public Class frmSplash
 
             ' An empty value name sets the key's default value.
             RegKey.SetValue("", strCustNo, RegistryValueKind.String)
+            RegKey.Close()
             RegKey = Registry.CurrentUser.CreateSubKey(REG_KEY_PATH & strCustNo & BACKGROUND_PATH)
 
             RegKey.SetValue("", Application.StartupPath & "\" & BACKUP_REG_KEY, RegistryValueKind.String)
+            RegKey.Close()
         Catch ex As Exception
             AppState.LoggingText("Failed to write in Host name Reg Path : Error Message : " & ex.Message)
         End Try
