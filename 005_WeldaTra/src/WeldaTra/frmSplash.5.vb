@@ -301,7 +301,7 @@ Partial Public Class frmSplash
                             AppState.CreatePortFromComputerName(NumericConstants.GetInt32(49764) <> 0)
                         End If
                     Catch ex As Exception
-
+                        AppState.ShowDebug(ex.Message)
                     End Try
 
                     AppState.SettingsAfterInitialize()
