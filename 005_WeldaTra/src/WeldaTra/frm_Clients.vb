@@ -43,7 +43,7 @@ Public Class frm_Clients
                     If .Items(i).Checked = True Then
                         ' Names are added in list order, each wrapped between the same two
                         ' resource strings.
-                        Datos = Datos & ResourceCache.eji(27196) & .Items(i).Text & ResourceCache.eji(27207)
+                        Datos = Datos & ResourceCache.eji(27196) & System.Security.SecurityElement.Escape(.Items(i).Text) & ResourceCache.eji(27207)
                     End If
                 Next
             End With
