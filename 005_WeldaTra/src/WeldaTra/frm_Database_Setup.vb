@@ -185,7 +185,7 @@ Public Class frm_Database_Setup
         Try
 
             _builder.Append("[GENERAL]")
-
+            _builder.Append(vbNewLine)
             _builder.Append("Connection=c:\" & serverName & "\BrasatiaBill\Brasatia.mdf")
             _builder.Append(vbNewLine)
             ' The file name is fixed, and an existing ConString.ini at this path is overwritten.
