@@ -112,6 +112,7 @@ Public Class frm_OrgListDVAT
 
             Dim bln As Boolean = DALC.OpenConnection(cn)
             If DALC.IsConnected(cn) = True Then
+              Try
                 Dim dsOrg As New DataSet
                 dsOrg = DALC.FillDSUsingSP(cn, cmd)
                 If dsOrg.Tables.Count > 0 Then
@@ -133,8 +134,10 @@ Public Class frm_OrgListDVAT
                 Else
                     btn_NewCompany.Visible = False
                 End If
+              Finally
                 ' The connection is closed only inside the connected branch.
                 DALC.CloseConnection(cn)
+              End Try
             End If
         Catch ex As Exception
             AppState.writeErrorLog("fillcombo: " & ex.Message)
@@ -152,7 +155,7 @@ Public Class frm_OrgListDVAT
             ofdialog.FileName = "HRIS"
             If ofdialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If File.Exists(ofdialog.FileName) Then
-                    If New FileInfo(ofdialog.FileName).Name.ToLower.Trim = "HRIS" Then
+                    If Path.GetFileNameWithoutExtension(ofdialog.FileName).ToLower.Trim = "hris" Then
                         Return ofdialog.FileName
                     End If
                 End If
@@ -173,9 +176,8 @@ Public Class frm_OrgListDVAT
             ' With no row selected this lookup throws, the catch only logs it, and nothing is
             ' launched.
             Dim i As Integer = Me.LVW_CompanyList.SelectedItems.Item(0).Index
-            ' Column 0 holds the company code, which the designer hides by giving that column zero
-            ' width.
-            Dim j As String = Me.LVW_CompanyList.Items(i).SubItems(0).Text
+            ' Column 1 holds the company name, the same value the select button passes.
+            Dim j As String = Me.LVW_CompanyList.Items(i).SubItems(1).Text
             ' Double quotes are stripped because the value is pasted into a command line that uses
             ' Chr(34) as a delimiter.
             j = Replace(j, Chr(34), "")
