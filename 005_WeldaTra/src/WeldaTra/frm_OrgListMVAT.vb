@@ -76,13 +76,13 @@ Public Class frm_OrgListMVAT
             If DLLOrEXEPresent = True Then
                 Dim arrParameters(4) As String
                 arrParameters(0) = CoverID
-                arrParameters(1) = " "
+                arrParameters(1) = " OrgId=" & Selected_OrgId & " "
                 arrParameters(2) = GetQueryString
                 arrParameters(3) = " "
                 arrParameters(4) = CleanExtractText
                 NextForm = String.Concat(arrParameters)
             Else
-                NextForm = CoverID & " " & GetQueryString
+                NextForm = CoverID & " OrgId=" & Selected_OrgId & " " & GetQueryString
             End If
             Dim MainWinAction As Integer
             MainWinAction = Shell(NextForm, AppWinStyle.NormalFocus, False, -1)
@@ -246,7 +246,8 @@ Public Class frm_OrgListMVAT
 
                 Next
 
-            Catch
+            Catch ex As Exception
+                LogException("PEO list : " & ex.Message)
             End Try
             XMLString.Append("</root>")
             Dim payloadFilePath As String = CleanText(CoverID)
@@ -268,7 +269,7 @@ Public Class frm_OrgListMVAT
                     DecryptFile(CoverID & "\payload.log", CoverID & "\ccswrite.tmp", "CHANGEME")
                     Dim XMLdoc As New XmlDocument
                     XMLdoc.Load(CoverID & "\ccswrite.tmp")
-                    If (OrgListArray.Count = XMLdoc.ChildNodes.Count) = True And OrgListArray.Count > 5 Then
+                    If (OrgListArray.Count = XMLdoc.DocumentElement.ChildNodes.Count) = True And OrgListArray.Count > 5 Then
                         GC.Collect()
                         IO.File.Delete(CoverID & "\payload.log")
                         Dim writer As New StreamWriter(CoverID & "\payload.nlog")
@@ -285,6 +286,7 @@ Public Class frm_OrgListMVAT
 
         Catch ex As Exception
             LogException("PEO : " & ex.Message)
+            Return False
         End Try
         Return True
     End Function
@@ -303,14 +305,17 @@ Public Class frm_OrgListMVAT
             DES.IV = System.Text.ASCIIEncoding.ASCII.GetBytes(sKey)
 
             'Create the file stream to read the encrypted file back.
-            Dim fsInput As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
+            Using fsInput As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
 
-            'Create the stream cryptography and a block decryptor to perform the stream decryption.
-            Dim desdecrypt As ICryptoTransform = DES.CreateDecryptor()
-            Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsInput, desdecrypt, CryptoStreamMode.Read)
+                'Create the stream cryptography and a block decryptor to perform the stream decryption.
+                Dim desdecrypt As ICryptoTransform = DES.CreateDecryptor()
+                Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsInput, desdecrypt, CryptoStreamMode.Read)
 
-            'Read the decrypted data out from the crypto stream.
-            DecryptFile = New StreamReader(cryptostreamDecr).ReadToEnd
+                'Read the decrypted data out from the crypto stream.
+                Using srDecr As New StreamReader(cryptostreamDecr)
+                    DecryptFile = srDecr.ReadToEnd
+                End Using
+            End Using
 
         Catch ex As Exception
             LogException("Error while decrypting the file : " & ex.Message)
@@ -318,10 +323,9 @@ Public Class frm_OrgListMVAT
     End Function
 
     Public Sub EncryptFile(ByVal sInputFilename As String, ByVal sOutputFilename As String, ByVal sKey As String)
+        Dim fsInput As FileStream = Nothing
+        Dim fsOutput As FileStream = Nothing
         Try
-
-            Dim fsInput As FileStream
-            Dim fsOutput As FileStream
 
 
             'Create the file streams to handle the input and output files.
@@ -353,16 +357,18 @@ Public Class frm_OrgListMVAT
             Exit Sub
 
         Catch ex As Exception
-            If IO.File.Exists(Application.StartupPath & "\payload.nlog") Then
+            If fsInput IsNot Nothing Then fsInput.Close()
+            If fsOutput IsNot Nothing Then fsOutput.Close()
+            If IO.File.Exists(CoverID & "\payload.nlog") Then
                 Try
-                    IO.File.Delete(Application.StartupPath & "\payload.nlog")
+                    IO.File.Delete(CoverID & "\payload.nlog")
                 Catch ex1 As Exception
 
                 End Try
             End If
-            If IO.File.Exists(Application.StartupPath & "\payload.log") Then
+            If IO.File.Exists(CoverID & "\payload.log") Then
                 Try
-                    IO.File.Delete(Application.StartupPath & "\payload.log")
+                    IO.File.Delete(CoverID & "\payload.log")
                 Catch ex2 As Exception
 
                 End Try
@@ -382,26 +388,28 @@ Public Class frm_OrgListMVAT
             DES.IV = System.Text.ASCIIEncoding.ASCII.GetBytes(sKey)
 
             'Create the file stream to read the encrypted file back.
-            Dim fsInput As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
-            'Create the stream cryptography and a block decryptor to perform the stream decryption.
-            Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsInput, DES.CreateDecryptor(), CryptoStreamMode.Read)
-            'Read the decrypted data out from the crypto stream
-            'and write it out to the decryption file.
-            Dim fsOutput As StreamWriter = New StreamWriter(sOutputFilename)
-            fsOutput.Write(New StreamReader(cryptostreamDecr).ReadToEnd)
-            fsOutput.Flush()
-            fsOutput.Close()
+            Using fsInput As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
+                'Create the stream cryptography and a block decryptor to perform the stream decryption.
+                Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsInput, DES.CreateDecryptor(), CryptoStreamMode.Read)
+                'Read the decrypted data out from the crypto stream
+                'and write it out to the decryption file.
+                Using fsOutput As StreamWriter = New StreamWriter(sOutputFilename)
+                    fsOutput.Write(New StreamReader(cryptostreamDecr).ReadToEnd)
+                    fsOutput.Flush()
+                    fsOutput.Close()
+                End Using
 
-            'Close the streams.
-            fsInput.Close()
-            cryptostreamDecr.Close()
+                'Close the streams.
+                fsInput.Close()
+                cryptostreamDecr.Close()
+            End Using
 
             Exit Sub
 
         Catch ex As Exception
-            If IO.File.Exists(Application.StartupPath & "\ccswrite.tmp") Then
+            If IO.File.Exists(sOutputFilename) Then
                 Try
-                    IO.File.Delete(Application.StartupPath & "\ccswrite.tmp")
+                    IO.File.Delete(sOutputFilename)
                 Catch ex2 As Exception
 
                 End Try
