@@ -83,16 +83,18 @@ Public Class frm_OrgListServiceTax
     End Sub
 
     Private Function FP_DATA_With_SERVER_FETCH() As DataSet
+        Dim OleDB As DBService.GetRemotClassObject = Nothing
         Try
             Dim dataset As DataSet = New DataSet()
 
-            Dim OleDB As DBService.GetRemotClassObject = New DBService.GetRemotClassObject()
+            OleDB = New DBService.GetRemotClassObject()
             dataset = OleDB.Assessee_GetDataAssessee()
 
-            OleDB.Dispose()
             Return dataset
         Catch ex As Exception
             WarningMessage(sMsgServerAssesseeErr + ex.Message)
+        Finally
+            If OleDB IsNot Nothing Then OleDB.Dispose()
         End Try
         Return Nothing
     End Function
@@ -100,8 +102,8 @@ Public Class frm_OrgListServiceTax
     Private Sub FillUpListView(ByVal myTable As DataTable)
         Dim item As ListViewItem
         Dim FetchRow As DataRow
+        LVW_AsseceseeList.Items.Clear()
         If myTable.Rows.Count > 0 Then
-            LVW_AsseceseeList.Items.Clear()
             For Each FetchRow In myTable.Rows
                 item = LVW_AsseceseeList.Items.Add(FetchRow(colSrvCmpID))
                 item.SubItems.Add(FetchRow(colSrvCmpName))
@@ -113,9 +115,9 @@ Public Class frm_OrgListServiceTax
 
     Private Function FP_DATA_FETCH() As DataSet
         Dim DsTempVFP As New DataSet
+        Dim FProConn As DALC.conClassAccessServiceTax = Nothing
         Try
             Dim cmd As New OleDbCommand
-            Dim FProConn As DALC.conClassAccessServiceTax
 
             FProConn = New DALC.conClassAccessServiceTax(sCmpServiceTax)
             cmd.CommandText = strServiceTaxCompanyFetchQuery
@@ -128,6 +130,7 @@ Public Class frm_OrgListServiceTax
                 FProConn.Close()
             End If
         Catch ex As Exception
+            If FProConn IsNot Nothing AndAlso FProConn.ConOpened Then FProConn.Close()
             WarningMessage(sErrFoxProInst + ex.Message)
         End Try
         Return DsTempVFP
