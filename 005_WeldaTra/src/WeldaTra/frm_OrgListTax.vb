@@ -102,7 +102,7 @@ Public Class frm_OrgListTax
                     DecryptFileMod(AppState.TaxLocation & ClsHC.TaxOrgFileNameXml, AppState.TaxLocation & ClsHC.DeletetaxOrgfileXml, "CHANGEME")
                     Dim objXrdr As New XmlDocument
                     objXrdr.Load(AppState.TaxLocation & ClsHC.DeletetaxOrgfileXml)
-                    If (objColl.Count = objXrdr.ChildNodes.Count) = True And objColl.Count <> 0 Then
+                    If (objColl.Count = objXrdr.DocumentElement.ChildNodes.Count) = True And objColl.Count <> 0 Then
                         System.GC.Collect()
                         File.Delete(AppState.TaxLocation & ClsHC.TaxOrgFileNameXml)
                         Dim objWriteFile2 As New StreamWriter(AppState.TaxLocation & ClsHC.TaxOrgFileNameXmlTemp)
@@ -116,6 +116,7 @@ Public Class frm_OrgListTax
                     AppState.WriteLog("Organisation File Cannt be Loaded " & ex.Message)
                 End Try
             End If
+            Return True
         Catch ex As Exception
             AppState.WriteLog("Organisation File Cannt be Loaded " & ex.Message)
         End Try
@@ -132,13 +133,16 @@ Public Class frm_OrgListTax
             DES.IV = ASCIIEncoding.ASCII.GetBytes(sKey)
 
             'Create a file stream for reading the encrypted file back
-            Dim fsread As New System.IO.FileStream(sInputFilename, IO.FileMode.Open, IO.FileAccess.Read)
-            'Create a DES decryptor from the DES instance
-            Dim desdecrypt As System.Security.Cryptography.ICryptoTransform
-            desdecrypt = DES.CreateDecryptor()
+            Using fsread As New System.IO.FileStream(sInputFilename, IO.FileMode.Open, IO.FileAccess.Read)
+                'Create a DES decryptor from the DES instance
+                Dim desdecrypt As System.Security.Cryptography.ICryptoTransform
+                desdecrypt = DES.CreateDecryptor()
 
-            Dim cryptostreamDecr As New System.Security.Cryptography.CryptoStream(fsread, desdecrypt, System.Security.Cryptography.CryptoStreamMode.Read)
-            Return New System.IO.StreamReader(cryptostreamDecr).ReadToEnd
+                Dim cryptostreamDecr As New System.Security.Cryptography.CryptoStream(fsread, desdecrypt, System.Security.Cryptography.CryptoStreamMode.Read)
+                Using srDecr As New System.IO.StreamReader(cryptostreamDecr)
+                    Return srDecr.ReadToEnd
+                End Using
+            End Using
 
         Catch ex As Exception
             AppState.WriteLog("Error DecryptFiles :" & ex.Message)
@@ -157,10 +161,12 @@ Public Class frm_OrgListTax
                            ByVal sOutputFilename As String, _
                            ByVal sKey As String)
 
+        Dim fsInput As System.IO.FileStream = Nothing
+        Dim fsEncrypted As System.IO.FileStream = Nothing
         Try
 
-            Dim fsInput As New System.IO.FileStream(sInputFilename, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim fsEncrypted As New System.IO.FileStream(sOutputFilename, IO.FileMode.Create, IO.FileAccess.Write)
+            fsInput = New System.IO.FileStream(sInputFilename, IO.FileMode.Open, IO.FileAccess.Read)
+            fsEncrypted = New System.IO.FileStream(sOutputFilename, IO.FileMode.Create, IO.FileAccess.Write)
 
 
             Dim DES As New System.Security.Cryptography.DESCryptoServiceProvider
@@ -187,19 +193,16 @@ Public Class frm_OrgListTax
             fsEncrypted.Close()
 
         Catch ex As Exception
+            If fsInput IsNot Nothing Then fsInput.Close()
+            If fsEncrypted IsNot Nothing Then fsEncrypted.Close()
 
-            If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & ClsHC.TaxOrgFileNameXmlTemp) Then
+            If System.IO.File.Exists(sOutputFilename) Then
                 Try
-                    System.IO.File.Delete(System.Windows.Forms.Application.StartupPath & ClsHC.TaxOrgFileNameXmlTemp)
+                    System.IO.File.Delete(sOutputFilename)
                 Catch
                 End Try
             End If
-            If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & ClsHC.TaxOrgFileNameXml) Then
-                Try
-                    System.IO.File.Delete(System.Windows.Forms.Application.StartupPath & ClsHC.TaxOrgFileNameXml)
-                Catch
-                End Try
-            End If
+            Throw
         End Try
 
     End Sub
@@ -207,6 +210,8 @@ Public Class frm_OrgListTax
     Private Sub DecryptFileMod(ByVal sInputFilenameEncrypted As String, _
                            ByVal sOutputFilename As String, _
                            ByVal sKey As String)
+        Dim fsread As IO.FileStream = Nothing
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
             Dim DES As New System.Security.Cryptography.DESCryptoServiceProvider
 
@@ -216,13 +221,13 @@ Public Class frm_OrgListTax
             DES.IV = ASCIIEncoding.ASCII.GetBytes(sKey)
 
             'Create a file stream for reading the encrypted file back
-            Dim fsread As New IO.FileStream(sInputFilenameEncrypted, IO.FileMode.Open, IO.FileAccess.Read)
+            fsread = New IO.FileStream(sInputFilenameEncrypted, IO.FileMode.Open, IO.FileAccess.Read)
             'Create a DES decryptor from the DES instance
             Dim desdecrypt As ICryptoTransform
             desdecrypt = DES.CreateDecryptor()
 
             Dim cryptostreamDecr As New System.Security.Cryptography.CryptoStream(fsread, desdecrypt, System.Security.Cryptography.CryptoStreamMode.Read)
-            Dim sw As New System.IO.StreamWriter(sOutputFilename)
+            sw = New System.IO.StreamWriter(sOutputFilename)
             sw.Write(New System.IO.StreamReader(cryptostreamDecr).ReadToEnd)
             sw.Flush()
             sw.Close()
@@ -230,12 +235,15 @@ Public Class frm_OrgListTax
             cryptostreamDecr.Close()
 
         Catch ex As Exception
-            If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & ClsHC.DeletetaxOrgfileXml) Then
+            If fsread IsNot Nothing Then fsread.Close()
+            If sw IsNot Nothing Then sw.Close()
+            If System.IO.File.Exists(sOutputFilename) Then
                 Try
-                    System.IO.File.Delete(System.Windows.Forms.Application.StartupPath & ClsHC.DeletetaxOrgfileXml)
+                    System.IO.File.Delete(sOutputFilename)
                 Catch
                 End Try
             End If
+            Throw
         End Try
 
     End Sub
