@@ -100,9 +100,10 @@ Public Class frm_PopUp
     End Sub
 
     Public Function GetIEVersion() As String
-        Dim key As Microsoft.Win32.RegistryKey
-        key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Internet Explorer")
-        Dim ss As String = CStr(key.GetValue("Version"))
+        Dim ss As String = ""
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Internet Explorer")
+            If key IsNot Nothing Then ss = CStr(key.GetValue("Version"))
+        End Using
         GetIEVersion = ss
     End Function
 
