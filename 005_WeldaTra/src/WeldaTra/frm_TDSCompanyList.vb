@@ -212,6 +212,7 @@ Public Class frm_TDSCompanyList
             oleData_Command.CommandType = CommandType.Text
             OpenConn(Conn_Data)
             If ConnOpen(Conn_Data) = True Then
+                Try
                 Dim FYearDataSet As New DataSet
                 FYearDataSet = dalc.ReadData(Conn_Data, oleData_Command)
                 If FYearDataSet.Tables.Count > 0 Then
@@ -224,7 +225,9 @@ Public Class frm_TDSCompanyList
                     ' This flag is set whenever a table comes back, even an empty one.
                     gTdsLoadFromRepo = True
                 End If
-                CloseConn(Conn_Data)
+                Finally
+                    CloseConn(Conn_Data)
+                End Try
             End If
         Catch ex As Exception
             LogException("frmTDSCompanyList : LoadFYCode : " & ex.Message)
@@ -380,6 +383,7 @@ Public Class frm_TDSCompanyList
 
             Dim bprm As Boolean = OpenConn(ConOrgData)
             If ConnOpen(ConOrgData) = True Then
+                Try
 
                 Dim OrgDataSet As New DataSet
                 OrgDataSet = dalc.ReadData(ConOrgData, oleOrgCom)
@@ -422,7 +426,9 @@ Public Class frm_TDSCompanyList
                 Else
                     Me.btn_NewCompany.Visible = True
                 End If
-                CloseConn(ConOrgData)
+                Finally
+                    CloseConn(ConOrgData)
+                End Try
             End If
 
         Catch ex As Exception
