@@ -142,7 +142,7 @@ Public Class frm_VAT_Setting
                 rdo_MVAT.Checked = True
             End If
         Catch ex As Exception
-
+            LogFunction("Error => " & ex.Message)
         End Try
     End Sub
 
