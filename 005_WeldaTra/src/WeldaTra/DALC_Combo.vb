@@ -1495,13 +1495,16 @@ Namespace RemoteClass
                     DES.IV = ASCIIEncoding.ASCII.GetBytes(sKey)
 
                     'Create a file stream to read the encrypted file back.
-                    Dim fsread As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
-                    'Create a DES decryptor from the DES instance.
-                    Dim desdencrypt As ICryptoTransform = DES.CreateDecryptor()
-                    'Create crypto stream set to read And do a 
-                    'DES decryption transform on incoming bytes.
-                    Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsread, desdencrypt, CryptoStreamMode.Read)
-                    Return New StreamReader(cryptostreamDecr).ReadToEnd()
+                    Using fsread As FileStream = New FileStream(sInputFilename, FileMode.Open, FileAccess.Read)
+                        'Create a DES decryptor from the DES instance.
+                        Dim desdencrypt As ICryptoTransform = DES.CreateDecryptor()
+                        'Create crypto stream set to read And do a 
+                        'DES decryption transform on incoming bytes.
+                        Dim cryptostreamDecr As CryptoStream = New CryptoStream(fsread, desdencrypt, CryptoStreamMode.Read)
+                        Using srDecr As New StreamReader(cryptostreamDecr)
+                            Return srDecr.ReadToEnd()
+                        End Using
+                    End Using
                 Catch ex As Exception
 
                 End Try
