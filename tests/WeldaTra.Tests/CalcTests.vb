@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports WeldaTra
 
 ''' <summary>
-''' The calculator forms (issue 11), opened directly as the main window after the licence would open
+''' The calculator forms, opened directly as the main window after the licence would open
 ''' them, and worked through their own controls.
 ''' </summary>
 Public Class CalcTests

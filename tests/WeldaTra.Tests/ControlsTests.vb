@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports WeldaTra
 
-' Issue 7: 005's own controls and helpers, through the real controls (run under Xvfb).
+' 005's own controls and helpers, through the real controls (run under Xvfb).
 Public Class ControlsTests
 
     ' Exposes the protected event raisers the controls handle.

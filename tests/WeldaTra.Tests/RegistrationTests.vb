@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports Support
 Imports WeldaTra
 
-' Issue 8: the registration form and the licence dialogs, through the real forms (run under Xvfb).
+' The registration form and the licence dialogs, through the real forms (run under Xvfb).
 ' Dialogs that write next to the program or end it run in a child process (a copy of the xunit
 ' runner and this test folder in a throw-away directory, which is then Application.StartupPath).
 Public Class RegistrationTests

@@ -1,4 +1,4 @@
-' AppSettings members that only frm_OrgListDVAT calls (part "forms", issue 10).
+' AppSettings members that only frm_OrgListDVAT calls.
 Namespace Support
 Partial Module AppSettings
     ''' <summary>The DVAT company data file in the company folder.</summary>

@@ -1,4 +1,4 @@
-' AppState members that only the list and setup forms call (part "forms", issue 10).
+' AppState members that only the list and setup forms call.
 Imports Microsoft.Win32
 
 Namespace Support

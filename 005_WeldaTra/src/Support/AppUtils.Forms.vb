@@ -1,4 +1,4 @@
-' AppUtils members that only the list and setup forms call (part "forms", issue 10).
+' AppUtils members that only the list and setup forms call.
 Namespace Support
 Partial Module AppUtils
     ''' <summary>DBNull/Nothing to "", else the trimmed text.</summary>

@@ -1,4 +1,4 @@
-' NetworkApi members that only frm_Clients and frm_Database_Setup call (part "forms", issue 10).
+' NetworkApi members that only frm_Clients and frm_Database_Setup call.
 ' Netapi32 (NetServerEnum) has no library here: the enumeration lists this machine only.
 Namespace Support
 Partial Module NetworkApi

@@ -1,4 +1,4 @@
-' RemotingChannelStore members that only frm_OrgListServiceTax calls (part "forms", issue 10):
+' RemotingChannelStore members that only frm_OrgListServiceTax calls:
 ' while the list reads from the server, the client TCP channel is kept in serverChannel.
 Imports System.Runtime.Remoting.Channels
 

@@ -1,4 +1,4 @@
-' Helpers of the list and setup forms (part "forms", issue 10) that no other file holds: each is
+' Helpers of the list and setup forms that no other file holds: each is
 ' written once here and points at the existing routine where there is one.
 Imports System.Data.OleDb
 Imports Support
