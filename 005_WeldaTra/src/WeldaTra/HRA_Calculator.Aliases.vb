@@ -249,32 +249,6 @@ Partial Public Class HRA_Calculator
     Friend TotalTaxableHra As TextBox
     Friend Button2 As Button
 
-    ' HRA_Calculator.vb reaches rows 1-4 through these accessors: X.GetControl(Me) / X.GetCheckBox(Me).
-    Friend ReadOnly InstanceHolder040 As New GridCell("TextBox1")
-    Friend ReadOnly InstanceHolder064 As New GridCell("TextBox13")
-    Friend ReadOnly InstanceHolder328 As New GridCell("TextBox25")
-    Friend ReadOnly Slot24 As New GridCell("TextBox37")
-    Friend ReadOnly SingletonHolder173 As New GridCell("TextBox49")
-    Friend ReadOnly InstanceHolder263 As New GridCell("CheckBox1")
-    Friend ReadOnly SingletonHolder2322 As New GridCell("TextBox2")
-    Friend ReadOnly InstanceHolder160 As New GridCell("TextBox14")
-    Friend ReadOnly InstanceHolder184 As New GridCell("TextBox26")
-    Friend ReadOnly InstanceHolder095 As New GridCell("TextBox38")
-    Friend ReadOnly InstanceHolder359 As New GridCell("TextBox50")
-    Friend ReadOnly InstanceHolder405 As New GridCell("CheckBox2")
-    Friend ReadOnly SingletonHolder094 As New GridCell("TextBox3")
-    Friend ReadOnly SingletonHolder059 As New GridCell("TextBox15")
-    Friend ReadOnly InstanceHolder376 As New GridCell("TextBox27")
-    Friend ReadOnly SingletonHolder2584 As New GridCell("TextBox39")
-    Friend ReadOnly InstanceHolder119 As New GridCell("TextBox51")
-    Friend ReadOnly SingletonHolder135 As New GridCell("CheckBox3")
-    Friend ReadOnly SingletonHolder3324 As New GridCell("TextBox4")
-    Friend ReadOnly InstanceHolder136 As New GridCell("TextBox16")
-    Friend ReadOnly SingletonHolder039 As New GridCell("TextBox28")
-    Friend ReadOnly ControlAccessor40 As New GridCell("TextBox40")
-    Friend ReadOnly InstanceHolder311 As New GridCell("TextBox52")
-    Friend ReadOnly SingletonHolder1182 As New GridCell("CheckBox4")
-
     Private Sub PointAliases()
         txtb5p3 = TextBox1
         txtb10p3 = TextBox13
@@ -522,17 +496,5 @@ Partial Public Class HRA_Calculator
         Button2 = Button1
     End Sub
 
-    Friend NotInheritable Class GridCell
-        Private ReadOnly cellName As String
-        Public Sub New(ByVal name As String)
-            cellName = name
-        End Sub
-        Public Function GetControl(ByVal f As HRA_Calculator) As TextBox
-            Return CType(f.Controls(cellName), TextBox)
-        End Function
-        Public Function GetCheckBox(ByVal f As HRA_Calculator) As CheckBox
-            Return CType(f.Controls(cellName), CheckBox)
-        End Function
-    End Class
 End Class
 End Namespace

@@ -53,44 +53,44 @@ Partial Public Class HRA_Calculator
     ''' gives 0 for blank or non-numeric text, so an empty field counts as zero rather than failing.
     ''' </summary>
     Private Sub RecalculateFirstRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        Dim Number1 As Double
-        Dim Number4 As Double
-        Dim Number5 As Double
-        Dim Number6 As Double
-        Dim Number20 As Double
-        Dim Number40 As Double
-        Dim Number60 As Double
+        Dim salaryD As Double
+        Dim hraD As Double
+        Dim leftAmt As Double
+        Dim exemptAmt As Double
+        Dim rentD As Double
+        Dim exemptD As Double
+        Dim taxableD As Double
 
         ' Val stops at the first character it cannot parse, so "12,000" reads as 12.
-        Number1 = Val(InstanceHolder040.GetControl(Me).Text)
-        Number4 = Val(InstanceHolder064.GetControl(Me).Text)
-        Number20 = Val(InstanceHolder328.GetControl(Me).Text)
-        Number40 = Val(Slot24.GetControl(Me).Text)
-        Number60 = Val(SingletonHolder173.GetControl(Me).Text)
+        salaryD = Val(TextBox1.Text)
+        hraD = Val(TextBox13.Text)
+        rentD = Val(TextBox25.Text)
+        exemptD = Val(TextBox37.Text)
+        taxableD = Val(TextBox49.Text)
 
         ' The checkbox picks which of the two city-type rates applies to salary.
-        If InstanceHolder263.GetCheckBox(Me).Checked = True Then
+        If CheckBox1.Checked = True Then
             ' Salary is rounded before the rate is applied. Math.Round rounds halves to even, so
             ' 2.5 becomes 2 and 3.5 becomes 4.
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30508)
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30508)
         Else
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30516)
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30516)
         End If
 
         ' Here the product is rounded instead, after multiplying. Keep the two rounding orders as
         ' they are, or results shift by a unit.
-        Number5 = Number20 - Math.Round(Number1 * NumericConstants.GetValue(30524))
+        leftAmt = rentD - Math.Round(salaryD * NumericConstants.GetValue(30524))
         ' Rent left over at or below this threshold is replaced by a fixed value, so this
         ' candidate never falls below it.
-        If Number5 <= NumericConstants.GetValue(30532) Then
-            Number5 = NumericConstants.GetValue(30540)
+        If leftAmt <= NumericConstants.GetValue(30532) Then
+            leftAmt = NumericConstants.GetValue(30540)
         End If
         ' The exempt amount is the smallest of the three candidates. For example, 12000, 9000 and
         ' 10000 give 9000. Assigning a Double to Text formats it with the current culture.
-        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
-        Slot24.GetControl(Me).Text = Number40
-        ' Number40 now holds the exempt amount just written to that box.
-        SingletonHolder173.GetControl(Me).Text = Number4 - Number40
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        TextBox37.Text = exemptD
+        ' exemptD now holds the exempt amount just written to that box.
+        TextBox49.Text = hraD - exemptD
         ' The later months are updated before the column total is summed, so the sum includes
         ' them.
         CopyMasterToAll()
@@ -102,33 +102,33 @@ Partial Public Class HRA_Calculator
     ''' onward from this row.
     ''' </summary>
     Private Sub RecalculateSecondRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
-        Dim Number1 As Double
-        Dim Number4 As Double
-        Dim Number5 As Double
-        Dim Number6 As Double
-        Dim Number20 As Double
-        Dim Number40 As Double
-        Dim Number60 As Double
+        Dim salaryD As Double
+        Dim hraD As Double
+        Dim leftAmt As Double
+        Dim exemptAmt As Double
+        Dim rentD As Double
+        Dim exemptD As Double
+        Dim taxableD As Double
 
-        Number1 = Val(SingletonHolder2322.GetControl(Me).Text)
-        Number4 = Val(InstanceHolder160.GetControl(Me).Text)
-        Number20 = Val(InstanceHolder184.GetControl(Me).Text)
-        Number40 = Val(InstanceHolder095.GetControl(Me).Text)
-        Number60 = Val(InstanceHolder359.GetControl(Me).Text)
+        salaryD = Val(TextBox2.Text)
+        hraD = Val(TextBox14.Text)
+        rentD = Val(TextBox26.Text)
+        exemptD = Val(TextBox38.Text)
+        taxableD = Val(TextBox50.Text)
 
-        If InstanceHolder405.GetCheckBox(Me).Checked = True Then
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30548)
+        If CheckBox2.Checked = True Then
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30548)
         Else
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30556)
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30556)
         End If
 
-        Number5 = Number20 - Math.Round(Number1 * NumericConstants.GetValue(30564))
-        If Number5 <= NumericConstants.GetValue(30572) Then
-            Number5 = NumericConstants.GetValue(30580)
+        leftAmt = rentD - Math.Round(salaryD * NumericConstants.GetValue(30564))
+        If leftAmt <= NumericConstants.GetValue(30572) Then
+            leftAmt = NumericConstants.GetValue(30580)
         End If
-        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
-        InstanceHolder095.GetControl(Me).Text = Number40
-        InstanceHolder359.GetControl(Me).Text = Number4 - Number40
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        TextBox38.Text = exemptD
+        TextBox50.Text = hraD - exemptD
         CopyFirstToRest()
         SumColumnOneTotal()
     End Sub
@@ -138,33 +138,33 @@ Partial Public Class HRA_Calculator
     ''' month's rate does not change the others.
     ''' </summary>
     Private Sub RecalculateThirdRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
-        Dim Number1 As Double
-        Dim Number4 As Double
-        Dim Number5 As Double
-        Dim Number6 As Double
-        Dim Number20 As Double
-        Dim Number40 As Double
-        Dim Number60 As Double
+        Dim salaryD As Double
+        Dim hraD As Double
+        Dim leftAmt As Double
+        Dim exemptAmt As Double
+        Dim rentD As Double
+        Dim exemptD As Double
+        Dim taxableD As Double
 
-        Number1 = Val(SingletonHolder094.GetControl(Me).Text)
-        Number4 = Val(SingletonHolder059.GetControl(Me).Text)
-        Number20 = Val(InstanceHolder376.GetControl(Me).Text)
-        Number40 = Val(SingletonHolder2584.GetControl(Me).Text)
-        Number60 = Val(InstanceHolder119.GetControl(Me).Text)
+        salaryD = Val(TextBox3.Text)
+        hraD = Val(TextBox15.Text)
+        rentD = Val(TextBox27.Text)
+        exemptD = Val(TextBox39.Text)
+        taxableD = Val(TextBox51.Text)
 
-        If SingletonHolder135.GetCheckBox(Me).Checked = True Then
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30588)
+        If CheckBox3.Checked = True Then
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30588)
         Else
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30596)
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30596)
         End If
 
-        Number5 = Number20 - Math.Round(Number1 * NumericConstants.GetValue(30604))
-        If Number5 <= NumericConstants.GetValue(30612) Then
-            Number5 = NumericConstants.GetValue(30620)
+        leftAmt = rentD - Math.Round(salaryD * NumericConstants.GetValue(30604))
+        If leftAmt <= NumericConstants.GetValue(30612) Then
+            leftAmt = NumericConstants.GetValue(30620)
         End If
-        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
-        SingletonHolder2584.GetControl(Me).Text = Number40
-        InstanceHolder119.GetControl(Me).Text = Number4 - Number40
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        TextBox39.Text = exemptD
+        TextBox51.Text = hraD - exemptD
         CopySecondToRest()
         SumColumnOneTotal()
     End Sub
@@ -174,33 +174,33 @@ Partial Public Class HRA_Calculator
     ''' follow this one.
     ''' </summary>
     Private Sub RecalculateFourthRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
-        Dim Number1 As Double
-        Dim Number4 As Double
-        Dim Number5 As Double
-        Dim Number6 As Double
-        Dim Number20 As Double
-        Dim Number40 As Double
-        Dim Number60 As Double
+        Dim salaryD As Double
+        Dim hraD As Double
+        Dim leftAmt As Double
+        Dim exemptAmt As Double
+        Dim rentD As Double
+        Dim exemptD As Double
+        Dim taxableD As Double
 
-        Number1 = Val(SingletonHolder3324.GetControl(Me).Text)
-        Number4 = Val(InstanceHolder136.GetControl(Me).Text)
-        Number20 = Val(SingletonHolder039.GetControl(Me).Text)
-        Number40 = Val(ControlAccessor40.GetControl(Me).Text)
-        Number60 = Val(InstanceHolder311.GetControl(Me).Text)
+        salaryD = Val(TextBox4.Text)
+        hraD = Val(TextBox16.Text)
+        rentD = Val(TextBox28.Text)
+        exemptD = Val(TextBox40.Text)
+        taxableD = Val(TextBox52.Text)
 
-        If SingletonHolder1182.GetCheckBox(Me).Checked = True Then
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30628)
+        If CheckBox4.Checked = True Then
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30628)
         Else
-            Number6 = Math.Round(Number1) * NumericConstants.GetValue(30636)
+            exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30636)
         End If
 
-        Number5 = Number20 - Math.Round(Number1 * NumericConstants.GetValue(30644))
-        If Number5 <= NumericConstants.GetValue(30652) Then
-            Number5 = NumericConstants.GetValue(30660)
+        leftAmt = rentD - Math.Round(salaryD * NumericConstants.GetValue(30644))
+        If leftAmt <= NumericConstants.GetValue(30652) Then
+            leftAmt = NumericConstants.GetValue(30660)
         End If
-        Number40 = Math.Min(Math.Min(Number6, Number5), Number4)
-        ControlAccessor40.GetControl(Me).Text = Number40
-        InstanceHolder311.GetControl(Me).Text = Number4 - Number40
+        exemptD = Math.Min(Math.Min(exemptAmt, leftAmt), hraD)
+        TextBox40.Text = exemptD
+        TextBox52.Text = hraD - exemptD
         CopyThirdToRest()
         SumColumnOneTotal()
     End Sub
