@@ -198,9 +198,9 @@ Public Class ConClass
     Public Function BeginTransaction() As Boolean
         Dim Result As Boolean = False
         Try
-            ' When SingletonHolder1373.Pool(Me) is False no transaction is created, yet the call
+            ' When ConOpened is False no transaction is created, yet the call
             ' reports True and TransactionStarted reads True.
-            If SingletonHolder1373.Pool(Me) Then
+            If ConOpened Then
                 myTran = myCon.BeginTransaction
                 Result = True
             Else
@@ -219,10 +219,10 @@ Public Class ConClass
     Public Function Commit() As Boolean
         Dim Result As Boolean = False
         Try
-            If SingletonHolder1373.Pool(Me) Then
-                ' Commit runs only when SingletonHolder0293.processTransaction(Me) is True;
+            If ConOpened Then
+                ' Commit runs only when TransactionStarted is True;
                 ' otherwise the result stays False and TransactionStarted is unchanged.
-                If SingletonHolder0293.processTransaction(Me) Then
+                If TransactionStarted Then
                     Try
                         myTran.Commit()
                         _TransactionStarted = False
@@ -245,8 +245,8 @@ Public Class ConClass
     Public Function RollBack() As Boolean
         Dim Result As Boolean = False
         Try
-            If SingletonHolder1373.Pool(Me) Then
-                If SingletonHolder0293.processTransaction(Me) Then
+            If ConOpened Then
+                If TransactionStarted Then
                     Try
                         myTran.Rollback()
                         _TransactionStarted = False
@@ -271,7 +271,7 @@ Public Class ConClass
         Dim Result As Boolean = False
         ' When Pool returns False the connection stays open, ConOpened keeps its value and the
         ' result is False.
-        If SingletonHolder1373.Pool(Me) Then
+        If ConOpened Then
             Try
                 myCon.Close()
                 myCon.Dispose()
@@ -321,12 +321,12 @@ Public Class ConClass
         Dim ds As New DataSet
         ' When the pool check fails the command is not run and an empty DataSet is returned; a
         ' failed fill also returns an empty DataSet.
-        If SingletonHolder1373.Pool(Me) Then
+        If ConOpened Then
             Try
                 ' Zero means no time limit for the fill, whatever CommandTimeOut was set to.
                 Command.CommandTimeout = 0
                 Command.Connection = myCon
-                If SingletonHolder0293.processTransaction(Me) Then
+                If TransactionStarted Then
                     ' A command on a connection with a pending transaction must be enlisted in it,
                     ' or OleDb refuses to run it.
                     Command.Transaction = myTran
@@ -354,7 +354,7 @@ Public Class ConClass
             Command.CommandTimeout = cmdTimeout
             Command.Connection = myCon
             ' Unlike GetDataSet, this runs without the pool check.
-            If SingletonHolder0293.processTransaction(Me) Then
+            If TransactionStarted Then
                 Command.Transaction = myTran
             End If
 
@@ -379,7 +379,7 @@ Public Class ConClass
         Try
             Command.CommandTimeout = cmdTimeout
             Command.Connection = myCon
-            If SingletonHolder0293.processTransaction(Me) Then
+            If TransactionStarted Then
                 Command.Transaction = myTran
             End If
 

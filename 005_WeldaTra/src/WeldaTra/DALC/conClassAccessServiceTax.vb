@@ -174,9 +174,9 @@ Public Class conClassAccessServiceTax
     Public Function BeginTransaction() As Boolean
         Dim Result As Boolean = False
         Try
-            ' When SingletonHolder3002.Pool(Me) is False no transaction is created, yet the result
+            ' When ConOpened is False no transaction is created, yet the result
             ' and TransactionStarted are True.
-            If SingletonHolder3002.Pool(Me) Then
+            If ConOpened Then
                 myTran = myCon.BeginTransaction
                 Result = True
             Else
@@ -194,10 +194,10 @@ Public Class conClassAccessServiceTax
     Public Function Commit() As Boolean
         Dim Result As Boolean = False
         Try
-            If SingletonHolder3002.Pool(Me) Then
-                ' Commit runs only when SingletonHolder0833.processTransaction(Me) is True;
+            If ConOpened Then
+                ' Commit runs only when TransactionStarted is True;
                 ' otherwise the result stays False.
-                If SingletonHolder0833.processTransaction(Me) Then
+                If TransactionStarted Then
                     Try
                         myTran.Commit()
                         _TransactionStarted = False
@@ -221,8 +221,8 @@ Public Class conClassAccessServiceTax
     Public Function RollBack() As Boolean
         Dim Result As Boolean = False
         Try
-            If SingletonHolder3002.Pool(Me) Then
-                If SingletonHolder0833.processTransaction(Me) Then
+            If ConOpened Then
+                If TransactionStarted Then
                     Try
                         myTran.Rollback()
                         _TransactionStarted = False
@@ -246,7 +246,7 @@ Public Class conClassAccessServiceTax
     Function Close() As Boolean
         Dim Result As Boolean = False
         ' When Pool returns False nothing is closed and the result is False.
-        If SingletonHolder3002.Pool(Me) Then
+        If ConOpened Then
             Try
                 myCon.Close()
                 myCon.Dispose()
@@ -300,12 +300,12 @@ Public Class conClassAccessServiceTax
     Public Function GetDataSet(ByVal Command As OleDbCommand) As DataSet
         Dim ds As New DataSet
         ' When the pool check fails an empty DataSet is returned without running the command.
-        If SingletonHolder3002.Pool(Me) Then
+        If ConOpened Then
             Try
                 ' Zero means no time limit for the fill.
                 Command.CommandTimeout = 0
                 Command.Connection = myCon
-                If SingletonHolder0833.processTransaction(Me) Then
+                If TransactionStarted Then
                     ' A command on a connection with a pending transaction must be enlisted in it,
                     ' or OleDb refuses to run it.
                     Command.Transaction = myTran
@@ -333,7 +333,7 @@ Public Class conClassAccessServiceTax
             Command.CommandTimeout = cmdTimeout
             Command.Connection = myCon
             ' This runs without the pool check that GetDataSet makes.
-            If SingletonHolder0833.processTransaction(Me) Then
+            If TransactionStarted Then
                 Command.Transaction = myTran
             End If
 
@@ -359,7 +359,7 @@ Public Class conClassAccessServiceTax
         Try
             Command.CommandTimeout = cmdTimeout
             Command.Connection = myCon
-            If SingletonHolder0833.processTransaction(Me) Then
+            If TransactionStarted Then
                 Command.Transaction = myTran
             End If
 
