@@ -129,7 +129,7 @@ Public Class WebTextBox
                     G_String = ""
                     g_strDummyText = ""
                 Else
-                    MyBase.Text = SingletonHolder3133.ApplyCase(txtMascara, MyBase.Text, Value)
+                    MyBase.Text = txtMascara.ConvertCase(MyBase.Text, Value)
                 End If
 
             Catch
@@ -249,7 +249,7 @@ Public Class WebTextBox
             Else
                 ' Only a list view that is not Nothing is passed to SubclassListView; Nothing just
                 ' clears the reference.
-                SingletonHolder1262.SubclassListView(Me, True)
+                Me.ConnectToListView = True
             End If
         End Set
     End Property
@@ -439,7 +439,7 @@ Public Class WebTextBox
             ' after the case formatting.
             G_Loop = SelectionStart
             E_Loading_Data = True
-            MyBase.Text = SingletonHolder3133.ApplyCase(txtMascara, MyBase.Text, E_StringFormat)
+            MyBase.Text = txtMascara.ConvertCase(MyBase.Text, E_StringFormat)
             E_Loading_Data = False
             If G_Loop >= 1 Then
                 SelectionStart = G_Loop
@@ -451,11 +451,11 @@ Public Class WebTextBox
 
         ' Search mode needs both move-focus options off and a list view found for this control.
         ' Otherwise Enter, arrows and letters keep their focus-moving roles.
-        If OnEnterBackMoveFocus = False And OnLeftRightMoveFocus = False And SingletonHolder2603.GetListView(Me) Is Nothing = False Then
+        If OnEnterBackMoveFocus = False And OnLeftRightMoveFocus = False And Me.ListView Is Nothing = False Then
             If e.KeyChar = Chr(13) Then
-                If SingletonHolder2603.GetListView(Me) Is Nothing = False Then
-                    If SingletonHolder2603.GetListView(Me).SelectedItems.Count > 0 Then
-                        RaiseEvent ListItemFound(SingletonHolder2603.GetListView(Me).SelectedItems(0))
+                If Me.ListView Is Nothing = False Then
+                    If Me.ListView.SelectedItems.Count > 0 Then
+                        RaiseEvent ListItemFound(Me.ListView.SelectedItems(0))
                         Exit Sub
                     End If
                 End If
@@ -637,22 +637,22 @@ Public Class WebTextBox
             ' and the step routines copy the chosen item's text into the box.
             If e.KeyValue = Keys.Up Then
 
-                If Not SingletonHolder2603.GetListView(Me) Is Nothing Then
-                    If SingletonHolder2603.GetListView(Me).Items.Count > 0 Then
+                If Not Me.ListView Is Nothing Then
+                    If Me.ListView.Items.Count > 0 Then
                         e.Handled = vbTrue
-                        Dim G_Test As System.Windows.Forms.ListView = SingletonHolder2603.GetListView(Me)
+                        Dim G_Test As System.Windows.Forms.ListView = Me.ListView
                         Call ListView_MoveBack(G_Test)
-                        SingletonHolder4094.InvalidateControl(Me, G_Test)
+                        G_Test.Invalidate()
                     End If
                 End If
 
             ElseIf e.KeyValue = Keys.Down Then
-                If Not SingletonHolder2603.GetListView(Me) Is Nothing Then
-                    If SingletonHolder2603.GetListView(Me).Items.Count > 0 Then
+                If Not Me.ListView Is Nothing Then
+                    If Me.ListView.Items.Count > 0 Then
                         e.Handled = vbTrue
-                        Dim G_Test As System.Windows.Forms.ListView = SingletonHolder2603.GetListView(Me)
+                        Dim G_Test As System.Windows.Forms.ListView = Me.ListView
                         Call ListView_MoveForward(G_Test)
-                        SingletonHolder4094.InvalidateControl(Me, G_Test)
+                        G_Test.Invalidate()
                     End If
                 End If
             End If
@@ -666,16 +666,16 @@ Public Class WebTextBox
 
             Else
                 If e.KeyCode = Keys.NumPad0 Then
-                    MyBase.Text = SingletonHolder2985.FormatDigit("0"c, CDec(MyBase.Text), NumericConstants.GetInt32(42712) <> 0)
+                    MyBase.Text = frmCalculator.dispalyCal("0"c, CDec(MyBase.Text), NumericConstants.GetInt32(42712) <> 0)
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.NumPad1 Then
-                    MyBase.Text = SingletonHolder2985.FormatDigit("1"c, CDec(MyBase.Text), NumericConstants.GetInt32(42728) <> 0)
+                    MyBase.Text = frmCalculator.dispalyCal("1"c, CDec(MyBase.Text), NumericConstants.GetInt32(42728) <> 0)
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.NumPad2 Then
-                    MyBase.Text = SingletonHolder2985.FormatDigit("2"c, CDec(MyBase.Text), NumericConstants.GetInt32(42744) <> 0)
+                    MyBase.Text = frmCalculator.dispalyCal("2"c, CDec(MyBase.Text), NumericConstants.GetInt32(42744) <> 0)
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.NumPad3 Then
-                    MyBase.Text = SingletonHolder2985.FormatDigit("3"c, CDec(MyBase.Text), NumericConstants.GetInt32(42760) <> 0)
+                    MyBase.Text = frmCalculator.dispalyCal("3"c, CDec(MyBase.Text), NumericConstants.GetInt32(42760) <> 0)
                     e.Handled = True
                 End If
             End If
@@ -689,7 +689,7 @@ Public Class WebTextBox
 
 
     Private Sub WebTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
-        SingletonHolder3803.HideBalloon(E_Tooltip)
+        E_Tooltip.HideBalloon()
         ' When focus leaves, the first occurrence of each of two resource strings is removed from
         ' the text.
         MyBase.Text = Replace(MyBase.Text, ResourceCache.GetString(11418), "", 1, 1)
@@ -701,7 +701,7 @@ Public Class WebTextBox
     End Sub
 
     Private Sub WebTextBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
-        SingletonHolder3803.HideBalloon(E_Tooltip)
+        E_Tooltip.HideBalloon()
         ' Clicking applies the focus colours right away, without waiting for Enter.
         Me.BackColor = Background_EnterColor
         Me.ForeColor = Background_EnterFore
@@ -718,15 +718,15 @@ Public Class WebTextBox
 #Region "E_Functions"
 
     Private Sub ListView_DeselectAll()
-        If SingletonHolder2603.GetListView(Me) Is Nothing Then
+        If Me.ListView Is Nothing Then
             Exit Sub
         End If
-        If SingletonHolder2603.GetListView(Me).Items.Count = 0 Then
+        If Me.ListView.Items.Count = 0 Then
             Exit Sub
         End If
 
-        For G_Index As Integer = 0 To SingletonHolder2603.GetListView(Me).Items.Count - 1
-            SingletonHolder2603.GetListView(Me).Items.Item(G_Index).Selected = False
+        For G_Index As Integer = 0 To Me.ListView.Items.Count - 1
+            Me.ListView.Items.Item(G_Index).Selected = False
         Next
     End Sub
 
@@ -741,26 +741,26 @@ Public Class WebTextBox
         Dim OtherUsableBoolean As Boolean
         OtherUsableBoolean = False
 
-        If Not SingletonHolder2603.GetListView(Me) Is Nothing Then
-            If SingletonHolder2603.GetListView(Me).Columns.Count - 1 >= SearchColumnIndex Then
+        If Not Me.ListView Is Nothing Then
+            If Me.ListView.Columns.Count - 1 >= SearchColumnIndex Then
                 ListView_DeselectAll()
                 zListViewMoveByLetter = False
-                For G_Index As Integer = 0 To SingletonHolder2603.GetListView(Me).Items.Count - 1
+                For G_Index As Integer = 0 To Me.ListView.Items.Count - 1
                     If SearchColumnIndex = 0 Then
-                        If UCase(Strings.Left(SingletonHolder2603.GetListView(Me).Items(G_Index).Text, Len(stringForSearch))) = UCase(stringForSearch) Then
+                        If UCase(Strings.Left(Me.ListView.Items(G_Index).Text, Len(stringForSearch))) = UCase(stringForSearch) Then
                             If OtherUsableBoolean = False Then
                                 zListViewMoveByLetter = True
-                                SingletonHolder2603.GetListView(Me).Items.Item(G_Index).Selected = True
-                                SingletonHolder2603.GetListView(Me).Items.Item(G_Index).EnsureVisible()
+                                Me.ListView.Items.Item(G_Index).Selected = True
+                                Me.ListView.Items.Item(G_Index).EnsureVisible()
                                 OtherUsableBoolean = True
                             End If
                         End If
                     ElseIf SearchColumnIndex > 0 Then
-                        If UCase(Strings.Left(SingletonHolder2603.GetListView(Me).Items.Item(G_Index).SubItems(SearchColumnIndex).Text, Len(stringForSearch))) = UCase(stringForSearch) Then
+                        If UCase(Strings.Left(Me.ListView.Items.Item(G_Index).SubItems(SearchColumnIndex).Text, Len(stringForSearch))) = UCase(stringForSearch) Then
                             If OtherUsableBoolean = False Then
                                 zListViewMoveByLetter = True
-                                SingletonHolder2603.GetListView(Me).Items.Item(G_Index).Selected = True
-                                SingletonHolder2603.GetListView(Me).Items.Item(G_Index).EnsureVisible()
+                                Me.ListView.Items.Item(G_Index).Selected = True
+                                Me.ListView.Items.Item(G_Index).EnsureVisible()
                                 OtherUsableBoolean = True
                             End If
                         End If
@@ -783,15 +783,15 @@ Public Class WebTextBox
     ''' </summary>
     Private Function ListViewOptions()
 
-        If SingletonHolder2603.GetListView(Me) Is Nothing Then
+        If Me.ListView Is Nothing Then
             Background_ListView = False
         Else
-            SingletonHolder2603.GetListView(Me).View = View.Tile
+            Me.ListView.View = View.Tile
             Background_H_Left = True
             Background_MoveFocus = False
-            SingletonHolder2603.GetListView(Me).HideSelection = False
-            SingletonHolder2603.GetListView(Me).GridLines = False
-            SingletonHolder2603.GetListView(Me).FullRowSelect = True
+            Me.ListView.HideSelection = False
+            Me.ListView.GridLines = False
+            Me.ListView.FullRowSelect = True
         End If
     End Function
 
@@ -871,7 +871,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As CBalloonToolTip.ttStyleEnum)
             E_Style = Value
-            SingletonHolder1802.SetStyle(E_Tooltip, Value)
+            E_Tooltip.Style = Value
         End Set
     End Property
 
@@ -884,7 +884,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As CBalloonToolTip.ttIconType)
             E_ToolTipIconType = Value
-            SingletonHolder0764.SetIconType(E_Tooltip, Value)
+            E_Tooltip.IconType = Value
         End Set
     End Property
 
@@ -897,7 +897,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As Boolean)
             E_PopupOnDemand = Value
-            SingletonHolder1523.SetPopupOnDemand(E_Tooltip, Value)
+            E_Tooltip.PopupOnDemand = Value
         End Set
     End Property
 
@@ -910,7 +910,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As Boolean)
             E_Centered = Value
-            SingletonHolder1874.SetCentered(E_Tooltip, Value)
+            E_Tooltip.Centered = Value
         End Set
     End Property
 
@@ -923,7 +923,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As String)
             E_Title = Value
-            SingletonHolder2993.SetTitle(E_Tooltip, Value)
+            E_Tooltip.Title = Value
         End Set
     End Property
 
@@ -936,7 +936,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As String)
             E_Text = Value
-            SingletonHolder2334.SetText(E_Tooltip, Value)
+            E_Tooltip.TipText = Value
         End Set
     End Property
 
@@ -970,7 +970,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As System.Drawing.Font)
             E_Font = Value
-            SingletonHolder0563.SetFont(E_Tooltip, Value)
+            E_Tooltip.TipFont = Value
         End Set
     End Property
 
@@ -982,7 +982,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As Long)
             E_DelayTime = Value
-            SingletonHolder2193.SetDelayTime(E_Tooltip, Value)
+            E_Tooltip.DelayTime = Value
         End Set
     End Property
 
@@ -994,7 +994,7 @@ Public Class WebTextBox
         End Get
         Set(ByVal Value As Long)
             E_VisibleTime = Value
-            SingletonHolder0023.SetVisibleTime(E_Tooltip, Value)
+            E_Tooltip.VisibleTime = Value
         End Set
     End Property
 
@@ -1039,12 +1039,12 @@ Public Class WebTextBox
     ''' The balloon is created for this control's handle and shown at x 0, y Top + Height.
     ''' </summary>
     Function ShowTip(ByRef ToolTipName As CBalloonToolTip)
-        Dim E_Created As Boolean = SingletonHolder3422.CreateTip(ToolTipName, Me.Handle.ToInt32)
-        SingletonHolder3152.ShowBalloon(ToolTipName, 0, Me.Height + Me.Top, Me.Handle.ToInt32)
+        Dim E_Created As Boolean = ToolTipName.CreateTip(Me.Handle.ToInt32)
+        ToolTipName.ShowBalloon(0, Me.Height + Me.Top, Me.Handle.ToInt32)
     End Function
 
     Function DestroyTip(ByRef ToolTipName As CBalloonToolTip)
-        SingletonHolder3803.HideBalloon(ToolTipName)
+        ToolTipName.HideBalloon()
     End Function
 
 End Class
