@@ -21,10 +21,10 @@ namespace PatchDownloader.com.lansavia.www
 	{
 		private void OntestNewIsValidUserCompleted(object e)
 		{
-			if (this.ix != null)
+			if (this.newIsValidUserCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.ix(this, new NewIsValidUserCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.newIsValidUserCompletedHandler(this, new NewIsValidUserCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -51,10 +51,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OngetEventCalanderOperationCompleted(object e)
 		{
-			if (this.iy != null)
+			if (this.getEventCalanderCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.iy(this, new getEventCalanderCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.getEventCalanderCompletedHandler(this, new getEventCalanderCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -81,10 +81,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OngetEventMasterOperationCompleted(object e)
 		{
-			if (this.iz != null)
+			if (this.getEventMasterCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.iz(this, new getEventMasterCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.getEventMasterCompletedHandler(this, new getEventMasterCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -144,10 +144,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OnActivateSMSServiceDealerOperationCompleted(object e)
 		{
-			if (this.ja != null)
+			if (this.activateSMSServiceDealerCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.ja(this, new ActivateSMSServiceDealerCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.activateSMSServiceDealerCompletedHandler(this, new ActivateSMSServiceDealerCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -175,10 +175,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void Ontest11OperationCompleted(object e)
 		{
-			if (this.jb != null)
+			if (this.test11CompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.jb(this, new test11CompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.test11CompletedHandler(this, new test11CompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -214,10 +214,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OnsetDNDSMSServiceOperationCompleted(object e)
 		{
-			if (this.jc != null)
+			if (this.setDNDSMSServiceCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.jc(this, new setDNDSMSServiceCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.setDNDSMSServiceCompletedHandler(this, new setDNDSMSServiceCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -253,10 +253,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OnremoveDNDSMSServiceOperationCompleted(object e)
 		{
-			if (this.jd != null)
+			if (this.removeDNDSMSServiceCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.jd(this, new removeDNDSMSServiceCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.removeDNDSMSServiceCompletedHandler(this, new removeDNDSMSServiceCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -284,10 +284,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OngetAllDNDActivatedCompanyOperationCompleted(object e)
 		{
-			if (this.je != null)
+			if (this.getAllDNDActivatedCompanyCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.je(this, new getAllDNDActivatedCompanyCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.getAllDNDActivatedCompanyCompletedHandler(this, new getAllDNDActivatedCompanyCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 
@@ -323,10 +323,10 @@ namespace PatchDownloader.com.lansavia.www
 
 		private void OnCheckLastRegistrationOperationCompleted(object e)
 		{
-			if (this.jf != null)
+			if (this.checkLastRegistrationCompletedHandler != null)
 			{
 				InvokeCompletedEventArgs invokeCompletedEventArgs = (InvokeCompletedEventArgs)e;
-				this.jf(this, new CheckLastRegistrationCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
+				this.checkLastRegistrationCompletedHandler(this, new CheckLastRegistrationCompletedEventArgs(invokeCompletedEventArgs.Results, invokeCompletedEventArgs.Error, invokeCompletedEventArgs.Cancelled, invokeCompletedEventArgs.UserState));
 			}
 		}
 

@@ -13,158 +13,158 @@ namespace PatchDownloader.com.lansavia.www {
         
         /// <remarks/>
         public event HelloWorldCompletedEventHandler HelloWorldCompleted {
-            add { this.gx += value; }
-            remove { this.gx -= value; }
+            add { this.helloWorldCompletedHandler += value; }
+            remove { this.helloWorldCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CHKSTCompletedEventHandler CHKSTCompleted {
-            add { this.gy += value; }
-            remove { this.gy -= value; }
+            add { this.cHKSTCompletedHandler += value; }
+            remove { this.cHKSTCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckCDKeyGSTCompletedEventHandler CheckCDKeyGSTCompleted {
-            add { this.gz += value; }
-            remove { this.gz -= value; }
+            add { this.checkCDKeyGSTCompletedHandler += value; }
+            remove { this.checkCDKeyGSTCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event SendMailwithAttachmentCompletedEventHandler SendMailwithAttachmentCompleted {
-            add { this.ha += value; }
-            remove { this.ha -= value; }
+            add { this.sendMailwithAttachmentCompletedHandler += value; }
+            remove { this.sendMailwithAttachmentCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event BindPatchProductMasterCompletedEventHandler BindPatchProductMasterCompleted {
-            add { this.hb += value; }
-            remove { this.hb -= value; }
+            add { this.bindPatchProductMasterCompletedHandler += value; }
+            remove { this.bindPatchProductMasterCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event SendMailCompletedEventHandler SendMailCompleted {
-            add { this.hc += value; }
-            remove { this.hc -= value; }
+            add { this.sendMailCompletedHandler += value; }
+            remove { this.sendMailCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event UpdateSetupDownloadRequestCompletedEventHandler UpdateSetupDownloadRequestCompleted {
-            add { this.hd += value; }
-            remove { this.hd -= value; }
+            add { this.updateSetupDownloadRequestCompletedHandler += value; }
+            remove { this.updateSetupDownloadRequestCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event SaveDetailCompletedEventHandler SaveDetailCompleted {
-            add { this.he += value; }
-            remove { this.he -= value; }
+            add { this.saveDetailCompletedHandler += value; }
+            remove { this.saveDetailCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CreateSetupDownloadRequestCompletedEventHandler CreateSetupDownloadRequestCompleted {
-            add { this.hf += value; }
-            remove { this.hf -= value; }
+            add { this.createSetupDownloadRequestCompletedHandler += value; }
+            remove { this.createSetupDownloadRequestCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckRequestCompletedEventHandler CheckRequestCompleted {
-            add { this.hg += value; }
-            remove { this.hg -= value; }
+            add { this.checkRequestCompletedHandler += value; }
+            remove { this.checkRequestCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetSrvDateCompletedEventHandler GetSrvDateCompleted {
-            add { this.hh += value; }
-            remove { this.hh -= value; }
+            add { this.getSrvDateCompletedHandler += value; }
+            remove { this.getSrvDateCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckLicPeriodCompletedEventHandler CheckLicPeriodCompleted {
-            add { this.hi += value; }
-            remove { this.hi -= value; }
+            add { this.checkLicPeriodCompletedHandler += value; }
+            remove { this.checkLicPeriodCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckModuleCompletedEventHandler CheckModuleCompleted {
-            add { this.hj += value; }
-            remove { this.hj -= value; }
+            add { this.checkModuleCompletedHandler += value; }
+            remove { this.checkModuleCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckSrvNewCompletedEventHandler CheckSrvNewCompleted {
-            add { this.hk += value; }
-            remove { this.hk -= value; }
+            add { this.checkSrvNewCompletedHandler += value; }
+            remove { this.checkSrvNewCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckvalidityCompletedEventHandler CheckvalidityCompleted {
-            add { this.hl += value; }
-            remove { this.hl -= value; }
+            add { this.checkvalidityCompletedHandler += value; }
+            remove { this.checkvalidityCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckSrvCompletedEventHandler CheckSrvCompleted {
-            add { this.hm += value; }
-            remove { this.hm -= value; }
+            add { this.checkSrvCompletedHandler += value; }
+            remove { this.checkSrvCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event CheckSrvGenCompletedEventHandler CheckSrvGenCompleted {
-            add { this.hn += value; }
-            remove { this.hn -= value; }
+            add { this.checkSrvGenCompletedHandler += value; }
+            remove { this.checkSrvGenCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetPayDetailCompletedEventHandler GetPayDetailCompleted {
-            add { this.ho += value; }
-            remove { this.ho -= value; }
+            add { this.getPayDetailCompletedHandler += value; }
+            remove { this.getPayDetailCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetPayDetailWebCompletedEventHandler GetPayDetailWebCompleted {
-            add { this.hp += value; }
-            remove { this.hp -= value; }
+            add { this.getPayDetailWebCompletedHandler += value; }
+            remove { this.getPayDetailWebCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetSigCompletedEventHandler GetSigCompleted {
-            add { this.hq += value; }
-            remove { this.hq -= value; }
+            add { this.getSigCompletedHandler += value; }
+            remove { this.getSigCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetCusIDCompletedEventHandler GetCusIDCompleted {
-            add { this.hr += value; }
-            remove { this.hr -= value; }
+            add { this.getCusIDCompletedHandler += value; }
+            remove { this.getCusIDCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event GetServerCompletedEventHandler GetServerCompleted {
-            add { this.hs += value; }
-            remove { this.hs -= value; }
+            add { this.getServerCompletedHandler += value; }
+            remove { this.getServerCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event SendAllMailCompletedEventHandler SendAllMailCompleted {
-            add { this.ht += value; }
-            remove { this.ht -= value; }
+            add { this.sendAllMailCompletedHandler += value; }
+            remove { this.sendAllMailCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event SendAllMail_WithTableCompletedEventHandler SendAllMail_WithTableCompleted {
-            add { this.hu += value; }
-            remove { this.hu -= value; }
+            add { this.sendAllMail_WithTableCompletedHandler += value; }
+            remove { this.sendAllMail_WithTableCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event AddAllMailsCompletedEventHandler AddAllMailsCompleted {
-            add { this.hv += value; }
-            remove { this.hv -= value; }
+            add { this.addAllMailsCompletedHandler += value; }
+            remove { this.addAllMailsCompletedHandler -= value; }
         }
         
         /// <remarks/>
         public event getClientCompletedEventHandler getClientCompleted {
-            add { this.hw += value; }
-            remove { this.hw -= value; }
+            add { this.getClientCompletedHandler += value; }
+            remove { this.getClientCompletedHandler -= value; }
         }
     }
 }
