@@ -46,7 +46,7 @@ Partial Public Module AppState
         Return ""
     End Function
 
-    ' State set after a key matched (Frm_Registration.2.vb/.3.vb/.4.vb).
+    ' State set after a key matched (Frm_Registration.Scramble.vb/.Scramble2018.vb/.SaveFiles.vb).
     Public RegisteredVersion As Integer
     Public insertMMData, delMMData, updMMData, SelMMData, insertMMCatData, delMMCatData, updMMCatData, SelMMCatData, SelMMSubData, SelMMAudioData, SelMMVideoData As Boolean
     Public W_formName As String = ""

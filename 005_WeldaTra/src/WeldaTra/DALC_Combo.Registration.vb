@@ -1,6 +1,6 @@
 Namespace RemoteClass
 Partial Public Class DALC_Combo
-    ' The network registration check of Frm_Registration.6.vb (CheckConnection, which nothing
+    ' The network registration check of Frm_Registration.ReadFiles.vb (CheckConnection, which nothing
     ' calls). A licence check: it refuses.
     Public Shared Function GetRemote() As GetRemotClassObject
         Return New GetRemotClassObject()

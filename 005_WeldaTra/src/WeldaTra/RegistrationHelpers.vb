@@ -36,7 +36,7 @@ Public Class cdhe
 End Class
 
 ''' <summary>
-''' Key file names of the online registration (Frm_Registration.6.vb). The names are not in the
+''' Key file names of the online registration (Frm_Registration.ReadFiles.vb). The names are not in the
 ''' code, so they stay empty and no key file is found.
 ''' </summary>
 Public Class CommFun
@@ -168,14 +168,14 @@ Public Class msgTitleLbl
     Public Const invdActKeyLbl As String = "Invalid Activation Key"
 End Class
 
-''' <summary>Licence file kinds of Frm_Registration.3.vb; their values are not in the code.</summary>
+''' <summary>Licence file kinds of Frm_Registration.Scramble2018.vb; their values are not in the code.</summary>
 Public Class ClsRForm
     Public Const DB_PLAnti15 As String = ""
     Public Const DB_PLAnti15_50 As String = ""
     Public Const REP_ANT_FORM As String = ""
 End Class
 
-' Forms opened only after a key matched (Frm_Registration.2.vb/.3.vb); they are not in the project.
+' Forms opened only after a key matched (Frm_Registration.Scramble.vb/.Scramble2018.vb); they are not in the project.
 Public Class Frm_Loading
     Inherits Form
 End Class
@@ -187,7 +187,7 @@ Public Class Frm_Login
     End Function
 End Class
 
-''' <summary>The form shown after a key matched (Frm_Registration.3.vb): the main window.</summary>
+''' <summary>The form shown after a key matched (Frm_Registration.Scramble2018.vb): the main window.</summary>
 Partial Friend NotInheritable Class SingletonHolder1844
     Public Shared Function Proc() As Form
         Return CreateWhatsNewForm()

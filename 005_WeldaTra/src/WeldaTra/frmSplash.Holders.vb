@@ -58,7 +58,7 @@ Partial Friend NotInheritable Class SingletonHolder1844
     End Function
 End Class
 
-' Used only by the key-file readers of frmSplash.8, which nothing calls; their algorithms are not in
+' Used only by the key-file readers of frmSplash.ActivationKeys, which nothing calls; their algorithms are not in
 ' the project, so they give no value.
 Partial Friend NotInheritable Class SingletonHolder2033
     Public Shared Function getSerialValue(ByVal frm As frmSplash) As Integer

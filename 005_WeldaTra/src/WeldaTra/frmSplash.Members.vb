@@ -6,7 +6,7 @@ Namespace WeldaTra
 ' can match, and the unknown names stay empty.
 Partial Public Class frmSplash
 
-#Region "State of the licence-file readers (frmSplash.2, .3)"
+#Region "State of the licence-file readers (frmSplash.ProductKey, .LicenceFiles)"
     Private strLicenseText As String
     Private strkeymadd As String
     Private strDateStr As String
@@ -22,7 +22,7 @@ Partial Public Class frmSplash
     Private str_Translate_Refnames As String
 #End Region
 
-#Region "Start-up helpers (frmSplash.3 OnFormLoad)"
+#Region "Start-up helpers (frmSplash.LicenceFiles OnFormLoad)"
     Private Sub InitializeControlArrays(ByVal frm As Form)
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class frmSplash
     End Sub
 #End Region
 
-#Region "Installation registry entry (frmSplash.4); the product's names are not in the project"
+#Region "Installation registry entry (frmSplash.Installation); the product's names are not in the project"
     Private Const CUSTOMER_LIST_ITEM As String = ""
     Private Const TITLE As String = "TITLE"
     Private Const CUSTNO As String = "CUSTNO"
@@ -91,7 +91,7 @@ Partial Public Class frmSplash
     Private Const BACKUP_REG_KEY As String = ""
 #End Region
 
-#Region "Uncalled multi-user key readers (frmSplash.6 - .9)"
+#Region "Uncalled multi-user key readers (frmSplash.MultiUserSettings, .ComboSettings, .ActivationKeys, .Scramble)"
     Private strSettings2013SMulti, strSettings2011_ComboMulti, strSettings2012_ComboMulti, strSettings2013_ComboMulti As String
     Private strGenSett2008Multi, strGenSett2009Multi, strGenSett2010Multi As String
     Private strEncrActKeySetup2008Multi, strEncrActKeySetup2009Multi, strEncrActKeySetup2010Multi As String
