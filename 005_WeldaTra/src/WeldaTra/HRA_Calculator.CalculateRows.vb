@@ -18,8 +18,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtbasic.Text)
         Dim DA As Double = Val(txtDA.Text)
         Dim grosssal As Double = Val(txtgross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt1.Text)
-        Dim HRAded As Double = Val(txtHRAtaxable1.Text)
         If chck5percent.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30668)
@@ -57,8 +55,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp1basic.Text)
         Dim DA As Double = Val(txtp1DA.Text)
         Dim grosssal As Double = Val(txtp1gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt2.Text)
-        Dim HRAded As Double = Val(txtHRAtaxable2.Text)
         If chck5percent2.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30708)
@@ -85,7 +81,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp2basic.Text)
         Dim DA As Double = Val(txtp2Da.Text)
         Dim grosssal As Double = Val(txtP2Grosssal.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt3.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable3.Text)
         If chck5percent3.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -114,7 +109,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp3basic.Text)
         Dim DA As Double = Val(txtp3da.Text)
         Dim grosssal As Double = Val(txtp3gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt4.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable4.Text)
         If chck5percent4.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -143,8 +137,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp4basic.Text)
         Dim DA As Double = Val(txtp4da.Text)
         Dim grosssal As Double = Val(txtp4gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt5.Text)
-        Dim HRAded As Double = Val(txtHRAtaxable5.Text)
         If chck5percent5.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30828)
@@ -173,7 +165,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p1.Text)
         Dim DA As Double = Val(txtb10p1.Text)
         Dim grosssal As Double = Val(txtb18p1.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt6.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable6.Text)
         If chck5percent6.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -202,7 +193,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb18basic.Text)
         Dim DA As Double = Val(txtb10da1.Text)
         Dim grosssal As Double = Val(txtb18grosssal.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt7.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable7.Text)
         If chck6percent7.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -232,7 +222,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p2.Text)
         Dim DA As Double = Val(txtb10p2.Text)
         Dim grosssal As Double = Val(txtb18p2.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt8.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable8.Text)
         If chck5percent8.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -262,7 +251,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p3.Text)
         Dim DA As Double = Val(txtb10p3.Text)
         Dim grosssal As Double = Val(txtb18p3.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt9.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable9.Text)
         If chck6percent9.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -291,7 +279,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p4.Text)
         Dim DA As Double = Val(txtb10p4.Text)
         Dim grosssal As Double = Val(txtb18p4.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt10.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable10.Text)
         If chck6percent10.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -319,7 +306,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p5.Text)
         Dim DA As Double = Val(txtb10p5.Text)
         Dim grosssal As Double = Val(txtb18p5.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt11.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable11.Text)
         If chck6percent11.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -348,7 +334,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p6.Text)
         Dim DA As Double = Val(txtb10p6.Text)
         Dim grosssal As Double = Val(txtb18p6.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt12.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable12.Text)
         If chck6percent12.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -378,7 +363,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtbasic.Text)
         Dim DA As Double = Val(txtDA.Text)
         Dim grosssal As Double = Val(txtgross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt1.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable1.Text)
         If chck5percent.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -408,7 +392,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp1basic.Text)
         Dim DA As Double = Val(txtp1DA.Text)
         Dim grosssal As Double = Val(txtp1gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt2.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable2.Text)
         If chck5percent2.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -438,7 +421,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp2basic.Text)
         Dim DA As Double = Val(txtp2Da.Text)
         Dim grosssal As Double = Val(txtP2Grosssal.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt3.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable3.Text)
         If chck5percent3.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -468,7 +450,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp3basic.Text)
         Dim DA As Double = Val(txtp3da.Text)
         Dim grosssal As Double = Val(txtp3gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt4.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable4.Text)
         If chck5percent4.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -498,7 +479,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp4basic.Text)
         Dim DA As Double = Val(txtp4da.Text)
         Dim grosssal As Double = Val(txtp4gross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt5.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable5.Text)
         If chck5percent5.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -528,7 +508,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p1.Text)
         Dim DA As Double = Val(txtb10p1.Text)
         Dim grosssal As Double = Val(txtb18p1.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt6.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable6.Text)
         If chck5percent6.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -559,7 +538,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb18basic.Text)
         Dim DA As Double = Val(txtb10da1.Text)
         Dim grosssal As Double = Val(txtb18grosssal.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt7.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable7.Text)
         If chck6percent7.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -589,7 +567,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p2.Text)
         Dim DA As Double = Val(txtb10p2.Text)
         Dim grosssal As Double = Val(txtb18p2.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt8.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable8.Text)
         If chck5percent8.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -618,7 +595,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p3.Text)
         Dim DA As Double = Val(txtb10p3.Text)
         Dim grosssal As Double = Val(txtb18p3.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt9.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable9.Text)
         If chck6percent9.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -647,7 +623,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p4.Text)
         Dim DA As Double = Val(txtb10p4.Text)
         Dim grosssal As Double = Val(txtb18p4.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt10.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable10.Text)
         If chck6percent10.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -675,7 +650,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p5.Text)
         Dim DA As Double = Val(txtb10p5.Text)
         Dim grosssal As Double = Val(txtb18p5.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt11.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable11.Text)
         If chck6percent11.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -703,7 +677,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p6.Text)
         Dim DA As Double = Val(txtb10p6.Text)
         Dim grosssal As Double = Val(txtb18p6.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt12.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable12.Text)
         If chck6percent12.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
@@ -732,7 +705,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtbasic.Text)
         Dim DA As Double = Val(txtDA.Text)
         Dim grosssal As Double = Val(txtgross.Text)
-        Dim HRAamt As Double = Val(txtHRAexempt1.Text)
         Dim HRAemp As Double = Val(txtHRAtaxable1.Text)
         If chck5percent.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city

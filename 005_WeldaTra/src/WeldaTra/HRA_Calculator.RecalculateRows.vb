@@ -20,7 +20,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox01.Text)
         Dim rentD As Double = Val(RentPaidBox01.Text)
         Dim exemptD As Double = Val(ExemptionBox01.Text)
-        Dim taxableD As Double = Val(TaxableHraBox01.Text)
 
         ' The metro radio button for the row chooses which of the two constants scales salary for
         ' this cap.
@@ -65,7 +64,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox02.Text)
         Dim rentD As Double = Val(RentPaidBox02.Text)
         Dim exemptD As Double = Val(ExemptionBox02.Text)
-        Dim taxableD As Double = Val(TaxableHraBox02.Text)
 
         If MetroRadio02.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31708)
@@ -99,7 +97,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox03.Text)
         Dim rentD As Double = Val(RentPaidBox03.Text)
         Dim exemptD As Double = Val(ExemptionBox03.Text)
-        Dim taxableD As Double = Val(TaxableHraBox03.Text)
 
         If MetroRadio03.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31748)
@@ -133,7 +130,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox04.Text)
         Dim rentD As Double = Val(RentPaidBox04.Text)
         Dim exemptD As Double = Val(ExemptionBox04.Text)
-        Dim taxableD As Double = Val(TaxableHraBox04.Text)
 
         If MetroRadio04.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31788)
@@ -167,7 +163,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox05.Text)
         Dim rentD As Double = Val(RentPaidBox05.Text)
         Dim exemptD As Double = Val(ExemptionBox05.Text)
-        Dim taxableD As Double = Val(TaxableHraBox05.Text)
 
         If MetroRadio05.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31828)
@@ -201,7 +196,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox06.Text)
         Dim rentD As Double = Val(RentPaidBox06.Text)
         Dim exemptD As Double = Val(ExemptionBox06.Text)
-        Dim taxableD As Double = Val(TaxableHraBox06.Text)
 
         If MetroRadio06.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31868)
@@ -235,7 +229,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox07.Text)
         Dim rentD As Double = Val(RentPaidBox07.Text)
         Dim exemptD As Double = Val(ExemptionBox07.Text)
-        Dim taxableD As Double = Val(TaxableHraBox07.Text)
 
         If MetroRadio07.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31908)
@@ -269,7 +262,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox08.Text)
         Dim rentD As Double = Val(RentPaidBox08.Text)
         Dim exemptD As Double = Val(ExemptionBox08.Text)
-        Dim taxableD As Double = Val(TaxableHraBox08.Text)
 
         If MetroRadio08.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31948)
@@ -303,7 +295,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox09.Text)
         Dim rentD As Double = Val(RentPaidBox09.Text)
         Dim exemptD As Double = Val(ExemptionBox09.Text)
-        Dim taxableD As Double = Val(TaxableHraBox09.Text)
 
         If MetroRadio09.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(31988)
@@ -337,7 +328,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox10.Text)
         Dim rentD As Double = Val(RentPaidBox10.Text)
         Dim exemptD As Double = Val(ExemptionBox10.Text)
-        Dim taxableD As Double = Val(TaxableHraBox10.Text)
 
         If MetroRadio10.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32028)
@@ -371,7 +361,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox11.Text)
         Dim rentD As Double = Val(RentPaidBox11.Text)
         Dim exemptD As Double = Val(ExemptionBox11.Text)
-        Dim taxableD As Double = Val(TaxableHraBox11.Text)
 
         If MetroRadio11.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32068)
@@ -405,7 +394,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox12.Text)
         Dim rentD As Double = Val(RentPaidBox12.Text)
         Dim exemptD As Double = Val(ExemptionBox12.Text)
-        Dim taxableD As Double = Val(TaxableHraBox12.Text)
 
         If MetroRadio12.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32108)
@@ -440,7 +428,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox01.Text)
         Dim rentD As Double = Val(RentPaidBox01.Text)
         Dim exemptD As Double = Val(ExemptionBox01.Text)
-        Dim taxableD As Double = Val(TaxableHraBox01.Text)
 
         If MetroRadio01.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32148)
@@ -474,7 +461,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox02.Text)
         Dim rentD As Double = Val(RentPaidBox02.Text)
         Dim exemptD As Double = Val(ExemptionBox02.Text)
-        Dim taxableD As Double = Val(TaxableHraBox02.Text)
 
         If MetroRadio02.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32188)
@@ -508,7 +494,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox03.Text)
         Dim rentD As Double = Val(RentPaidBox03.Text)
         Dim exemptD As Double = Val(ExemptionBox03.Text)
-        Dim taxableD As Double = Val(TaxableHraBox03.Text)
 
         If MetroRadio03.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32228)
@@ -542,7 +527,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox04.Text)
         Dim rentD As Double = Val(RentPaidBox04.Text)
         Dim exemptD As Double = Val(ExemptionBox04.Text)
-        Dim taxableD As Double = Val(TaxableHraBox04.Text)
 
         If MetroRadio04.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32268)
@@ -576,7 +560,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox05.Text)
         Dim rentD As Double = Val(RentPaidBox05.Text)
         Dim exemptD As Double = Val(ExemptionBox05.Text)
-        Dim taxableD As Double = Val(TaxableHraBox05.Text)
 
         If MetroRadio05.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32308)
@@ -610,7 +593,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox06.Text)
         Dim rentD As Double = Val(RentPaidBox06.Text)
         Dim exemptD As Double = Val(ExemptionBox06.Text)
-        Dim taxableD As Double = Val(TaxableHraBox06.Text)
 
         If MetroRadio06.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32348)
@@ -644,7 +626,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox07.Text)
         Dim rentD As Double = Val(RentPaidBox07.Text)
         Dim exemptD As Double = Val(ExemptionBox07.Text)
-        Dim taxableD As Double = Val(TaxableHraBox07.Text)
 
         If MetroRadio07.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32388)
@@ -678,7 +659,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox08.Text)
         Dim rentD As Double = Val(RentPaidBox08.Text)
         Dim exemptD As Double = Val(ExemptionBox08.Text)
-        Dim taxableD As Double = Val(TaxableHraBox08.Text)
 
         If MetroRadio08.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32428)
@@ -712,7 +692,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox09.Text)
         Dim rentD As Double = Val(RentPaidBox09.Text)
         Dim exemptD As Double = Val(ExemptionBox09.Text)
-        Dim taxableD As Double = Val(TaxableHraBox09.Text)
 
         If MetroRadio09.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32468)
@@ -746,7 +725,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox10.Text)
         Dim rentD As Double = Val(RentPaidBox10.Text)
         Dim exemptD As Double = Val(ExemptionBox10.Text)
-        Dim taxableD As Double = Val(TaxableHraBox10.Text)
 
         If MetroRadio10.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32508)
@@ -780,7 +758,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox11.Text)
         Dim rentD As Double = Val(RentPaidBox11.Text)
         Dim exemptD As Double = Val(ExemptionBox11.Text)
-        Dim taxableD As Double = Val(TaxableHraBox11.Text)
 
         If MetroRadio11.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32548)
@@ -814,7 +791,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox12.Text)
         Dim rentD As Double = Val(RentPaidBox12.Text)
         Dim exemptD As Double = Val(ExemptionBox12.Text)
-        Dim taxableD As Double = Val(TaxableHraBox12.Text)
 
         If MetroRadio12.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32588)
@@ -848,7 +824,6 @@ Partial Public Class HRA_Calculator
         Dim hraD As Double = Val(HraReceivedBox01.Text)
         Dim rentD As Double = Val(RentPaidBox01.Text)
         Dim exemptD As Double = Val(ExemptionBox01.Text)
-        Dim taxableD As Double = Val(TaxableHraBox01.Text)
 
         If MetroRadio01.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(32628)

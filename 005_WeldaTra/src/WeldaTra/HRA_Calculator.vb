@@ -59,14 +59,12 @@ Partial Public Class HRA_Calculator
         Dim exemptAmt As Double
         Dim rentD As Double
         Dim exemptD As Double
-        Dim taxableD As Double
 
         ' Val stops at the first character it cannot parse, so "12,000" reads as 12.
         salaryD = Val(TextBox1.Text)
         hraD = Val(TextBox13.Text)
         rentD = Val(TextBox25.Text)
         exemptD = Val(TextBox37.Text)
-        taxableD = Val(TextBox49.Text)
 
         ' The checkbox picks which of the two city-type rates applies to salary.
         If CheckBox1.Checked = True Then
@@ -108,13 +106,11 @@ Partial Public Class HRA_Calculator
         Dim exemptAmt As Double
         Dim rentD As Double
         Dim exemptD As Double
-        Dim taxableD As Double
 
         salaryD = Val(TextBox2.Text)
         hraD = Val(TextBox14.Text)
         rentD = Val(TextBox26.Text)
         exemptD = Val(TextBox38.Text)
-        taxableD = Val(TextBox50.Text)
 
         If CheckBox2.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30548)
@@ -144,13 +140,11 @@ Partial Public Class HRA_Calculator
         Dim exemptAmt As Double
         Dim rentD As Double
         Dim exemptD As Double
-        Dim taxableD As Double
 
         salaryD = Val(TextBox3.Text)
         hraD = Val(TextBox15.Text)
         rentD = Val(TextBox27.Text)
         exemptD = Val(TextBox39.Text)
-        taxableD = Val(TextBox51.Text)
 
         If CheckBox3.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30588)
@@ -180,13 +174,11 @@ Partial Public Class HRA_Calculator
         Dim exemptAmt As Double
         Dim rentD As Double
         Dim exemptD As Double
-        Dim taxableD As Double
 
         salaryD = Val(TextBox4.Text)
         hraD = Val(TextBox16.Text)
         rentD = Val(TextBox28.Text)
         exemptD = Val(TextBox40.Text)
-        taxableD = Val(TextBox52.Text)
 
         If CheckBox4.Checked = True Then
             exemptAmt = Math.Round(salaryD) * NumericConstants.GetValue(30628)
