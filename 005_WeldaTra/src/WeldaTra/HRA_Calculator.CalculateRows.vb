@@ -266,7 +266,7 @@ Partial Class HRA_Calculator
         txtHRAexempt9.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable9.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         ' The copy runs before the column-two total so the total can see any box the copy fills.
-        CopyDpToAll()
+        CopyTextBox13ToAll()
         SumColumnTwoTotal()
     End Sub
 
@@ -293,7 +293,7 @@ Partial Class HRA_Calculator
         End If
         txtHRAexempt10.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable10.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        CopyKrToRest()
+        CopyTextBox14ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -321,7 +321,7 @@ Partial Class HRA_Calculator
         End If
         txtHRAexempt11.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable11.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        CopyAivToRest()
+        CopyTextBox15ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -349,7 +349,7 @@ Partial Class HRA_Calculator
         txtHRAexempt12.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable12.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
-        CopyIyToRest()
+        CopyTextBox16ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -378,7 +378,7 @@ Partial Class HRA_Calculator
         txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
-        CopyAtdToRest()
+        CopyTextBox17ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -407,7 +407,7 @@ Partial Class HRA_Calculator
         txtHRAexempt2.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable2.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
-        CopyYoToRest()
+        CopyTextBox18ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -436,7 +436,7 @@ Partial Class HRA_Calculator
         txtHRAexempt3.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable3.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
-        CopyHcToRest()
+        CopyTextBox19ToRest()
         SumColumnTwoTotal()
     End Sub
 
@@ -465,7 +465,7 @@ Partial Class HRA_Calculator
         txtHRAexempt4.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
         txtHRAtaxable4.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
 
-        PropagateFromSourceVd()
+        PropagateFromSourceValueBoxOne()
         SumColumnTwoTotal()
     End Sub
 

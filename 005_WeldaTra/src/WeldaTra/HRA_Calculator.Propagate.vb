@@ -16,7 +16,7 @@ Partial Public Class HRA_Calculator
     ''' TextChanged, so the chained handlers set the boxes further on again. Every write carries the
     ''' same value, so the order of the lines does not change the final result.
     ''' </summary>
-    Private Sub PropagateFromSourceVd() Handles TextBox20.TextChanged
+    Private Sub PropagateFromSourceValueBoxOne() Handles TextBox20.TextChanged
         ' Val reads leading digits and stops at the first character it cannot parse. It always
         ' uses a period as the decimal mark and gives 0 for empty text. So "1,200" copies as "1",
         ' "12abc" as "12" and "12.5" as "12.5". Clearing this box writes "0" into the rest of the

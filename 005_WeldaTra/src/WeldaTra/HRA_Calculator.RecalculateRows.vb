@@ -710,7 +710,7 @@ Partial Public Class HRA_Calculator
 
         TaxableHraBox09.Text = hraD - exemptD
 
-        SpreadZbValue()
+        SpreadFromTextBox50()
         SumAllRowValues()
     End Sub
 
@@ -743,7 +743,7 @@ Partial Public Class HRA_Calculator
 
         TaxableHraBox10.Text = hraD - exemptD
 
-        SpreadHpValue()
+        SpreadFromTextBox51()
         SumAllRowValues()
     End Sub
 
@@ -776,7 +776,7 @@ Partial Public Class HRA_Calculator
 
         TaxableHraBox11.Text = hraD - exemptD
 
-        SpreadVqValue()
+        SpreadFromTextBox52()
         SumAllRowValues()
     End Sub
 
@@ -809,7 +809,7 @@ Partial Public Class HRA_Calculator
 
         TaxableHraBox12.Text = hraD - exemptD
 
-        SpreadAvjValue()
+        SpreadFromTextBox53()
         SumAllRowValues()
     End Sub
 
@@ -842,7 +842,7 @@ Partial Public Class HRA_Calculator
 
         TaxableHraBox01.Text = hraD - exemptD
 
-        SpreadTxValue()
+        SpreadFromTextBox54()
         SumAllRowValues()
     End Sub
 End Class

@@ -57,7 +57,7 @@ Partial Public Class HRA_Calculator
         ' longer changes.
         TextBox55.Text = retirel_a - oh
 
-        SpreadAonValue()
+        SpreadFromTextBox55()
         SumAllRowValues()
 
     End Sub
@@ -97,7 +97,7 @@ Partial Public Class HRA_Calculator
 
         TextBox56.Text = retirel_a - oh
 
-        SpreadAeeValue()
+        SpreadFromTextBox56()
         SumAllRowValues()
 
     End Sub
@@ -135,7 +135,7 @@ Partial Public Class HRA_Calculator
 
         TextBox57.Text = retirel_a - oh
 
-        SpreadXiValue()
+        SpreadFromTextBox57()
         SumAllRowValues()
 
     End Sub
@@ -172,7 +172,7 @@ Partial Public Class HRA_Calculator
 
         TextBox58.Text = retirel_a - oh
 
-        SpreadMxValue()
+        SpreadFromTextBox58()
         SumAllRowValues()
     End Sub
     ''' <summary>
@@ -209,7 +209,7 @@ Partial Public Class HRA_Calculator
 
         TextBox59.Text = retirel_a - oh
 
-        SpreadAatValue()
+        SpreadFromTextBox59()
         SumAllRowValues()
 
     End Sub
@@ -359,7 +359,7 @@ Partial Public Class HRA_Calculator
     ''' Same forward copy for the column TextBox13 to TextBox24. TextBox19 to TextBox24 are the
     ''' retirel_a inputs of the six rows, so this replaces them all.
     ''' </summary>
-    Private Sub CopyDpToAll()
+    Private Sub CopyTextBox13ToAll()
         TextBox14.Text = Val(TextBox13.Text)
         TextBox15.Text = Val(TextBox13.Text)
         TextBox16.Text = Val(TextBox13.Text)
@@ -376,7 +376,7 @@ Partial Public Class HRA_Calculator
     ''' From here each method starts one box later and overwrites only the boxes that follow its
     ''' source.
     ''' </summary>
-    Private Sub CopyKrToRest()
+    Private Sub CopyTextBox14ToRest()
         TextBox15.Text = Val(TextBox14.Text)
         TextBox16.Text = Val(TextBox14.Text)
         TextBox17.Text = Val(TextBox14.Text)
@@ -388,7 +388,7 @@ Partial Public Class HRA_Calculator
         TextBox23.Text = Val(TextBox14.Text)
         TextBox24.Text = Val(TextBox14.Text)
     End Sub
-    Private Sub CopyAivToRest()
+    Private Sub CopyTextBox15ToRest()
         TextBox16.Text = Val(TextBox15.Text)
         TextBox17.Text = Val(TextBox15.Text)
         TextBox18.Text = Val(TextBox15.Text)
@@ -399,7 +399,7 @@ Partial Public Class HRA_Calculator
         TextBox23.Text = Val(TextBox15.Text)
         TextBox24.Text = Val(TextBox15.Text)
     End Sub
-    Private Sub CopyIyToRest()
+    Private Sub CopyTextBox16ToRest()
         TextBox17.Text = Val(TextBox16.Text)
         TextBox18.Text = Val(TextBox16.Text)
         TextBox19.Text = Val(TextBox16.Text)
@@ -409,7 +409,7 @@ Partial Public Class HRA_Calculator
         TextBox23.Text = Val(TextBox16.Text)
         TextBox24.Text = Val(TextBox16.Text)
     End Sub
-    Private Sub CopyAtdToRest()
+    Private Sub CopyTextBox17ToRest()
         TextBox18.Text = Val(TextBox17.Text)
         TextBox19.Text = Val(TextBox17.Text)
         TextBox20.Text = Val(TextBox17.Text)
@@ -418,7 +418,7 @@ Partial Public Class HRA_Calculator
         TextBox23.Text = Val(TextBox17.Text)
         TextBox24.Text = Val(TextBox17.Text)
     End Sub
-    Private Sub CopyYoToRest()
+    Private Sub CopyTextBox18ToRest()
         TextBox19.Text = Val(TextBox18.Text)
         TextBox20.Text = Val(TextBox18.Text)
         TextBox21.Text = Val(TextBox18.Text)
@@ -426,7 +426,7 @@ Partial Public Class HRA_Calculator
         TextBox23.Text = Val(TextBox18.Text)
         TextBox24.Text = Val(TextBox18.Text)
     End Sub
-    Private Sub CopyHcToRest()
+    Private Sub CopyTextBox19ToRest()
         TextBox20.Text = Val(TextBox19.Text)
         TextBox21.Text = Val(TextBox19.Text)
         TextBox22.Text = Val(TextBox19.Text)

@@ -9,7 +9,7 @@ Partial Public Class HRA_Calculator
     ''' there. Calling an earlier Spread method after a later one undoes the later month's copy.
     ''' Text passed through Val is stored as its number, so non-numeric input becomes "0".
     ''' </summary>
-    Private Sub SpreadZbValue()
+    Private Sub SpreadFromTextBox50()
         TextBox51.Text = Val(TextBox50.Text)
         TextBox52.Text = Val(TextBox50.Text)
         TextBox53.Text = Val(TextBox50.Text)
@@ -23,9 +23,9 @@ Partial Public Class HRA_Calculator
     End Sub
 
     ''' <summary>
-    ''' Same copy as SpreadZbValue, starting one box later with TextBox51 as the source.
+    ''' Same copy as SpreadFromTextBox50, starting one box later with TextBox51 as the source.
     ''' </summary>
-    Private Sub SpreadHpValue()
+    Private Sub SpreadFromTextBox51()
         TextBox52.Text = Val(TextBox51.Text)
         TextBox53.Text = Val(TextBox51.Text)
         TextBox54.Text = Val(TextBox51.Text)
@@ -41,7 +41,7 @@ Partial Public Class HRA_Calculator
     ''' Same copy with TextBox52 as the source. Each Spread method in this run fills only the boxes
     ''' after its own source.
     ''' </summary>
-    Private Sub SpreadVqValue()
+    Private Sub SpreadFromTextBox52()
         TextBox53.Text = Val(TextBox52.Text)
         TextBox54.Text = Val(TextBox52.Text)
         TextBox55.Text = Val(TextBox52.Text)
@@ -52,7 +52,7 @@ Partial Public Class HRA_Calculator
         TextBox60.Text = Val(TextBox52.Text)
     End Sub
 
-    Private Sub SpreadAvjValue()
+    Private Sub SpreadFromTextBox53()
         TextBox54.Text = Val(TextBox53.Text)
         TextBox55.Text = Val(TextBox53.Text)
         TextBox56.Text = Val(TextBox53.Text)
@@ -62,7 +62,7 @@ Partial Public Class HRA_Calculator
         TextBox60.Text = Val(TextBox53.Text)
     End Sub
 
-    Private Sub SpreadTxValue()
+    Private Sub SpreadFromTextBox54()
         TextBox55.Text = Val(TextBox54.Text)
         TextBox56.Text = Val(TextBox54.Text)
         TextBox57.Text = Val(TextBox54.Text)
@@ -71,7 +71,7 @@ Partial Public Class HRA_Calculator
         TextBox60.Text = Val(TextBox54.Text)
     End Sub
 
-    Private Sub SpreadAonValue()
+    Private Sub SpreadFromTextBox55()
         TextBox56.Text = Val(TextBox55.Text)
         TextBox57.Text = Val(TextBox55.Text)
         TextBox58.Text = Val(TextBox55.Text)
@@ -79,20 +79,20 @@ Partial Public Class HRA_Calculator
         TextBox60.Text = Val(TextBox55.Text)
     End Sub
 
-    Private Sub SpreadAeeValue()
+    Private Sub SpreadFromTextBox56()
         TextBox57.Text = Val(TextBox56.Text)
         TextBox58.Text = Val(TextBox56.Text)
         TextBox59.Text = Val(TextBox56.Text)
         TextBox60.Text = Val(TextBox56.Text)
     End Sub
 
-    Private Sub SpreadXiValue()
+    Private Sub SpreadFromTextBox57()
         TextBox58.Text = Val(TextBox57.Text)
         TextBox59.Text = Val(TextBox57.Text)
         TextBox60.Text = Val(TextBox57.Text)
     End Sub
 
-    Private Sub SpreadMxValue()
+    Private Sub SpreadFromTextBox58()
         TextBox59.Text = Val(TextBox58.Text)
         TextBox60.Text = Val(TextBox58.Text)
     End Sub
@@ -100,7 +100,7 @@ Partial Public Class HRA_Calculator
     ''' <summary>
     ''' Last of the run. TextBox60 has no later box, so it is never a source.
     ''' </summary>
-    Private Sub SpreadAatValue()
+    Private Sub SpreadFromTextBox59()
         TextBox60.Text = Val(TextBox59.Text)
     End Sub
 
