@@ -3,7 +3,7 @@
 Namespace Support
 Partial Module NetworkApi
     ''' <summary>Adds the computer names found on the network to the list (this machine only here).</summary>
-    Public Sub gdm(ByVal lv As ListView)
+    Public Sub AddNetworkComputers(ByVal lv As ListView)
         Dim name As String = Environment.MachineName.ToUpper()
         For Each item As ListViewItem In lv.Items
             If item.Text.ToUpper() = name Then Exit Sub
@@ -13,7 +13,7 @@ Partial Module NetworkApi
     ''' <summary>Second pass of the capped fill; its job is not in the project (does nothing).</summary>
     Public Sub pgx(ByVal lv As ListView)
     End Sub
-    ''' <summary>Server names for frm_Database_Setup's server box (same enumeration as gdm).</summary>
+    ''' <summary>Server names for frm_Database_Setup's server box (same enumeration as AddNetworkComputers).</summary>
     Public Function GetServerNameList(ByVal box As ComboBox) As Object
         Dim name As String = Environment.MachineName.ToUpper()
         If Not box.Items.Contains(name) Then box.Items.Add(name)

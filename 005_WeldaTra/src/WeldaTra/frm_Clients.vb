@@ -136,10 +136,10 @@ Public Class frm_Clients
     Private Sub btn_FillComputer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_FillComputer.Click
         If Btn_TestConnection.Text <> ResourceCache.eji(27179) Then
             ComputerCount = AppState.pfv()
-            NetworkApi.gdm(Me.lvw_databases)
+            NetworkApi.AddNetworkComputers(Me.lvw_databases)
             NetworkApi.pgx(Me.lvw_databases)
         Else
-            NetworkApi.gdm(Me.lvw_databases)
+            NetworkApi.AddNetworkComputers(Me.lvw_databases)
         End If
     End Sub
 

@@ -41,7 +41,7 @@ Public Class frm_OrgListMVAT
             If CoverID = "" Then
                 lbl_TaxLocation.Text = "No Cover has been selected"
             Else
-                If Not peo() Then
+                If Not LoadOrganisationList() Then
                     btn_NewOrg_Click(sender, e)
                 End If
                 lbl_TaxLocation.Text = "Support Centre | " & CoverID
@@ -197,7 +197,7 @@ Public Class frm_OrgListMVAT
     End Sub
 #End Region
 
-    Private Function peo() As Boolean
+    Private Function LoadOrganisationList() As Boolean
         Try
             LogException("Locating Organisations...")
             If Not IO.File.Exists(Application.StartupPath & "\ComboExeLog.txt") Then
