@@ -25,12 +25,12 @@ Public Class WebButton
     End Sub
 
     Private Sub WebButton_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Right (39) and Down (40) move to the next control; Left (37) and Up (38) move to the
+        ' Right and Down move to the next control; Left and Up move to the
         ' previous one.
-        If e.KeyValue = 39 Or e.KeyValue = 40 Then
+        If e.KeyValue = Keys.Right Or e.KeyValue = Keys.Down Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.Handled = True
-        ElseIf e.KeyValue = 37 Or e.KeyValue = 38 Then
+        ElseIf e.KeyValue = Keys.Left Or e.KeyValue = Keys.Up Then
             e.Handled = True
             System.Windows.Forms.SendKeys.Send("+{Tab}")
         End If

@@ -178,7 +178,7 @@ Public Class WebComboBox
         ' Every arrow key is marked handled while this option is on, so arrows never move the
         ' caret or change the selected item. Focus moves only from the text edges.
         If Me.mobjOnLeftRightMoveFocus Then
-            If e.KeyValue = 37 Or e.KeyValue = 38 Then
+            If e.KeyValue = Keys.Left Or e.KeyValue = Keys.Up Then
                 ' Left or Up with the caret at the start and nothing selected goes to the
                 ' previous control.
                 If Me.SelectionStart = 0 And Me.SelectionLength = 0 Then
@@ -187,7 +187,7 @@ Public Class WebComboBox
                 Else
                     e.Handled = True
                 End If
-            ElseIf e.KeyValue = 39 Or e.KeyValue = 40 Then
+            ElseIf e.KeyValue = Keys.Right Or e.KeyValue = Keys.Down Then
                 ' Right or Down with the caret after the last character and nothing selected goes to
                 ' the next control.
                 If Me.SelectionStart = Len(MyBase.Text) And Me.SelectionLength = 0 Then

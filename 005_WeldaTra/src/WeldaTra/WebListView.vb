@@ -156,7 +156,7 @@ Public Class WebListView
         ' 38 is Up, 39 Right and 40 Down. Up moves only with the caret at the start; Right and
         ' Down only with it at the end. At the first or last row the index is out of range, the
         ' exception is caught, and nothing moves.
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
 
             If Ext_TextBox.SelectionStart = 0 Then
                 If (SelectedItems.Count > 0) Then
@@ -183,7 +183,7 @@ Public Class WebListView
             Dim a As Boolean = TextBox.Focus()
         End If
 
-        If e.KeyCode = 39 Or e.KeyCode = 40 Then
+        If e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Then
             If Ext_TextBox.SelectionStart = CType(Ext_TextBox, System.Windows.Forms.TextBox).Text.Length Then
                 If (SelectedItems.Count > 0) Then
                     Dim index_item As Integer = SelectedItems(0).Index
