@@ -153,7 +153,7 @@ Public Class WebListView
     End Sub
 
     Private Sub _KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Ext_TextBox.KeyUp
-        ' 38 is Up, 39 Right and 40 Down. Up moves only with the caret at the start; Right and
+        ' Up moves only with the caret at the start; Right and
         ' Down only with it at the end. At the first or last row the index is out of range, the
         ' exception is caught, and nothing moves.
         If e.KeyCode = Keys.Up Then
