@@ -349,7 +349,7 @@ Namespace DBService
                 SqlCmnd.CommandType = request.CommandType
                 For Each prm As DataParameter In request.Parameter
                     objParam = BuildParameterMySql(prm)
-                    Dim o As MySql.Data.MySqlClient.MySqlParameter = SqlCmnd.Parameters.Add(objParam)
+                    SqlCmnd.Parameters.Add(objParam)
                 Next
 
                 request.Transactional = True
@@ -364,7 +364,7 @@ Namespace DBService
                 Catch ex As Exception
                     flag = False
                     objCon.Close()
-                    Dim tst As Boolean = ShowError(SqlCmnd.CommandText + "Error : " + ex.Message, "ExecuteNonQuery")
+                    ShowError(SqlCmnd.CommandText + "Error : " + ex.Message, "ExecuteNonQuery")
                 Finally
                     If request.Transactional = True Then
 
@@ -440,7 +440,7 @@ Namespace DBService
                     Dim DocXml As MySql.Data.MySqlClient.MySqlParameter = New MySql.Data.MySqlClient.MySqlParameter("@doc", MySql.Data.MySqlClient.MySqlDbType.String)
                     DocXml.Value = CStr(par1.ToString())
                     DocXml.Direction = ParameterDirection.Input
-                    Dim k As MySql.Data.MySqlClient.MySqlParameter = cmd.Parameters.Add(DocXml)
+                    cmd.Parameters.Add(DocXml)
                     cmd.CommandType = CommandType.StoredProcedure
                     Dim no As Integer
                     no = cmd.ExecuteNonQuery()
@@ -449,7 +449,7 @@ Namespace DBService
                     Exit Function
                 End If
             Catch ex As Exception
-                Dim tst As Boolean = ShowError(strSQL + "Error : " + ex.Message, "ExecuteProcedureXml")
+                ShowError(strSQL + "Error : " + ex.Message, "ExecuteProcedureXml")
                 ' Errors return 0, which looks the same as a call that affected no rows.
                 Return 0
             Finally

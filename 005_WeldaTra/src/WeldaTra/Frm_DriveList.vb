@@ -66,7 +66,7 @@ Public Class Frm_DriveList
                 If lstItm.Checked = True Then
                     Select Case True
                         Case Not IO.Directory.Exists(lstItm.Tag & ":\Brasatia")
-                            Dim mss As MsgBoxResult = MsgBox("You haven't chosen the drive on which you had previousely used during your last 'SERVER INSTALLATION'." & vbNewLine & "Please Use the same Drive.", MsgBoxStyle.Exclamation, "Note")
+                            MsgBox("You haven't chosen the drive on which you had previousely used during your last 'SERVER INSTALLATION'." & vbNewLine & "Please Use the same Drive.", MsgBoxStyle.Exclamation, "Note")
                             Exit Sub
                     End Select
                 End If
@@ -95,7 +95,7 @@ Public Class Frm_DriveList
                     swt.Close()
                     swt.Dispose()
                     Me.Close()
-                    Dim statuz As Boolean = Support.AppState.GetInfo(False)
+                    Support.AppState.GetInfo(False)
             End Select
         Next
         ' Showed stays False only when no drive is checked, and then no file is written.

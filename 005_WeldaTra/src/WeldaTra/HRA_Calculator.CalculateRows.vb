@@ -81,7 +81,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp2basic.Text)
         Dim DA As Double = Val(txtp2Da.Text)
         Dim grosssal As Double = Val(txtP2Grosssal.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable3.Text)
         If chck5percent3.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30748)
@@ -109,7 +108,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp3basic.Text)
         Dim DA As Double = Val(txtp3da.Text)
         Dim grosssal As Double = Val(txtp3gross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable4.Text)
         If chck5percent4.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30788)
@@ -165,7 +163,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p1.Text)
         Dim DA As Double = Val(txtb10p1.Text)
         Dim grosssal As Double = Val(txtb18p1.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable6.Text)
         If chck5percent6.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30868)
@@ -193,7 +190,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb18basic.Text)
         Dim DA As Double = Val(txtb10da1.Text)
         Dim grosssal As Double = Val(txtb18grosssal.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable7.Text)
         If chck6percent7.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30908)
@@ -222,7 +218,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p2.Text)
         Dim DA As Double = Val(txtb10p2.Text)
         Dim grosssal As Double = Val(txtb18p2.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable8.Text)
         If chck5percent8.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30948)
@@ -251,7 +246,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p3.Text)
         Dim DA As Double = Val(txtb10p3.Text)
         Dim grosssal As Double = Val(txtb18p3.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable9.Text)
         If chck6percent9.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(30988)
@@ -279,7 +273,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p4.Text)
         Dim DA As Double = Val(txtb10p4.Text)
         Dim grosssal As Double = Val(txtb18p4.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable10.Text)
         If chck6percent10.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31028)
@@ -306,7 +299,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p5.Text)
         Dim DA As Double = Val(txtb10p5.Text)
         Dim grosssal As Double = Val(txtb18p5.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable11.Text)
         If chck6percent11.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31068)
@@ -334,7 +326,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p6.Text)
         Dim DA As Double = Val(txtb10p6.Text)
         Dim grosssal As Double = Val(txtb18p6.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable12.Text)
         If chck6percent12.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31108)
@@ -363,7 +354,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtbasic.Text)
         Dim DA As Double = Val(txtDA.Text)
         Dim grosssal As Double = Val(txtgross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable1.Text)
         If chck5percent.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31148)
@@ -392,7 +382,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp1basic.Text)
         Dim DA As Double = Val(txtp1DA.Text)
         Dim grosssal As Double = Val(txtp1gross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable2.Text)
         If chck5percent2.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31188)
@@ -421,7 +410,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp2basic.Text)
         Dim DA As Double = Val(txtp2Da.Text)
         Dim grosssal As Double = Val(txtP2Grosssal.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable3.Text)
         If chck5percent3.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31228)
@@ -450,7 +438,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp3basic.Text)
         Dim DA As Double = Val(txtp3da.Text)
         Dim grosssal As Double = Val(txtp3gross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable4.Text)
         If chck5percent4.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31268)
@@ -479,7 +466,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtp4basic.Text)
         Dim DA As Double = Val(txtp4da.Text)
         Dim grosssal As Double = Val(txtp4gross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable5.Text)
         If chck5percent5.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31308)
@@ -508,7 +494,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p1.Text)
         Dim DA As Double = Val(txtb10p1.Text)
         Dim grosssal As Double = Val(txtb18p1.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable6.Text)
         If chck5percent6.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31348)
@@ -538,7 +523,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb18basic.Text)
         Dim DA As Double = Val(txtb10da1.Text)
         Dim grosssal As Double = Val(txtb18grosssal.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable7.Text)
         If chck6percent7.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31388)
@@ -567,7 +551,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p2.Text)
         Dim DA As Double = Val(txtb10p2.Text)
         Dim grosssal As Double = Val(txtb18p2.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable8.Text)
         If chck5percent8.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31428)
@@ -595,7 +578,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p3.Text)
         Dim DA As Double = Val(txtb10p3.Text)
         Dim grosssal As Double = Val(txtb18p3.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable9.Text)
         If chck6percent9.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31468)
@@ -623,7 +605,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p4.Text)
         Dim DA As Double = Val(txtb10p4.Text)
         Dim grosssal As Double = Val(txtb18p4.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable10.Text)
         If chck6percent10.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31508)
@@ -650,7 +631,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p5.Text)
         Dim DA As Double = Val(txtb10p5.Text)
         Dim grosssal As Double = Val(txtb18p5.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable11.Text)
         If chck6percent11.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31548)
@@ -677,7 +657,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtb5p6.Text)
         Dim DA As Double = Val(txtb10p6.Text)
         Dim grosssal As Double = Val(txtb18p6.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable12.Text)
         If chck6percent12.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31588)
@@ -705,7 +684,6 @@ Partial Class HRA_Calculator
         Dim basic As Double = Val(txtbasic.Text)
         Dim DA As Double = Val(txtDA.Text)
         Dim grosssal As Double = Val(txtgross.Text)
-        Dim HRAemp As Double = Val(txtHRAtaxable1.Text)
         If chck5percent.Checked = True Then
             'this is for HRA Calculation if employee office is in metro city
             HRA = Math.Round(basic) * NumericConstants.GetValue(31628)

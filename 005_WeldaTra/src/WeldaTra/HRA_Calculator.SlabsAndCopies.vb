@@ -21,7 +21,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox31.Text)
         Dim oh As Double = Val(TextBox43.Text)
 
-        Dim ht As Double = Val(TextBox55.Text)
 
         ' Checked selects the 50% rate; unchecked falls back to 40%. Each row has its own radio
         ' button.
@@ -77,7 +76,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox32.Text)
         Dim oh As Double = Val(TextBox44.Text)
 
-        Dim ht As Double = Val(TextBox56.Text)
 
         If RadioButton9.Checked = True Then
 
@@ -115,7 +113,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox33.Text)
         Dim oh As Double = Val(TextBox45.Text)
 
-        Dim ht As Double = Val(TextBox57.Text)
 
         If RadioButton10.Checked = True Then
 
@@ -153,7 +150,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox34.Text)
         Dim oh As Double = Val(TextBox46.Text)
 
-        Dim ht As Double = Val(TextBox58.Text)
         If RadioButton8.Checked = True Then
 
 
@@ -189,7 +185,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox35.Text)
         Dim oh As Double = Val(TextBox47.Text)
 
-        Dim ht As Double = Val(TextBox59.Text)
 
         If RadioButton18.Checked = True Then
 
@@ -227,7 +222,6 @@ Partial Public Class HRA_Calculator
         Dim bf1_a As Double = Val(TextBox36.Text)
         Dim oh As Double = Val(TextBox48.Text)
 
-        Dim ht As Double = Val(TextBox60.Text)
 
         If RadioButton16.Checked = True Then
 

@@ -359,7 +359,6 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived1.Text)
         Dim rentPaid As Double = Val(RentPaid1.Text)
         Dim exempt As Double = Val(HraExempt1.Text)
-        Dim taxable As Double = Val(TextBox49.Text)
 
         If CheckBox1.Checked = True Then
             ' Basic is rounded before it is multiplied, but the rent deduction below rounds the
@@ -402,7 +401,6 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived2.Text)
         Dim rentPaid As Double = Val(RentPaid2.Text)
         Dim exempt As Double = Val(HraExempt2.Text)
-        Dim taxable As Double = Val(TextBox50.Text)
 
         If CheckBox2.Checked = True Then
             maxCityBasic = Math.Round(basic) * NumericConstants.GetDouble(33476)
@@ -432,7 +430,6 @@ Partial Public Class HRA_Calculator
         Dim hraReceived As Double = Val(HraReceived3.Text)
         Dim rentPaid As Double = Val(RentPaid3.Text)
         Dim exempt As Double = Val(HraExempt3.Text)
-        Dim taxable As Double = Val(TextBox51.Text)
 
         If CheckBox3.Checked = True Then
             maxCityBasic = Math.Round(basic) * NumericConstants.GetDouble(33516)

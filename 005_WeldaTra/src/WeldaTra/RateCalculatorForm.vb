@@ -74,7 +74,7 @@ Public Class RateCalculatorForm
                 TextBox4.Text = Math.Round(Monthly_Emi_Calculation)
             End If
         Else
-            Dim msg As MsgBoxResult = MsgBox("Please Insert Value In All Field", MsgBoxStyle.OkOnly, "   Calculator")
+            MsgBox("Please Insert Value In All Field", MsgBoxStyle.OkOnly, "   Calculator")
         End If
     End Sub
     Private Function check_balnk_text() As Boolean

@@ -53,7 +53,7 @@ Public Class ResizeControls
                 Frm.SubItems(i).Height = ctl.Height
                 Frm.SubItems(i).Width = ctl.Width
                 If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Or TypeOf ctl Is TabControl Or TypeOf ctl Is TabPage Then
-                    Dim gg As Object = ReadKids(ctl, Frm.SubItems(i), levels & "  ")
+                    ReadKids(ctl, Frm.SubItems(i), levels & "  ")
                 End If
                 i += 1
                 Frm.SubItemCount = i
@@ -81,7 +81,7 @@ Public Class ResizeControls
 
                         ' Panel, PictureBox, GroupBox, TabControl and TabPage children are recursed into here.
                         If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Or TypeOf ctl Is TabControl Or TypeOf ctl Is TabPage Then
-                            Dim gg As Object = SetKids(ctl, Frm.SubItems(i), levels & "  ")
+                            SetKids(ctl, Frm.SubItems(i), levels & "  ")
                         End If
                     End If
                 End If
@@ -111,7 +111,7 @@ Public Class ResizeControls
                 Items(i).Width = ctl.Width
 
                 If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Or TypeOf ctl Is TabControl Or TypeOf ctl Is TabPage Then
-                    Dim gg As Object = ReadKids(ctl, Items(i), "  ")
+                    ReadKids(ctl, Items(i), "  ")
                 End If
 
                 i += 1
@@ -148,7 +148,7 @@ Public Class ResizeControls
                             ctl.Height = Items(i).Height * HeightRatio
                         End If
                         If TypeOf ctl Is Panel Or TypeOf ctl Is PictureBox Or TypeOf ctl Is GroupBox Or TypeOf ctl Is TabControl Or TypeOf ctl Is TabPage Then
-                            Dim gg As Object = SetKids(ctl, Items(i), "  ")
+                            SetKids(ctl, Items(i), "  ")
                         End If
                         cls_Center.WidthRatio = WidthRatio
                     End If

@@ -166,7 +166,7 @@ Public Class WebListView
 
                         ' Selecting raises SelectedIndexChanged, which also calls ProcessTask.
                         Items(index_item - 1).Selected = 1
-                        Dim x As Object = ProcessTask()
+                        ProcessTask()
 
                     Catch
                     End Try
@@ -180,7 +180,7 @@ Public Class WebListView
                 End If
 
             End If
-            Dim a As Boolean = TextBox.Focus()
+            TextBox.Focus()
         End If
 
         If e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Then
@@ -205,7 +205,7 @@ Public Class WebListView
 
 
             End If
-            Dim b As Boolean = TextBox.Focus()
+            TextBox.Focus()
         End If
     End Sub
 
@@ -221,10 +221,10 @@ Public Class WebListView
                 event_throw = 1
                 CType(TextBox, System.Windows.Forms.TextBox).Text = selectedX.SubItems(Me.edit_colum).Text
                 event_throw = 0
-                Dim PS As Boolean = TextBox.Focus()
+                TextBox.Focus()
 
             End If
-            Dim PS1 As Boolean = TextBox.Focus()
+            TextBox.Focus()
         Catch ex As Exception
 
         End Try

@@ -1039,7 +1039,7 @@ Public Class WebTextBox
     ''' The balloon is created for this control's handle and shown at x 0, y Top + Height.
     ''' </summary>
     Function ShowTip(ByRef ToolTipName As CBalloonToolTip)
-        Dim E_Created As Boolean = ToolTipName.CreateTip(Me.Handle.ToInt32)
+        ToolTipName.CreateTip(Me.Handle.ToInt32)
         ToolTipName.ShowBalloon(0, Me.Height + Me.Top, Me.Handle.ToInt32)
     End Function
 

@@ -53,7 +53,7 @@ Public Class frmCalculator
         frm.txtData.Text = value
         frm.sayi1 = Val(frm.txtData.Text)
         frm.sayi2 = frm.sayi1
-        Dim rslt As DialogResult = frm.ShowDialog()
+        frm.ShowDialog()
         Return mesaj
     End Function
 

@@ -173,7 +173,7 @@ Public Class frm_Database_Setup
         ' CreateDirectory also creates any missing parent folders.
         If Not System.IO.Directory.Exists(path) Then
             'create directory if directory doesn't exist
-            Dim dir As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(path)
+            System.IO.Directory.CreateDirectory(path)
         End If
         createConfig = WriteConfigFile(userID, password, serverName, path)
 
@@ -205,7 +205,7 @@ Public Class frm_Database_Setup
 
         ' Populate computer name by using GetServerNameList Function
 
-        Dim serverList As Object = GetServerNameList(txt_ServerName)
+        GetServerNameList(txt_ServerName)
         RDB_MultiUser.Checked = True
     End Sub
 

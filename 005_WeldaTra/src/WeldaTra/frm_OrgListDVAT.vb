@@ -30,9 +30,9 @@ Public Class frm_OrgListDVAT
         Try
 
 
-            Dim objReadLog As Object = rs.ReadPositions(Me)
-            Dim objSetLog As Object = rs.SetPositions(Me)
-            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
+            rs.ReadPositions(Me)
+            rs.SetPositions(Me)
+            AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
             ' KeyPreview lets the form see Escape even when a child control has focus.
             Me.KeyPreview = True
@@ -47,7 +47,7 @@ Public Class frm_OrgListDVAT
                 ' The popup path reads through the company connection, and the other path reads
                 ' through the master connection. Both fill the same list the same way.
                 If AppState.gblnIsPopUp = False Then
-                    Dim bln As Boolean = FolderExists(AppState.gCompanyname & "\Backup", "<backup folder>", "<backup file>", "<master connection string>")
+                    FolderExists(AppState.gCompanyname & "\Backup", "<backup folder>", "<backup file>", "<master connection string>")
                     fillcombo()
                 Else
                     AppSettings.fillOrg()
@@ -81,10 +81,10 @@ Public Class frm_OrgListDVAT
                 For Each row As DataRow In dsOrg.Tables(0).Rows
                     Dim lvw As ListViewItem
                     lvw = Me.LVW_CompanyList.Items.Add(AppUtils.checkNull(row("Company Code")))
-                    Dim sub2 As ListViewItem.ListViewSubItem = lvw.SubItems.Add(AppUtils.checkNull(row("Company Name")))
-                    Dim sub3 As ListViewItem.ListViewSubItem = lvw.SubItems.Add(AppUtils.checkNull(row("Address")))
+                    lvw.SubItems.Add(AppUtils.checkNull(row("Company Name")))
+                    lvw.SubItems.Add(AppUtils.checkNull(row("Address")))
                     lvw.SubItems.Add(AppUtils.checkNull(row("Email")))
-                    Dim sub5 As ListViewItem.ListViewSubItem = lvw.SubItems.Add(AppUtils.checkNull(row("Phone No")))
+                    lvw.SubItems.Add(AppUtils.checkNull(row("Phone No")))
 
                     ' Even rows are tinted, so rows 0, 2 and 4 are shaded and rows 1, 3 and 5 keep
                     ' the default colour.
@@ -110,7 +110,7 @@ Public Class frm_OrgListDVAT
             cmd.CommandTimeout = 0
             cmd.CommandType = CommandType.Text
 
-            Dim bln As Boolean = DALC.OpenConnection(cn)
+            DALC.OpenConnection(cn)
             If DALC.IsConnected(cn) = True Then
               Try
                 Dim dsOrg As New DataSet
@@ -123,7 +123,7 @@ Public Class frm_OrgListDVAT
                         lvw = Me.LVW_CompanyList.Items.Add(AppUtils.checkNull(row("Company Code")))
 
                         lvw.SubItems.Add(AppUtils.checkNull(row("Company Name")))
-                        Dim sub3 As ListViewItem.ListViewSubItem = lvw.SubItems.Add(AppUtils.checkNull(row("Address")))
+                        lvw.SubItems.Add(AppUtils.checkNull(row("Address")))
                         lvw.SubItems.Add(AppUtils.checkNull(row("Email")))
                         lvw.SubItems.Add(AppUtils.checkNull(row("Phone No")))
                         If intCounter Mod 2 = 0 Then
@@ -248,7 +248,7 @@ Public Class frm_OrgListDVAT
 
         If AppState.gCompanyname = "" Then
             lbl_DVATLocation.Text = "Current Organization Name Is Not Defined."
-            Dim msgResult1 As MsgBoxResult = MsgBox("Current Organization Name Is Not Defined.", MsgBoxStyle.Exclamation, "Company List")
+            MsgBox("Current Organization Name Is Not Defined.", MsgBoxStyle.Exclamation, "Company List")
             Exit Sub
         End If
         Dim cmd As String = ""
@@ -263,7 +263,7 @@ Public Class frm_OrgListDVAT
             ' Without the tool in the Backup folder, the user is sent to choose the database
             ' location instead of launching anything.
             If File.Exists(AppState.gCompanyname & "\Backup\Modify.Exe") Then
-                Dim n As Integer = Shell(cmd, AppWinStyle.MaximizedFocus, False)
+                Shell(cmd, AppWinStyle.MaximizedFocus, False)
                 AppState.frmOrgList.Show()
                 Me.Close()
             Else

@@ -36,7 +36,7 @@ Public Class frm_OrgListMVAT
             DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
             ReSizeControl.ReadPositions(Me)
-            Dim IsResized As Object = ReSizeControl.SetPositions(Me)
+            ReSizeControl.SetPositions(Me)
             Me.KeyPreview = True
             If CoverID = "" Then
                 lbl_TaxLocation.Text = "No Cover has been selected"
@@ -167,7 +167,7 @@ Public Class frm_OrgListMVAT
     Private Sub btn_NewOrg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_NewOrg.Click
         If CoverID = "" Then
             lbl_TaxLocation.Text = "No Cover has been selected"
-            Dim msgresult As MsgBoxResult = MsgBox("No Cover has been selected", MsgBoxStyle.Exclamation, ThisVersion)
+            MsgBox("No Cover has been selected", MsgBoxStyle.Exclamation, ThisVersion)
             Exit Sub
         End If
 
@@ -229,7 +229,7 @@ Public Class frm_OrgListMVAT
             End Try
 
             If OrgListArray.Count > 1 Then
-                Dim sucess As Boolean = DBTools.setpayloadSize(DBTools.SQLConn(DBGet), OrgListArray.Count)
+                DBTools.setpayloadSize(DBTools.SQLConn(DBGet), OrgListArray.Count)
             End If
             LVW_CompanyList.Items.Clear()
 
@@ -239,8 +239,8 @@ Public Class frm_OrgListMVAT
                     NewOrg = OrgListArray.Item(i)
                     Dim Lvi As ListViewItem = LVW_CompanyList.Items.Add(CStr(NewOrg.ID))
                     Lvi.SubItems.Add(NewOrg.OrgName)
-                    Dim colOrgAdd As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(NewOrg.OrgAdd)
-                    Dim colOrgFName As ListViewItem.ListViewSubItem = Lvi.SubItems.Add(NewOrg.Email)
+                    Lvi.SubItems.Add(NewOrg.OrgAdd)
+                    Lvi.SubItems.Add(NewOrg.Email)
                     Lvi.SubItems.Add(NewOrg.Phone1)
                     XMLString.Append(ClsTaxList.GetOrgXmlValue(NewOrg))
 
@@ -250,7 +250,6 @@ Public Class frm_OrgListMVAT
                 LogException("PEO list : " & ex.Message)
             End Try
             XMLString.Append("</root>")
-            Dim payloadFilePath As String = CleanText(CoverID)
             If (IO.File.Exists(CoverID & "\payload.log")) = False Then
                 Try
                     Dim writer As New StreamWriter(CoverID & "\payload.nlog")

@@ -30,7 +30,7 @@ Public Class frm_OrgListServiceTax
             ResCtl.ReadPositions(Me)
             ResCtl.SetPositions(Me)
 
-            Dim objStyle As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
+            AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
 
             Me.KeyPreview = True
@@ -57,7 +57,7 @@ Public Class frm_OrgListServiceTax
                     End If
 
                 Else
-                    Dim Ist As Boolean = CheckTaxPathIsNothing(MainPathMDB & "\ServiceTax.acc", "", "", sCmpServiceTax)
+                    CheckTaxPathIsNothing(MainPathMDB & "\ServiceTax.acc", "", "", sCmpServiceTax)
                     'Service in Vfp
                     fpBuilder = FP_DATA_FETCH()
                     If Not fpBuilder Is Nothing Then
@@ -156,7 +156,7 @@ Public Class frm_OrgListServiceTax
                 st = MainPathMDB & strAm_OrgID & SelOrgPath & strWithSpaceU & userName
             End If
 
-            Dim i As Int32 = Shell(st, AppWinStyle.NormalFocus, False, 0)
+            Shell(st, AppWinStyle.NormalFocus, False, 0)
             frmMainService.Show()
             Me.Close()
         Catch ex As Exception
@@ -169,7 +169,7 @@ Public Class frm_OrgListServiceTax
         Try
             If MainPathMDB = "" Then
                 lbl_Main.Text = sErrNotAssignedService
-                Dim res As MsgBoxResult = MsgBox(sErrNotAssignedService, vbApplicationModal, sMsgWarning)
+                MsgBox(sErrNotAssignedService, vbApplicationModal, sMsgWarning)
                 Exit Sub
             End If
 

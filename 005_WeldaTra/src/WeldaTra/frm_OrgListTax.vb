@@ -61,7 +61,7 @@ Public Class frm_OrgListTax
             End Try
 
             If objColl.Count > 1 Then
-                Dim Pressed As Boolean = ClsTaxList.TestDateCollection(_oGetDal_Tax.Organization_DALC_Object(), objColl.Count)
+                ClsTaxList.TestDateCollection(_oGetDal_Tax.Organization_DALC_Object(), objColl.Count)
             End If
 
             LVW_CompanyList.Items.Clear()
@@ -72,17 +72,16 @@ Public Class frm_OrgListTax
                 For loop_i = 0.0 To objColl.Count - 1
                     oCOrgTax = CType(objColl.Item(CInt(loop_i)), RemoteClass.Entity.Organisation)
                     Dim item As ListViewItem = Me.LVW_CompanyList.Items.Add(CStr(oCOrgTax.ID))
-                    Dim emailSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.OrgName)
+                    item.SubItems.Add(oCOrgTax.OrgName)
                     item.SubItems.Add(oCOrgTax.OrgAdd)
                     item.SubItems.Add(oCOrgTax.Email)
-                    Dim statusSub As ListViewItem.ListViewSubItem = item.SubItems.Add(oCOrgTax.Phone1)
+                    item.SubItems.Add(oCOrgTax.Phone1)
                     sbFinal.Append(ClsTaxList.GetOrgXmlValue(oCOrgTax))
                 Next
             Catch ex As Exception
                 AppState.WriteLog("Organisation File Cannt be Loaded " & ex.Message)
             End Try
             sbFinal.Append(ClsTaxList.GetOrgXmlValueLast())
-            Dim sStateCode As String = AppState.GetStateCode(AppState.TaxLocation)
             If Not File.Exists(AppState.TaxLocation & ClsHC.TaxOrgFileNameXml) Then
                 Try
                     'write in clear file first
@@ -289,7 +288,7 @@ Public Class frm_OrgListTax
     End Sub
     Private Sub Companies_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim objTheme As Object = AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
+            AppUtils.DefaultTheme.ApplyThemeToForm(Me, CType(AppState.gThemeOption, Theme.ThemeOptions))
             AppUtils.InitForm(Me)
             _oResize.ReadPositions(Me)
             _oResize.SetPositions(Me)
@@ -338,7 +337,7 @@ Public Class frm_OrgListTax
             Else
                 task = AppState.TaxLocation & ClsHC.DatabaseFolder & itemText & ClsHC.fileSeparator & AppState.Version
             End If
-            Dim myOtherProcess As Integer = Shell(task, AppWinStyle.NormalFocus, True, 0)
+            Shell(task, AppWinStyle.NormalFocus, True, 0)
             AppState.WelcomeForm.Show()
             Me.Close()
         Catch ex As Exception
@@ -365,7 +364,7 @@ Public Class frm_OrgListTax
                 Dim CTaxkShLOC As String = AppState.TaxLocation + ClsHC.DatabaseFolder
                 task = itemText + ClsHC.fileSeparator + AppState.Version
             End If
-            Dim myOtherProcess As Integer = Shell(AppState.TaxLocation + ClsHC.DatabaseFolder + task, AppWinStyle.NormalFocus, True, 0)
+            Shell(AppState.TaxLocation + ClsHC.DatabaseFolder + task, AppWinStyle.NormalFocus, True, 0)
             AppState.WelcomeForm.Show()
             Me.Close()
         Catch ex As Exception
@@ -412,7 +411,7 @@ Public Class frm_OrgListTax
     Private Sub btn_NewOrg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_NewOrg.Click
         If AppState.TaxLocation = "" Then
             lbl_TaxLocation.Text = "Sorry, No Client is present in the software!"
-            Dim result As MsgBoxResult = MsgBox("Sorry, No Client is present in the software!", MsgBoxStyle.Information, "Select Organisation")
+            MsgBox("Sorry, No Client is present in the software!", MsgBoxStyle.Information, "Select Organisation")
             Exit Sub
         End If
         Dim task As String = ""

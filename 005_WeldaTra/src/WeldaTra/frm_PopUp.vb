@@ -75,7 +75,7 @@ Public Class frm_PopUp
             ' Val reads only the leading number of the registry Version string, so "11.0.9600"
             ' gives 11 and a non-numeric value gives 0.
             If Val(GetIEVersion()) > 9 Then
-                Dim ps As Process = Process.Start("IExplore.exe", url)
+                Process.Start("IExplore.exe", url)
             Else
                 ' Each attempt swallows its own failure so the next browser is tried; the final
                 ' Process.Start hands the URL to the shell's default handler.
@@ -86,7 +86,7 @@ Public Class frm_PopUp
                 End Try
 
                 Try
-                    Dim p As Process = Process.Start("Google Chrome", url)
+                    Process.Start("Google Chrome", url)
                     Exit Sub
                 Catch ex As Exception
                 End Try

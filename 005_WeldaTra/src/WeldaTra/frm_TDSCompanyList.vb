@@ -65,7 +65,7 @@ Public Class frm_TDSCompanyList
             Else
                 Me.lbl_TdsLocation.Text = "TDS Location : " & gTdsSetupPath
                 If gTdsNewSync Then
-                    Dim bret As Boolean = POE_Load()
+                    POE_Load()
                 Else
                     SetDataConnection(gTdsSetupPath, "TDS_DATA_FILE", "TDS_DATA_PASSWORD", gActiveDataConnection)
                     ' LoadFYCode sets gTdsLoadFromRepo once a table is read, so later loads skip
@@ -178,7 +178,7 @@ Public Class frm_TDSCompanyList
             cmb_Fyear.Items.Add(FYearValue)
             ' Items and ItemData grow together, so one index gives both the label and its start
             ' year. The launch handlers read the start year through this shared index.
-            Dim Index As Integer = cmb_Fyear.ItemData.Add(StartYear)
+            cmb_Fyear.ItemData.Add(StartYear)
             StartYear = StartYear - 1
         Loop While StartYear >= 2005
     End Sub
@@ -381,7 +381,7 @@ Public Class frm_TDSCompanyList
             oleOrgCom.CommandTimeout = 60
             oleOrgCom.CommandType = CommandType.Text
 
-            Dim bprm As Boolean = OpenConn(ConOrgData)
+            OpenConn(ConOrgData)
             If ConnOpen(ConOrgData) = True Then
                 Try
 
@@ -449,7 +449,7 @@ Public Class frm_TDSCompanyList
                 Exit Sub
             End If
             If cmb_Fyear.SelectedIndex < 0 Then
-                Dim bFocus As Boolean = cmb_Fyear.Focus()
+                cmb_Fyear.Focus()
                 AppUtils.ShowBalloonTip(cmb_Fyear, iToolTip, "Financial Year", "Kindly select the financial year", CBalloonToolTip.ttIconType.TTIconInfo, CBalloonToolTip.ttStyleEnum.TTBalloon, True)
                 Exit Sub
             End If
@@ -532,7 +532,7 @@ Public Class frm_TDSCompanyList
                 Else
                     Arg = gTdsSetupPath & "\TDSUtility.exe " & 0 & " " & sFYear
                 End If
-                Dim iProcess As Integer = Shell(Arg, AppWinStyle.NormalFocus)
+                Shell(Arg, AppWinStyle.NormalFocus)
                 frm_TDSSelection.Show()
                 Me.Close()
             ElseIf System.IO.File.Exists(gTdsSetupPath & "\TDS.exe") Then
