@@ -326,7 +326,7 @@ Namespace DBService
                     SqlCmnd.Dispose()
                 End Try
                 ' A count above 32767 does not fit Short, so it is reported as 32767.
-                Return CType(Math.Min(ExecNonQ, CInt(Short.MaxValue)), Int16)
+                Return CType(Math.Min(ExecNonQ, Short.MaxValue), Int16)
             Catch ex As Exception
                 ShowError("Error : " + ex.Message, "ExecuteNonQuery")
                 objCon.Close()
@@ -384,7 +384,7 @@ Namespace DBService
             If flag = False Then
                 Return -1
             Else
-                Return CType(Math.Min(ExecNonQ, CInt(Short.MaxValue)), Int16)
+                Return CType(Math.Min(ExecNonQ, Short.MaxValue), Int16)
             End If
 
         End Function
@@ -438,7 +438,7 @@ Namespace DBService
                     ' The whole StringBuilder text goes to the procedure as its single input
                     ' parameter, @doc.
                     Dim DocXml As MySql.Data.MySqlClient.MySqlParameter = New MySql.Data.MySqlClient.MySqlParameter("@doc", MySql.Data.MySqlClient.MySqlDbType.String)
-                    DocXml.Value = CStr(par1.ToString())
+                    DocXml.Value = par1.ToString()
                     DocXml.Direction = ParameterDirection.Input
                     cmd.Parameters.Add(DocXml)
                     cmd.CommandType = CommandType.StoredProcedure

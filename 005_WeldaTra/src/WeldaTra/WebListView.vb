@@ -219,7 +219,7 @@ Public Class WebListView
                 TextBox.Left = _GetCoordinates(Me.edit_colum) + Me.Left + 3
                 TextBox.Width = Columns.Item(Me.edit_colum).Width
                 event_throw = 1
-                CType(TextBox, System.Windows.Forms.TextBox).Text = selectedX.SubItems(Me.edit_colum).Text
+                TextBox.Text = selectedX.SubItems(Me.edit_colum).Text
                 event_throw = 0
                 TextBox.Focus()
 
