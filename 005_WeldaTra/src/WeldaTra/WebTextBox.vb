@@ -529,10 +529,11 @@ Public Class WebTextBox
                     ' The limit test uses the text as it would be with the digit inserted at the
                     ' caret in place of any selected text. For example, Max 100 with "10" and the
                     ' caret at the end refuses "5", because 105 > 100.
-                    If Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) > NumericMaximum Then
+                    Dim typedValue As Double = Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar))
+                    If typedValue > NumericMaximum Then
                         e.Handled = True
                     End If
-                    If Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) < NumericMinimum And Val(MyBase.Text.Remove(Me.SelectionStart, Me.SelectionLength).Insert(Me.SelectionStart, e.KeyChar)) < 0 Then
+                    If typedValue < NumericMinimum And typedValue < 0 Then
                         e.Handled = True
                     End If
                 End If
