@@ -36,9 +36,10 @@ Partial Class HRA_Calculator
         ' The exempt amount is the least of the three figures. For example, 4000, 3000 and 5000
         ' give 3000. The Double is turned into text implicitly, so a fractional result keeps its
         ' decimals in the box.
-        txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt1.Text = HRAamt
         ' This cannot go negative, since the exempt amount above is never more than DA.
-        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAtaxable1.Text = DA - HRAamt
         ' Copying runs before the total is refreshed. If the total reads any box the copy fills,
         ' it sees the new values only in this order.
         CopyFourthToRest()
@@ -66,8 +67,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30732) Then
             HRAconfirmation = NumericConstants.GetValue(30740)
         End If
-        txtHRAexempt2.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable2.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt2.Text = HRAamt
+        txtHRAtaxable2.Text = DA - HRAamt
         CopyFifthToRest()
         SumColumnOneTotal()
     End Sub
@@ -92,8 +94,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30772) Then
             HRAconfirmation = NumericConstants.GetValue(30780)
         End If
-        txtHRAexempt3.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable3.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt3.Text = HRAamt
+        txtHRAtaxable3.Text = DA - HRAamt
 
         CopySixthToRest()
         SumColumnOneTotal()
@@ -119,8 +122,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30812) Then
             HRAconfirmation = NumericConstants.GetValue(30820)
         End If
-        txtHRAexempt4.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable4.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt4.Text = HRAamt
+        txtHRAtaxable4.Text = DA - HRAamt
 
         CopySeventhToRest()
         SumColumnOneTotal()
@@ -146,8 +150,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30852) Then
             HRAconfirmation = NumericConstants.GetValue(30860)
         End If
-        txtHRAexempt5.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable5.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt5.Text = HRAamt
+        txtHRAtaxable5.Text = DA - HRAamt
 
         CopyEighthToRest()
         SumColumnOneTotal()
@@ -174,8 +179,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30892) Then
             HRAconfirmation = NumericConstants.GetValue(30900)
         End If
-        txtHRAexempt6.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable6.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt6.Text = HRAamt
+        txtHRAtaxable6.Text = DA - HRAamt
         CopyNinthToRest()
         SumColumnOneTotal()
     End Sub
@@ -201,8 +207,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30932) Then
             HRAconfirmation = NumericConstants.GetValue(30940)
         End If
-        txtHRAexempt7.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable7.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt7.Text = HRAamt
+        txtHRAtaxable7.Text = DA - HRAamt
 
         CopyTenthToLast()
         SumColumnOneTotal()
@@ -229,8 +236,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(30972) Then
             HRAconfirmation = NumericConstants.GetValue(30980)
         End If
-        txtHRAexempt8.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable8.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt8.Text = HRAamt
+        txtHRAtaxable8.Text = DA - HRAamt
         NoOp()
         SumColumnOneTotal()
     End Sub
@@ -257,8 +265,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31012) Then
             HRAconfirmation = NumericConstants.GetValue(31020)
         End If
-        txtHRAexempt9.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable9.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt9.Text = HRAamt
+        txtHRAtaxable9.Text = DA - HRAamt
         ' The copy runs before the column-two total so the total can see any box the copy fills.
         CopyTextBox13ToAll()
         SumColumnTwoTotal()
@@ -284,8 +293,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31052) Then
             HRAconfirmation = NumericConstants.GetValue(31060)
         End If
-        txtHRAexempt10.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable10.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt10.Text = HRAamt
+        txtHRAtaxable10.Text = DA - HRAamt
         CopyTextBox14ToRest()
         SumColumnTwoTotal()
     End Sub
@@ -311,8 +321,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31092) Then
             HRAconfirmation = NumericConstants.GetValue(31100)
         End If
-        txtHRAexempt11.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable11.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt11.Text = HRAamt
+        txtHRAtaxable11.Text = DA - HRAamt
         CopyTextBox15ToRest()
         SumColumnTwoTotal()
     End Sub
@@ -337,8 +348,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31132) Then
             HRAconfirmation = NumericConstants.GetValue(31140)
         End If
-        txtHRAexempt12.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable12.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt12.Text = HRAamt
+        txtHRAtaxable12.Text = DA - HRAamt
 
         CopyTextBox16ToRest()
         SumColumnTwoTotal()
@@ -365,8 +377,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31172) Then
             HRAconfirmation = NumericConstants.GetValue(31180)
         End If
-        txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt1.Text = HRAamt
+        txtHRAtaxable1.Text = DA - HRAamt
 
         CopyTextBox17ToRest()
         SumColumnTwoTotal()
@@ -393,8 +406,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31212) Then
             HRAconfirmation = NumericConstants.GetValue(31220)
         End If
-        txtHRAexempt2.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable2.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt2.Text = HRAamt
+        txtHRAtaxable2.Text = DA - HRAamt
 
         CopyTextBox18ToRest()
         SumColumnTwoTotal()
@@ -421,8 +435,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31252) Then
             HRAconfirmation = NumericConstants.GetValue(31260)
         End If
-        txtHRAexempt3.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable3.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt3.Text = HRAamt
+        txtHRAtaxable3.Text = DA - HRAamt
 
         CopyTextBox19ToRest()
         SumColumnTwoTotal()
@@ -449,8 +464,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31292) Then
             HRAconfirmation = NumericConstants.GetValue(31300)
         End If
-        txtHRAexempt4.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable4.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt4.Text = HRAamt
+        txtHRAtaxable4.Text = DA - HRAamt
 
         PropagateFromSourceValueBoxOne()
         SumColumnTwoTotal()
@@ -477,8 +493,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31332) Then
             HRAconfirmation = NumericConstants.GetValue(31340)
         End If
-        txtHRAexempt5.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable5.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt5.Text = HRAamt
+        txtHRAtaxable5.Text = DA - HRAamt
 
         PropagateFromValueBoxOne()
         SumColumnTwoTotal()
@@ -505,8 +522,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31372) Then
             HRAconfirmation = NumericConstants.GetValue(31380)
         End If
-        txtHRAexempt6.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable6.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt6.Text = HRAamt
+        txtHRAtaxable6.Text = DA - HRAamt
 
 
         PropagateFromValueBoxTwo()
@@ -534,8 +552,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31412) Then
             HRAconfirmation = NumericConstants.GetValue(31420)
         End If
-        txtHRAexempt7.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable7.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt7.Text = HRAamt
+        txtHRAtaxable7.Text = DA - HRAamt
 
         PropagateFromValueBoxThree()
         SumColumnTwoTotal()
@@ -562,8 +581,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31452) Then
             HRAconfirmation = NumericConstants.GetValue(31460)
         End If
-        txtHRAexempt8.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable8.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt8.Text = HRAamt
+        txtHRAtaxable8.Text = DA - HRAamt
         NoOpHandlerOne()
         SumColumnTwoTotal()
     End Sub
@@ -589,8 +609,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31492) Then
             HRAconfirmation = NumericConstants.GetValue(31500)
         End If
-        txtHRAexempt9.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable9.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt9.Text = HRAamt
+        txtHRAtaxable9.Text = DA - HRAamt
 
         PropagateFromSourceValueBoxTwo()
         SumColumnThreeTotal()
@@ -616,8 +637,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31532) Then
             HRAconfirmation = NumericConstants.GetValue(31540)
         End If
-        txtHRAexempt10.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable10.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt10.Text = HRAamt
+        txtHRAtaxable10.Text = DA - HRAamt
         PropagateFromValueBoxFive()
         SumColumnThreeTotal()
     End Sub
@@ -642,8 +664,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31572) Then
             HRAconfirmation = NumericConstants.GetValue(31580)
         End If
-        txtHRAexempt11.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable11.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt11.Text = HRAamt
+        txtHRAtaxable11.Text = DA - HRAamt
         PropagateFromValueBoxSix()
         SumColumnThreeTotal()
     End Sub
@@ -668,8 +691,9 @@ Partial Class HRA_Calculator
         If HRAconfirmation <= NumericConstants.GetValue(31612) Then
             HRAconfirmation = NumericConstants.GetValue(31620)
         End If
-        txtHRAexempt12.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable12.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt12.Text = HRAamt
+        txtHRAtaxable12.Text = DA - HRAamt
         PropagateFromValueBoxSeven()
         SumColumnThreeTotal()
     End Sub
@@ -699,8 +723,9 @@ Partial Class HRA_Calculator
             HRAconfirmation = NumericConstants.GetValue(31660)
         End If
         ' Least of HRA, the floored figure and DA; 2500, 1800 and 2000 give 1800.
-        txtHRAexempt1.Text = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
-        txtHRAtaxable1.Text = DA - Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        Dim HRAamt As Double = Math.Min(Math.Min(HRA, HRAconfirmation), DA)
+        txtHRAexempt1.Text = HRAamt
+        txtHRAtaxable1.Text = DA - HRAamt
         PropagateFromValueBoxEight()
         SumColumnThreeTotal()
     End Sub
