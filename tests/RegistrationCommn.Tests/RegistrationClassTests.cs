@@ -76,16 +76,15 @@ namespace RegistrationCommn.Tests
             return Encoding.UTF8.GetString(Des().CreateDecryptor().TransformFinalBlock(data, 0, data.Length));
         }
 
-        // The offline path starts Timer_Local, whose first run adds one hour at once.
-        void WaitForHours(string expected)
+        // The offline path starts Timer_Local, whose first run adds one hour at once. On Mono a
+        // read that holds the file open while that run rewrites it empties the file, so the file
+        // is read once the run is done: it has rewritten the file and deleted its temporary file.
+        void WaitForHours(string expected, DateTime writtenAt)
         {
             Stopwatch sw = Stopwatch.StartNew();
-            while (sw.ElapsedMilliseconds < 5000)
-            {
-                try { if (ReadEnc(hoursFile) == expected) return; }
-                catch (Exception) { }
+            while (sw.ElapsedMilliseconds < 5000 &&
+                   (File.GetLastWriteTimeUtc(hoursFile) == writtenAt || File.Exists(Dir + "hoursCount.dll")))
                 Thread.Sleep(50);
-            }
             Assert.Equal(expected, ReadEnc(hoursFile));
         }
 
@@ -168,10 +167,11 @@ namespace RegistrationCommn.Tests
         public void IsExitApplication_Offline_ReportsRemainingAndCounts()
         {
             WriteEnc(hoursFile, "450");
+            DateTime writtenAt = File.GetLastWriteTimeUtc(hoursFile);
             long remaining = 0;
             Assert.False(rc.IsExitApplication("PC1", false, ref remaining));
             Assert.Equal(150, remaining);
-            WaitForHours("451");
+            WaitForHours("451", writtenAt);
         }
 
         [Fact]
@@ -180,13 +180,14 @@ namespace RegistrationCommn.Tests
             long threeMinutesAgo = DateTime.Now.AddMinutes(-3).Ticks;
             WriteEnc(clientFile, "<root><PC2><IsOnline>1</IsOnline><IsUpdateTime>" + threeMinutesAgo + "</IsUpdateTime></PC2></root>");
             WriteEnc(hoursFile, "450");
+            DateTime writtenAt = File.GetLastWriteTimeUtc(hoursFile);
             long remaining = 0;
             Assert.False(rc.IsExitApplication("PC1", false, ref remaining));
             Assert.Equal(150, remaining);
             XmlDocument clients = new XmlDocument();
             clients.LoadXml(ReadEnc(clientFile));
             Assert.Equal("0", clients.SelectSingleNode("root/PC2/IsOnline").InnerText);
-            WaitForHours("451");
+            WaitForHours("451", writtenAt);
         }
 
         [Fact]
