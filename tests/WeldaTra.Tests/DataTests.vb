@@ -96,9 +96,10 @@ Public Class DataTests
     <Fact>
     Public Sub GetdataTDS_ListsTheCompanyOfThisApplication()
         Dim appName As String = If(AppDomain.CurrentDomain.SetupInformation.ApplicationName, "")
-        DataDatabase.Run("INSERT INTO " & db & ".tbl_Organisation (Name, TaxAgentNo, Address3, Deleted_Flag) VALUES ('" & appName & "', 'TA-9', 'Salt Lake', 0)")
+        DataDatabase.Run("INSERT INTO " & db & ".tbl_Organisation (Name, TaxAgentNo, Address3, Address4, Deleted_Flag) VALUES ('" & appName & "', 'TA-9', 'Salt Lake', 'Sector V', 0)")
         Dim row As DataRow = orgs.GetdataTDS(db).Tables(0).Rows(0)
         Assert.Equal("TA-9", row("TaxAgentNo"))
+        Assert.Equal({"Salt Lake", "Sector V"}, {row("Address3"), row("Address4")})
         Assert.Equal("3.1.1.0.1", row("ITEDS_LatestVersion"))
     End Sub
 

@@ -1794,7 +1794,7 @@ Namespace RemoteClass
             Public Function GetdataTDS(ByVal DatabaseName As String) As DataSet
                 Try
                     strSQL = "Select ID,Name as DisplayName,TaxAgentNo,coalesce(ITEDS_LatestVersion,'3.1.1.0.1')  ITEDS_LatestVersion  , coalesce(ITEDS_MonthlySno,0)  ITEDS_MonthlySno," & _
-                                   "Address1,Address2,Address3 Address4,Post_Code,City,Country  from tbl_Organisation where name=@AppName and Deleted_Flag=0 order by ID"
+                                   "Address1,Address2,Address3,Address4,Post_Code,City,Country  from tbl_Organisation where name=@AppName and Deleted_Flag=0 order by ID"
                     Dim req As DataRequest = DBService.DBQueryHelper.GetRequest(strSQL, CommandType.Text)
                     DBService.DBQueryHelper.AddField(req, "@AppName", If(AppDomain.CurrentDomain.SetupInformation.ApplicationName, ""))
                     Dim dst As New DataSet
