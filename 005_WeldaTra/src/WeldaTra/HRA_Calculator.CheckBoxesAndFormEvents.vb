@@ -49,7 +49,8 @@ Partial Public Class HRA_Calculator
         ' The exempt amount is the least of the three terms, so it never exceeds the rent paid.
         ' For example, terms of 4000, 3000 and 5000 give 3000. The Double is turned into text
         ' using the current culture.
-        TextBox_HRA_40_or_85_Jan15.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_Jan15.Text = HRA_85or40x
         TextBox_PaidBySchool_Jan15.Text = ActualRent - HRA_85or40x
         ' This runs after both outputs are written, so the group checks see this row's new values.
         ApplyGroup4Checks()
@@ -81,7 +82,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33628)
         End If
 
-        TextBox_HRA_40_or_85_Dec14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_Dec14.Text = HRA_85or40x
         TextBox_PaidBySchool_Dec14.Text = ActualRent - HRA_85or40x
         ApplyGroup5Checks()
     End Sub
@@ -112,7 +114,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33668)
         End If
 
-        TextBox_HRA_40_or_85_Nov14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_Nov14.Text = HRA_85or40x
         TextBox_PaidBySchool_Nov14.Text = ActualRent - HRA_85or40x
         ApplyGroup6Checks()
     End Sub
@@ -143,7 +146,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33708)
         End If
 
-        TextBox_HRA_40_or_85_Aug14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_Aug14.Text = HRA_85or40x
         TextBox_PaidBySchool_Aug14.Text = ActualRent - HRA_85or40x
         ApplyGroup7Checks()
     End Sub
@@ -174,7 +178,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33748)
         End If
 
-        TextBox_HRA_40_or_85_July14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_July14.Text = HRA_85or40x
         TextBox_PaidBySchool_July14.Text = ActualRent - HRA_85or40x
         ApplyGroup8Checks()
     End Sub
@@ -205,7 +210,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33788)
         End If
 
-        TextBox_HRA_40_or_85_June14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_June14.Text = HRA_85or40x
         TextBox_PaidBySchool_June14.Text = ActualRent - HRA_85or40x
         ApplyGroup9Checks()
     End Sub
@@ -236,7 +242,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33828)
         End If
 
-        TextBox_HRA_40_or_85_May14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_May14.Text = HRA_85or40x
         TextBox_PaidBySchool_May14.Text = ActualRent - HRA_85or40x
         ApplyGroup10Checks()
     End Sub
@@ -271,7 +278,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33868)
         End If
 
-        TextBox47.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox47.Text = HRA_85or40x
         TextBox59.Text = ActualRent - HRA_85or40x
         ApplyGroup11Checks()
     End Sub
@@ -302,7 +310,8 @@ Partial Public Class HRA_Calculator
             BasicSalaryTimesSubscribeEPF = NumericConstants.GetDouble(33908)
         End If
 
-        TextBox_HRA_40_or_85_Mar14.Text = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        HRA_85or40x = Math.Min(Math.Min(HRA_0x, BasicSalaryTimesSubscribeEPF), ActualRent)
+        TextBox_HRA_40_or_85_Mar14.Text = HRA_85or40x
         TextBox_PaidBySchool_Mar14.Text = ActualRent - HRA_85or40x
         ' The last row ends with ReadFinalCheckbox instead of a group-check call.
         ReadFinalCheckbox()
