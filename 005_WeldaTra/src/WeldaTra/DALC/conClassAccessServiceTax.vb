@@ -314,9 +314,9 @@ Public Class conClassAccessServiceTax
                 Dim da As New OleDbDataAdapter(Command)
                 da.Fill(ds)
             Catch ex As Exception
-                ds = New DataSet
                 AppState.Errorlog("Error in GetDataSet " & ex.Message)
                 FileLog(ex.Message)
+                Throw
             End Try
         End If
         Return ds
