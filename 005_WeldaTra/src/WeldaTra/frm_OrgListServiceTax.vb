@@ -148,7 +148,7 @@ Public Class frm_OrgListServiceTax
             End If
 
             ItmIndex = LVW_AsseceseeList.SelectedItems(0).Index
-            SelOrgPath = LVW_AsseceseeList.Items(ItmIndex).SubItems(1).Text
+            SelOrgPath = LVW_AsseceseeList.Items(ItmIndex).SubItems(0).Text
 
             If serverAuth = True Then
                 st = MainPathMDB & strAm_OrgID & SelOrgPath & strWithSpaceU & userName & strWithSpaceU & GetServerPass()
