@@ -780,7 +780,7 @@ Public Class WebTextBox
     ''' With no list view found, ConnectToListView is switched back off. Otherwise the list view is
     ''' put in tile view with full-row select. HideSelection is turned off so the match stays
     ''' highlighted while this box has focus. Enter stops moving focus, and Left/Right movement is
-    ''' switched on.
+    ''' switched off.
     ''' </summary>
     Private Function ListViewOptions()
 
@@ -788,7 +788,7 @@ Public Class WebTextBox
             Background_ListView = False
         Else
             Me.ListView.View = View.Tile
-            Background_H_Left = True
+            Background_H_Left = False
             Background_MoveFocus = False
             Me.ListView.HideSelection = False
             Me.ListView.GridLines = False
