@@ -12,7 +12,7 @@ Partial Module NetworkApi
 EntryPoint:="NetServerEnum", ExactSpelling:=True, SetLastError:=True,
 CharSet:=CharSet.Unicode)>
 	Public Function NetServerEnum(ByVal servername As Integer,
-	ByVal level As Integer, ByRef bufptr As Integer,
+	ByVal level As Integer, ByRef bufptr As IntPtr,
 	ByVal prefmaxlen As Integer, ByRef entriesread As Integer,
 	ByRef totalentries As Integer, ByVal servertype As Integer,
 	<MarshalAs(UnmanagedType.VBByRefStr)>
@@ -22,7 +22,7 @@ ByRef domain As String, ByRef resume_handle As Integer) As Integer
 	<DllImport("Netapi32.dll",
 EntryPoint:="NetApiBufferFree", ExactSpelling:=True,
 SetLastError:=True, CharSet:=CharSet.Ansi)>
-	Public Function NetApiBufferFree(ByVal bufptr As Integer) As Integer
+	Public Function NetApiBufferFree(ByVal bufptr As IntPtr) As Integer
 	End Function
 
 	''' <summary>
